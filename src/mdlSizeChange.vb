@@ -1,0 +1,1119 @@
+Option Explicit On
+
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+Imports System.Drawing.Text
+Imports System.IO
+
+Module mdlSizeChange
+
+
+    ''' <summary>
+    ''' Processes one image end to end: optional lossless-quality re-encode, rotation, margin trim,
+    ''' resize into a canvas, watermarks, then save. Returns "" on success or the exception message
+    ''' on failure; intSize, strFileName and strSavePath are ByRef and may be changed. Output and
+    ''' temporary PNG files keep the source file's creation time.
+    ''' </summary>
+    Public Function StrImgSave(ByVal strKind As String, ByVal strFilePath As String, ByVal intMethod As Integer, ByVal intType As Integer, ByRef intSize() As Integer, ByVal intKind As Integer, ByRef strFileName As String, ByVal strAngle As String, ByVal encInfo As System.Drawing.Imaging.ImageCodecInfo, ByVal encParams As System.Drawing.Imaging.EncoderParameters, ByVal objMyBrush As System.Drawing.SolidBrush, ByVal intFlg As Integer, ByRef strSavePath As String, ByVal intNum As Integer, Optional ByVal intCaseSmall As Integer = 0, Optional ByVal intCaseBig As Integer = 0, Optional ByVal intDPI As Integer = 72, Optional ByVal intPoint0 As Integer = 1, Optional ByVal intPoint1 As Integer = 2, Optional ByVal intPoint2 As Integer = 2, Optional ByVal intPoint3 As Integer = 5, Optional ByVal intPoint4 As Integer = 5, Optional blnTransparent As Boolean = False) As String
+        Dim strMsg As String
+        Dim FS As FileStream = Nothing
+        Dim Before_Img As Bitmap = Nothing
+        Dim After_Img As Bitmap = Nothing
+        Dim objImg As System.Drawing.Image = Nothing
+        Dim objGr_wm As Graphics = Nothing
+        Dim intCnt As Integer = 0
+        Try
+' Jump target for the single retry. Everything below is redone from the file on disk, including
+' the rotation. If the JPEG re-encode already ran, strFilePath now points to the re-encoded copy.
+RollBack:
+            Dim dtWritingTime As Date
+
+            ' Read before anything is written, so the original date survives into the re-encoded
+            ' copy and the output. On a retry it is read from the re-encoded copy, which already
+            ' carries the original date.
+            dtWritingTime = System.IO.File.GetCreationTime(strFilePath)
+
+            Before_Img = New Bitmap(strFilePath)
+
+            Dim intBefore_Img_W As Integer = g_strSelPath(3, intNum)
+            Dim intBefore_Img_H As Integer = g_strSelPath(4, intNum)
+            Dim strBefType As String = g_strSelPath(5, intNum)
+
+            ' With method 8 on a JPEG source, the file is first redrawn at the size stored in
+            ' g_strSelPath and saved at quality 100. Everything after this works on that copy. If
+            ' no JPEG encoder exists, the re-encode is skipped and the loaded bitmap is used as
+            ' is.
+            If intMethod = 8 And strBefType = "JPEG" Then
+                If encInfo Is Nothing Then
+                    encInfo = GetEncoderInfo("image/jpeg")
+                    If encInfo Is Nothing Then GoTo canExit
+                    ' encParams must already hold at least one parameter slot. Only its first slot
+                    ' is replaced here.
+                    encParams.Param(0) = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, 100L)
+                End If
+
+                Dim _imgBitmap As New Bitmap(intBefore_Img_W, intBefore_Img_H, Imaging.PixelFormat.Format24bppRgb)
+                _imgBitmap.SetResolution(intDPI, intDPI)
+
+                If g_strExif = "1" Then
+                    If Not Before_Img.PropertyItems Is Nothing OrElse Before_Img.PropertyItems.Length > 0 Then
+                        For ii As Integer = 0 To Before_Img.PropertyItems.Length - 1
+                            Dim mypi As System.Drawing.Imaging.PropertyItem
+                            mypi = Before_Img.PropertyItems(ii)
+                            ' &H112 is the EXIF orientation tag. Its first value byte is zeroed in
+                            ' the copied metadata, so the re-encoded copy keeps the stored
+                            ' orientation data out of play for what follows.
+                            If mypi.Id = &H112 Then
+                                mypi.Value(0) = CType(0, Byte)
+                            End If
+                            ' Rational-typed (type 5) copies of tags &H11A and &H11B are left out.
+                            ' Every other property item is copied.
+                            If (mypi.Id = &H11A Or mypi.Id = &H11B) And mypi.Type = 5 Then
+                            Else
+                                _imgBitmap.SetPropertyItem(mypi)
+                            End If
+                        Next
+                    End If
+                End If
+
+                Dim objGraphicsJpg As Graphics = Graphics.FromImage(_imgBitmap)
+                objGraphicsJpg.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+
+                objGraphicsJpg.DrawImage(Before_Img, 0, 0, intBefore_Img_W, intBefore_Img_H)
+                ' Bitmap(path) keeps the source file open until disposed. It is released here,
+                ' before the save, because the target path can be the source path when the
+                ' extension is already .jpg.
+                Before_Img.Dispose()
+                objGraphicsJpg.Dispose()
+
+                Dim strJpgPath As String = ""
+                ' With intFlg 0 the copy goes next to the final output with a .jpg extension.
+                ' Otherwise it goes to the tmp folder under g_strDataPath with the source's file
+                ' name.
+                If intFlg = 0 Then
+                    strJpgPath = Path.GetDirectoryName(strSavePath) & "\" & Path.GetFileNameWithoutExtension(strSavePath) & ".jpg"
+                Else
+                    strJpgPath = g_strDataPath & "tmp\" & Path.GetFileName(strFilePath)
+                End If
+                _imgBitmap.Save(strJpgPath, encInfo, encParams)
+                _imgBitmap.Dispose()
+
+                System.IO.File.SetCreationTime(strJpgPath, dtWritingTime)
+                System.IO.File.SetLastWriteTime(strJpgPath, DateTime.Now)
+                System.IO.File.SetLastAccessTime(strJpgPath, DateTime.Now)
+
+                strFilePath = strJpgPath
+                Before_Img = New Bitmap(strFilePath)
+            End If
+canExit:
+            Select Case strAngle
+                Case "1"
+                    Before_Img.RotateFlip(RotateFlipType.Rotate90FlipNone)
+                Case "2"
+                    Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
+                Case "3"
+                    Before_Img.RotateFlip(RotateFlipType.Rotate270FlipNone)
+            End Select
+
+            Dim intCutMargin As Integer = 0
+
+            If strKind = "" Then
+                If g_strDeleteMargin = "1" Then
+                    ' This writes to a global, so every later call also sees margin "1" for mode 3
+                    ' once any mode 3 call has run.
+                    If intType = 3 And g_strMargin(6) = "0" Then
+                        g_strMargin(6) = "1"
+                    End If
+                    Dim _PosMgn() As Integer = {0, 0, 0, 0}
+
+                    ' The result is used as top, bottom, left, right amounts: indexes 2 and 3
+                    ' shrink the width, 0 and 1 shrink the height.
+                    _PosMgn = GetDrawPosition(Before_Img, g_strMargin(0), g_strMargin(1), g_strMargin(2), g_strMargin(3), g_strMargin(4), CInt(g_strMargin(5)), CInt((g_strMargin(7))))
+                    ' A negative draw offset crops. With _PosMgn(2) = 9 the image is drawn at x =
+                    ' -10, so its first 10 columns fall outside poImage.
+                    Dim xMgn As Integer = (_PosMgn(2) + 1) * -1
+                    Dim yMgn As Integer = (_PosMgn(0) + 1) * -1
+                    Dim wMgn As Integer = Before_Img.Width - _PosMgn(2) - _PosMgn(3)
+                    Dim hMgn As Integer = Before_Img.Height - _PosMgn(0) - _PosMgn(1)
+
+                    Dim poImage As New Bitmap(wMgn, hMgn, PixelFormat.Format24bppRgb)
+                    ' MakeTransparent with no argument turns the colour of the bottom-left pixel
+                    ' transparent. After the brush fill that is the brush colour. The bitmap is
+                    ' round-tripped through a PNG file so the reloaded bitmap has an alpha
+                    ' channel. The file is deleted in Finally.
+                    If blnTransparent Then
+                        Dim objGrTransparent As Graphics = Graphics.FromImage(poImage)
+                        objGrTransparent.FillRectangle(objMyBrush, 0, 0, poImage.Width, poImage.Height)
+                        poImage.MakeTransparent()
+                        poImage.Save("tmpx.png", System.Drawing.Imaging.ImageFormat.Png)
+                        objGrTransparent.Dispose()
+                        poImage.Dispose()
+                        poImage = New Bitmap("tmpx.png")
+                    End If
+                    poImage.SetResolution(Before_Img.HorizontalResolution, Before_Img.VerticalResolution)
+
+                    Dim poGr As Graphics = Graphics.FromImage(poImage)
+                    poGr.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+
+                    If Not blnTransparent Then
+                        ' g_strMargin(0) holds the fill colour as "R:G:B". Each part must parse as
+                        ' an integer from 0 to 255, or the exception ends the call.
+                        Dim Argb() As String = g_strMargin(0).Split(":"c)
+                        Dim myBrush As New SolidBrush(Color.FromArgb(CInt(Argb(0)), CInt(Argb(1)), CInt(Argb(2))))
+                        poGr.FillRectangle(myBrush, 0, 0, wMgn, hMgn)
+                    End If
+
+                    poGr.DrawImage(Before_Img, xMgn, yMgn, Before_Img.Width, Before_Img.Height)
+                    Before_Img.Dispose()
+                    poGr.Dispose()
+                    Before_Img = poImage
+
+                    If IsNumeric(g_strMargin(6)) Then
+                        intCutMargin = Integer.Parse(g_strMargin(6))
+                        If Not intType = 6 And intCutMargin > 0 Then
+                            ' The margin is shrunk so that twice the margin stays below the target
+                            ' size. With a margin of 60 and a width of 100: 60 - ((60 - 50) + 1) =
+                            ' 49, and 100 > 98.
+                            If Not intSize(0) > (intCutMargin * 2) Then
+                                intCutMargin = intCutMargin - ((intCutMargin - intSize(0) / 2) + 1)
+                            End If
+                            If Not intSize(1) > (intCutMargin * 2) Then
+                                intCutMargin = intCutMargin - ((intCutMargin - intSize(1) / 2) + 1)
+                            End If
+                        End If
+                    End If
+                End If
+            End If
+
+            Dim intBenefitFlg As Boolean = False
+            Dim intBenefitFlg2 As Boolean = False
+            ' Target size with the margin removed from both sides. Flag intBenefitFlg means the
+            ' image would shrink, and intBenefitFlg2 means it would grow.
+            Dim tmp As Integer() = {intSize(0) - (intCutMargin * 2), intSize(1) - (intCutMargin * 2)}
+            Select Case intType
+                Case 1 '幅に合わせる
+                    If tmp(0) < Before_Img.Width Then intBenefitFlg = True
+                    If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
+                Case 2 '高さに合わせる
+                    If tmp(0) < Before_Img.Height Then intBenefitFlg = True
+                    If tmp(0) > Before_Img.Height Then intBenefitFlg2 = True
+                Case 4 '幅と高さに合わせる
+                    If tmp(0) < Before_Img.Width Or tmp(1) < Before_Img.Height Then intBenefitFlg = True
+                    If tmp(0) > Before_Img.Width Or tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
+                Case 5 '幅と高さに合わせる
+                    If Before_Img.Width < Before_Img.Height Then
+                        If tmp(0) < Before_Img.Width Then intBenefitFlg = True
+                        If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
+                    Else
+                        If tmp(0) < Before_Img.Height Then intBenefitFlg = True
+                        If tmp(0) > Before_Img.Height Then intBenefitFlg2 = True
+                    End If
+                Case 6 'スケール指定
+                Case 7
+                    If Before_Img.Width > Before_Img.Height Then
+                        ' Mode 7 makes the canvas a square of the longer side plus both margins.
+                        ' An 800x600 image with a margin of 10 gives 820x820. The array is ByRef,
+                        ' so the caller sees the new size.
+                        intSize(0) = Before_Img.Width + (intCutMargin * 2)
+                        intSize(1) = Before_Img.Width + (intCutMargin * 2)
+                    Else
+                        intSize(0) = Before_Img.Height + (intCutMargin * 2)
+                        intSize(1) = Before_Img.Height + (intCutMargin * 2)
+                    End If
+                Case Else '拡大・縮小
+                    If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
+                        If tmp(0) < Before_Img.Width Then intBenefitFlg = True
+                        If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
+                    Else
+                        If tmp(0) < Before_Img.Height Then intBenefitFlg = True
+                        If tmp(0) > Before_Img.Height Then intBenefitFlg2 = True
+                    End If
+            End Select
+
+            Dim intResizeW As Integer = Before_Img.Width
+            Dim intResizeH As Integer = Before_Img.Height
+            Dim intResizeTw As Integer = Before_Img.Width
+            Dim intResizeTh As Integer = Before_Img.Height
+
+            If intType = 6 Then 'スケール指定
+                ' intSize(0) is a percentage here. An 800x600 image at 50 gives 400x300. With a
+                ' margin of 10, the shorter side's inner size becomes 300 - 20 = 280 and the width
+                ' follows the ratio: floor(800 * 280 / 600) = 373.
+                intResizeW = Math.Floor(intResizeW * intSize(0) / 100)
+                intResizeH = Math.Floor(intResizeH * intSize(0) / 100)
+
+                If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
+                    intResizeTh = intResizeH - (intCutMargin * 2)
+                    intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                Else
+                    intResizeTw = intResizeW - (intCutMargin * 2)
+                    intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+                End If
+
+            ElseIf (intCaseSmall = 1 And intBenefitFlg2) Or (intCaseBig = 1 And intBenefitFlg) Or intType = 7 Then
+                intCutMargin = 0
+                intResizeW = Before_Img.Width
+                intResizeTw = intResizeW
+                intResizeH = Before_Img.Height
+                intResizeTh = intResizeH
+
+            ElseIf (intType = 3 Or intType = 4) And intPoint0 = 2 Then
+                intCutMargin = 0
+                intResizeW = intSize(0)
+                intResizeTw = intResizeW
+                intResizeH = intSize(1)
+                intResizeTh = intResizeW
+            Else
+                Select Case intType
+                    Case 1 '幅に合わせる
+                        intResizeW = intSize(0)
+                        ' Height follows the aspect ratio. An 800x600 image at width 400 gives
+                        ' floor(600 * 400 / 800) = 300.
+                        intResizeH = Math.Floor(Before_Img.Height * (intSize(0) / Before_Img.Width))
+
+                        If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
+                            intResizeTh = intResizeH - (intCutMargin * 2)
+                            intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                        Else
+                            intResizeTw = intResizeW - (intCutMargin * 2)
+                            intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+                        End If
+
+
+                    Case 2 '高さに合わせる
+                        intResizeW = Math.Floor(Before_Img.Width * (intSize(1) / Before_Img.Height))
+                        intResizeH = intSize(1)
+
+                        If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
+                            intResizeTh = intResizeH - (intCutMargin * 2)
+                            intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                        Else
+                            intResizeTw = intResizeW - (intCutMargin * 2)
+                            intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+                        End If
+
+                    Case 3 '幅と高さに合わせる
+                        If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
+                            intResizeW = intSize(0)
+                            If g_strDeleteMargin = "1" Then
+                                intResizeH = intSize(1)
+                            Else
+                                ' intResizeTw still holds the source width here, so this keeps the
+                                ' aspect ratio. An 800x600 image at width 400 gives height 300.
+                                intResizeH = Math.Floor(intResizeW * (Before_Img.Height / intResizeTw))
+                            End If
+                            intResizeTw = intResizeW - (intCutMargin * 2)
+                            intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+                        Else
+                            intResizeH = intSize(1)
+                            If g_strDeleteMargin = "1" Then
+                                intResizeW = intSize(0)
+                            Else
+                                intResizeW = Math.Floor(intResizeH * (Before_Img.Width / intResizeTh))
+                            End If
+                            intResizeTh = intResizeH - (intCutMargin * 2)
+                            intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                        End If
+
+                    Case 4 '幅と高さに合わせる 合成版
+                        intResizeW = intSize(0)
+                        intResizeTw = intResizeW - (intCutMargin * 2)
+                        ' Mode 4 fits inside both limits. The image is first scaled to the target
+                        ' width, and if that makes it too tall it is rescaled to the target height
+                        ' instead. An 800x600 image into 400x200 first gives height 300, so it
+                        ' falls back to 200 high and 266 wide.
+                        intResizeH = Math.Floor(Before_Img.Height * (intSize(0) / Before_Img.Width))
+                        intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+
+                        If intResizeH > intSize(1) Then
+                            intResizeH = intSize(1)
+                            intResizeTh = intResizeH - (intCutMargin * 2)
+                            intResizeW = Math.Floor(Before_Img.Width * (intSize(1) / Before_Img.Height))
+                            intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                        End If
+
+
+                    Case 5  '幅と高さに合わせる 合成版（大きい方に合わせる）
+                        ' Mode 5 scales the shorter side to its target, so the longer side may
+                        ' exceed the canvas.
+                        If Before_Img.Width < Before_Img.Height Then
+                            intResizeW = intSize(0)
+                            intResizeTw = intResizeW - (intCutMargin * 2)
+                            intResizeH = Math.Floor(Before_Img.Height * (intSize(0) / Before_Img.Width))
+                            intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+                        Else
+                            intResizeH = intSize(1)
+                            intResizeTh = intResizeH - (intCutMargin * 2)
+                            intResizeW = Math.Floor(Before_Img.Width * (intSize(1) / Before_Img.Height))
+                            intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                        End If
+                    Case Else '拡大・縮小
+                        If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
+                            intResizeH = Math.Floor(Before_Img.Height * (intSize(0) / Before_Img.Width))
+                            intResizeTh = intResizeH - (intCutMargin * 2)
+                            intResizeW = intSize(0)
+                            intResizeTw = Math.Floor(Before_Img.Width * (intResizeTh / Before_Img.Height))
+                        Else
+                            intResizeW = Math.Floor(Before_Img.Width * (intSize(1) / Before_Img.Height))
+                            intResizeTw = intResizeW - (intCutMargin * 2)
+                            intResizeH = intSize(1)
+                            intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
+                        End If
+                End Select
+            End If
+
+            ' With no margin, the drawn image fills the whole computed size.
+            If intCutMargin = 0 Then
+                intResizeTw = intResizeW
+                intResizeTh = intResizeH
+            End If
+
+            Dim intStartX As Integer = 0
+            Dim intStartY As Integer = 0
+            If intType = 4 Then
+                ' Mode 4 centres the image on the canvas. On a 400x200 canvas, a 266 wide image
+                ' starts at x = floor(134 / 2) = 67. With margin trimming on, the start is never
+                ' less than the margin.
+                intStartX = Math.Floor((intSize(0) - intResizeTw) / 2)
+                intStartY = Math.Floor((intSize(1) - intResizeTh) / 2)
+                If g_strDeleteMargin = "1" Then
+                    If Math.Floor((intSize(0) - intResizeTw) / 2) < intCutMargin Then intStartX = intCutMargin
+                    If Math.Floor((intSize(1) - intResizeTh) / 2) < intCutMargin Then intStartY = intCutMargin
+                End If
+            ElseIf (intType = 3 And intCutMargin > 0) Or (Not intType = 3 And Not intType = 4 And Not intType = 7) Or (intPoint0 = 2) Then
+                intStartX = 0
+                intStartY = 0
+                If intCutMargin > 0 Then
+                    If intResizeTh < intResizeTw Then
+                        intStartX = intCutMargin
+                        intStartY = Math.Floor((intResizeH - intResizeTh) / 2)
+                    Else
+                        intStartX = Math.Floor((intResizeW - intResizeTw) / 2)
+                        intStartY = intCutMargin
+                    End If
+                End If
+            Else
+                If intSize(0) > Before_Img.Width And intSize(1) > Before_Img.Height And intCaseSmall = 1 Then
+                    ' Values 1 to 9 pick a cell of a 3x3 grid, read left to right and top to
+                    ' bottom. 5 and any other value centre the image.
+                    Select Case intPoint3
+                        Case 1
+                            intStartX = 0 + intCutMargin
+                            intStartY = 0 + intCutMargin
+                        Case 2
+                            intStartX = Math.Floor((intSize(0) - intResizeW) / 2)
+                            intStartY = 0 + intCutMargin
+                        Case 3
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = 0 + intCutMargin
+                        Case 4
+                            intStartX = 0 + intCutMargin
+                            intStartY = Math.Floor((intSize(1) - intResizeH) / 2)
+                        Case 6
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = Math.Floor((intSize(1) - intResizeH) / 2)
+                        Case 7
+                            intStartX = 0 + intCutMargin
+                            intStartY = intSize(1) - intResizeH
+                        Case 8
+                            intStartX = Math.Floor((intSize(0) - intResizeW) / 2)
+                            intStartY = intSize(1) - intResizeH
+                        Case 9
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = intSize(1) - intResizeH
+                        Case Else
+                            intStartX = Math.Floor((intSize(0) - intResizeW) / 2)
+                            intStartY = Math.Floor((intSize(1) - intResizeH) / 2)
+                    End Select
+
+                ElseIf (intSize(0) < Before_Img.Width Or intSize(1) < Before_Img.Height) And intCaseBig = 1 Then
+                    Select Case intPoint4
+                        Case 1
+                            intStartX = 0 + intCutMargin
+                            intStartY = 0 + intCutMargin
+                        Case 2
+                            intStartX = Math.Floor((intSize(0) - intResizeW) / 2)
+                            intStartY = 0 + intCutMargin
+                        Case 3
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = 0 + intCutMargin
+                        Case 4
+                            intStartX = 0 + intCutMargin
+                            intStartY = Math.Floor((intSize(1) - intResizeH) / 2)
+                        Case 6
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = Math.Floor((intSize(1) - intResizeH) / 2)
+                        Case 7
+                            intStartX = 0 + intCutMargin
+                            intStartY = intSize(1) - intResizeH
+                        Case 8
+                            intStartX = Math.Floor((intSize(0) - intResizeW) / 2)
+                            intStartY = intSize(1) - intResizeH
+                        Case 9
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = intSize(1) - intResizeH
+                        Case Else
+                            intStartX = Math.Floor((intSize(0) - intResizeW) / 2)
+                            intStartY = Math.Floor((intSize(1) - intResizeH) / 2)
+                    End Select
+                ElseIf intSize(0) - intResizeW > 0 Then
+                    ' Only horizontal slack is left: 1 aligns left, 3 aligns right, anything else
+                    ' centres.
+                    Select Case intPoint1
+                        Case 1
+                            intStartX = 0 + intCutMargin
+                            intStartY = 0 + intCutMargin
+                        Case 3
+                            intStartX = intSize(0) - intResizeW
+                            intStartY = 0 + intCutMargin
+                        Case Else
+                            intStartX = Math.Floor((intSize(0) - intResizeTw) / 2)
+                            intStartY = 0 + intCutMargin
+                    End Select
+                ElseIf intSize(1) - intResizeH > 0 Then
+                    ' Only vertical slack is left: 1 aligns top, 3 aligns bottom, anything else
+                    ' centres.
+                    Select Case intPoint2
+                        Case 1
+                            intStartX = 0 + intCutMargin
+                            intStartY = 0 + intCutMargin
+                        Case 3
+                            intStartX = 0 + intCutMargin
+                            intStartY = intSize(1) - intResizeH
+                        Case Else
+                            intStartX = 0 + intCutMargin
+                            intStartY = Math.Floor((intSize(1) - intResizeTh) / 2)
+                    End Select
+                End If
+            End If
+
+            ' Modes 1, 2, 5 and 6 (and values below 1) size the output to the scaled image. Modes
+            ' 3, 4 and 7 use the fixed canvas in intSize.
+            If intType < 3 Or intType = 5 Or intType = 6 Then
+                After_Img = New Bitmap(intResizeW, intResizeH, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+            Else
+                After_Img = New Bitmap(intSize(0), intSize(1), System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+            End If
+
+            If blnTransparent Then
+                Dim objGrTransparent As Graphics = Graphics.FromImage(After_Img)
+                objGrTransparent.FillRectangle(objMyBrush, 0, 0, After_Img.Width, After_Img.Height)
+                After_Img.MakeTransparent()
+                After_Img.Save("tmp.png", System.Drawing.Imaging.ImageFormat.Png)
+                objGrTransparent.Dispose()
+                After_Img.Dispose()
+                After_Img = New Bitmap("tmp.png")
+            End If
+
+
+            After_Img.SetResolution(intDPI, intDPI)
+
+
+            ' Metadata is copied only for normal jobs (strKind ""), and only when g_strExif is
+            ' "1". The same resolution tags as above are skipped.
+            If strKind = "" Then
+                If g_strExif = "1" Then
+                    If Not Before_Img.PropertyItems Is Nothing OrElse Before_Img.PropertyItems.Length > 0 Then
+                        For ii As Integer = 0 To Before_Img.PropertyItems.Length - 1
+                            Dim mypi As System.Drawing.Imaging.PropertyItem
+                            mypi = Before_Img.PropertyItems(ii)
+                            If (mypi.Id = &H11A Or mypi.Id = &H11B) And mypi.Type = 5 Then
+                            Else
+                                After_Img.SetPropertyItem(mypi)
+                            End If
+                        Next
+                    End If
+                End If
+            End If
+
+            Dim objGraphics As Graphics = Graphics.FromImage(After_Img)
+
+            Select Case intMethod
+                Case 0
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.Default
+                Case 1
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.Low
+                Case 2
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.High
+                Case 3
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
+                Case 4
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.Bilinear
+                Case 5
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.Bicubic
+                Case 6
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
+                Case 7
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                Case 8
+                    objGraphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+            End Select
+
+            ' The opaque background is painted before the image, so any uncovered area shows the
+            ' brush colour.
+            If Not blnTransparent Then objGraphics.FillRectangle(objMyBrush, 0, 0, After_Img.Width, After_Img.Height)
+
+            If intType < 3 Or intType = 5 Then
+                If intMethod = 8 Then
+
+                    Dim objGraphics2 As Graphics = Nothing
+                    Dim After_Img2 As Bitmap = Nothing
+                    Dim objGraphics3 As Graphics = Nothing
+                    Dim After_Img3 As Bitmap = Nothing
+
+                    Try
+                        Dim intW As Integer
+                        Dim inttH As Integer
+                        intW = Before_Img.Width
+                        inttH = Before_Img.Height
+                        After_Img2 = New Bitmap(intW * 2, inttH * 2, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                        If blnTransparent Then
+                            Dim objGrTransparent As Graphics = Graphics.FromImage(After_Img2)
+                            objGrTransparent.FillRectangle(objMyBrush, 0, 0, After_Img2.Width, After_Img2.Height)
+                            After_Img2.MakeTransparent()
+                            After_Img2.Save("tmp2.png", System.Drawing.Imaging.ImageFormat.Png)
+                            objGrTransparent.Dispose()
+                            After_Img2.Dispose()
+                            After_Img2 = New Bitmap("tmp2.png")
+                        End If
+                        After_Img2.SetResolution(intDPI, intDPI)
+
+                        objGraphics2 = Graphics.FromImage(After_Img2)
+                        If Not blnTransparent Then objGraphics2.FillRectangle(objMyBrush, 0, 0, intW * 2, inttH * 2)
+
+                        ' The four flips cancel out. Rotate180, FlipX, Rotate180, FlipX leave
+                        ' Before_Img back in its original orientation, and that is the orientation
+                        ' scaled into After_Img3 below. Changing or removing one flip leaves the
+                        ' final image mirrored or upside down.
+                        Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
+                        objGraphics2.DrawImage(Before_Img, 0, 0, intW, inttH)
+
+                        Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                        objGraphics2.DrawImage(Before_Img, intW, 0, intW, inttH)
+
+                        Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
+                        objGraphics2.DrawImage(Before_Img, 0, inttH, intW, inttH)
+
+                        Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                        objGraphics2.DrawImage(Before_Img, intW, inttH, intW, inttH)
+
+                        After_Img3 = New Bitmap(intResizeTw, intResizeTh, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                        If blnTransparent Then
+                            Dim objGrTransparent As Graphics = Graphics.FromImage(After_Img3)
+                            objGrTransparent.FillRectangle(objMyBrush, 0, 0, After_Img3.Width, After_Img3.Height)
+                            After_Img3.MakeTransparent()
+                            After_Img3.Save("tmp3.png", System.Drawing.Imaging.ImageFormat.Png)
+                            objGrTransparent.Dispose()
+                            After_Img3.Dispose()
+                            After_Img3 = New Bitmap("tmp3.png")
+                        End If
+                        After_Img3.SetResolution(intDPI, intDPI)
+
+                        objGraphics3 = Graphics.FromImage(After_Img3)
+                        If Not blnTransparent Then objGraphics3.FillRectangle(objMyBrush, 0, 0, intW * 2, inttH * 2)
+
+                        ' The scaled copy is drawn at exactly the inner size intResizeTw x
+                        ' intResizeTh. The outer canvas then places it unscaled at intStartX,
+                        ' intStartY.
+                        objGraphics3.DrawImage(Before_Img, 0, 0, intResizeTw, intResizeTh)
+
+
+                        objGraphics.DrawImage(After_Img3, intStartX, intStartY, After_Img3.Width, After_Img3.Height)
+
+                        intCnt = 0
+                    Catch ex As Exception
+                        intCnt = intCnt - 1
+                    Finally
+                        Try
+                            objGraphics2.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            After_Img2.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            objGraphics3.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            After_Img3.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            Before_Img.Dispose()
+                        Catch
+                        End Try
+
+                    End Try
+                Else
+                    objGraphics.DrawImage(Before_Img, intStartX, intStartY, intResizeTw, intResizeTh)
+                    intCnt = 0
+                End If
+            Else
+                ' The background file is tiled from the top-left corner. objPosH steps down by the
+                ' tile height and objPosV steps across by the tile width. Tiles at the right and
+                ' bottom edges run past the canvas and are clipped.
+                If Not g_strBgImg = "" Then
+                    If System.IO.File.Exists(g_strBgImg) Then
+                        Dim objImgBg As New Bitmap(g_strBgImg)
+                        Dim objPosH As Integer = 0
+                        Dim objPosV As Integer = 0
+                        Do While objPosH < intSize(1)
+                            Do While objPosV < intSize(0)
+                                objGraphics.DrawImage(objImgBg, objPosV, objPosH, objImgBg.Width, objImgBg.Height)
+                                objPosV += objImgBg.Width
+                            Loop
+                            objPosH += objImgBg.Height
+                            objPosV = 0
+                        Loop
+
+                        objImgBg.Dispose()
+                    End If
+                End If
+
+                If intMethod = 8 Then
+                    Dim objGraphics2 As Graphics = Nothing
+                    Dim After_Img2 As Bitmap = Nothing
+                    Dim objGraphics3 As Graphics = Nothing
+                    Dim After_Img3 As Bitmap = Nothing
+
+                    Try
+                        After_Img2 = New Bitmap(Before_Img.Width * 2, Before_Img.Height * 2, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                        If blnTransparent Then
+                            Dim objGrTransparent As Graphics = Graphics.FromImage(After_Img2)
+                            objGrTransparent.FillRectangle(objMyBrush, 0, 0, After_Img2.Width, After_Img2.Height)
+                            After_Img2.MakeTransparent()
+                            After_Img2.Save("tmp2.png", System.Drawing.Imaging.ImageFormat.Png)
+                            objGrTransparent.Dispose()
+                            After_Img2.Dispose()
+                            After_Img2 = New Bitmap("tmp2.png")
+                        End If
+                        After_Img2.SetResolution(intDPI, intDPI)
+
+                        objGraphics2 = Graphics.FromImage(After_Img2)
+                        If Not blnTransparent Then objGraphics2.FillRectangle(objMyBrush, 0, 0, Before_Img.Width * 2, Before_Img.Height * 2)
+
+                        ' Same four flips as the other branch. After the last FlipX, Before_Img is
+                        ' upright again for the scale step below.
+                        Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
+                        objGraphics2.DrawImage(Before_Img, 0, 0, Before_Img.Width, Before_Img.Height)
+
+                        Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                        objGraphics2.DrawImage(Before_Img, Before_Img.Width, 0, Before_Img.Width, Before_Img.Height)
+
+                        Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
+                        objGraphics2.DrawImage(Before_Img, 0, Before_Img.Height, Before_Img.Width, Before_Img.Height)
+
+                        Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                        objGraphics2.DrawImage(Before_Img, Before_Img.Width, Before_Img.Height, Before_Img.Width, Before_Img.Height)
+
+                        After_Img3 = New Bitmap(intResizeTw, intResizeTh, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                        If blnTransparent Then
+                            Dim objGrTransparent As Graphics = Graphics.FromImage(After_Img3)
+                            objGrTransparent.FillRectangle(objMyBrush, 0, 0, After_Img3.Width, After_Img3.Height)
+                            After_Img3.MakeTransparent()
+                            After_Img3.Save("tmp3.png", System.Drawing.Imaging.ImageFormat.Png)
+                            objGrTransparent.Dispose()
+                            After_Img3.Dispose()
+                            After_Img3 = New Bitmap("tmp3.png")
+                        End If
+                        After_Img3.SetResolution(intDPI, intDPI)
+
+                        objGraphics3 = Graphics.FromImage(After_Img3)
+
+                        If Not blnTransparent Then objGraphics3.FillRectangle(objMyBrush, 0, 0, Before_Img.Width * 2, Before_Img.Height * 2)
+
+                        objGraphics3.DrawImage(Before_Img, 0, 0, intResizeTw, intResizeTh)
+
+
+                        objGraphics.DrawImage(After_Img3, intStartX, intStartY, After_Img3.Width, After_Img3.Height)
+
+                        intCnt = 0
+                    Catch ex As Exception
+                        intCnt = intCnt - 1
+                    Finally
+                        Try
+                            objGraphics2.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            objGraphics2.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            objGraphics3.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            After_Img3.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            After_Img2.Dispose()
+                        Catch
+                        End Try
+                        Try
+                            Before_Img.Dispose()
+                        Catch
+                        End Try
+                    End Try
+
+                Else
+                    objGraphics.DrawImage(Before_Img, intStartX, intStartY, intResizeTw, intResizeTh)
+                    intCnt = 0
+                End If
+            End If
+
+            ' A failure inside either intMethod 8 block leaves intCnt at -1. The whole job then
+            ' restarts once from RollBack with intMethod 7. Method 7 never enters those blocks and
+            ' skips the JPEG re-encode, so the retry always ends with intCnt at 0 and cannot loop.
+            If intCnt = -1 Then
+                intMethod = 7
+                GoTo RollBack
+            End If
+
+
+            Before_Img.Dispose()
+
+            If strKind = "" Then
+                ' Per-item entries in g_strInsertData override the global watermark settings. This
+                ' writes to globals, so the override stays switched on for later calls.
+                If UBound(g_strInsertData, 2) >= intNum Then
+                    If Not g_strInsertData(1, intNum) = "" Then
+                        g_strWriteImg = "1"
+                        g_strImg(0) = g_strInsertData(1, intNum)
+                    End If
+                End If
+
+                If g_strWriteImg = "1" And System.IO.File.Exists(g_strImg(0)) = True Then
+                    ' Before_Img is reused for the watermark image. Only its size is read from it.
+                    Before_Img = New Bitmap(g_strImg(0))
+
+                    Dim intWidth As Integer = Before_Img.Width
+                    Dim intHeight As Integer = Before_Img.Height
+
+                    If g_strImg(6) = "1" Then
+                        ' Watermark scale is held to 10 through 100 percent of the output width,
+                        ' and a non-number becomes 100. On a 1000-wide output at 20, a 400x100
+                        ' mark is drawn 200x50.
+                        If Not IsNumeric(g_strImg(5)) Then
+                            g_strImg(5) = "100"
+                        ElseIf Integer.Parse(g_strImg(5)) < 10 Then
+                            g_strImg(5) = "10"
+                        ElseIf Integer.Parse(g_strImg(5)) > 100 Then
+                            g_strImg(5) = "100"
+                        End If
+
+                        intWidth = Math.Floor(After_Img.Width * (Integer.Parse(g_strImg(5)) / 100))
+                        intHeight = Math.Floor(Before_Img.Height * (intWidth / Before_Img.Width))
+                    End If
+
+                    Dim Strn As String() = Split(g_strImg(3), ":")
+
+                    intStartX = 0
+                    ' Position mode "2" aligns to the right or bottom edge with Strn's offset, "3"
+                    ' centres, and anything else uses the offset from the left or top.
+                    If g_strImg(1) = "2" Then
+                        intStartX = After_Img.Width - intWidth - Integer.Parse(Strn(0))
+                    ElseIf g_strImg(1) = "3" Then
+                        intStartX = Math.Floor((After_Img.Width - intWidth) / 2)
+                    Else
+                        intStartX = CSng(Strn(0))
+                    End If
+
+                    intStartY = 0
+                    If g_strImg(2) = "2" Then
+                        intStartY = After_Img.Height - intHeight - Integer.Parse(Strn(1))
+                    ElseIf g_strImg(2) = "3" Then
+                        intStartY = Math.Floor((After_Img.Height - intHeight) / 2)
+                    Else
+                        intStartY = CSng(Strn(1))
+                    End If
+
+
+                    Dim objWM_Img As New Bitmap(Before_Img.Width, Before_Img.Height)
+
+                    objGr_wm = Graphics.FromImage(objWM_Img)
+
+                    FS = File.OpenRead(g_strImg(0))
+                    ' The stream stays open while objImg is in use and is closed in Finally.
+                    objImg = System.Drawing.Image.FromStream(FS, False, False)
+
+                    Dim objCM As New System.Drawing.Imaging.ColorMatrix()
+                    objCM.Matrix00 = 1
+                    objCM.Matrix11 = 1
+                    objCM.Matrix22 = 1
+                    ' Matrix33 scales alpha. g_strImg(4) = 50 draws the mark at half opacity. The
+                    ' value must parse as an integer.
+                    objCM.Matrix33 = Integer.Parse(g_strImg(4)) / 100
+                    objCM.Matrix44 = 1
+                    Dim objIA As New System.Drawing.Imaging.ImageAttributes()
+                    objIA.SetColorMatrix(objCM)
+
+                    objGr_wm.DrawImage( _
+                        objImg, _
+                        New Rectangle(0, 0, objImg.Width, objImg.Height), _
+                        0, 0, objImg.Width, objImg.Height, _
+                        GraphicsUnit.Pixel, _
+                        objIA)
+
+                    objImg.Dispose()
+                    objGr_wm.Dispose()
+                    ' The opacity-adjusted copy is drawn scaled to intWidth x intHeight.
+                    objGraphics.DrawImage(objWM_Img, intStartX, intStartY, intWidth, intHeight)
+
+                End If
+
+
+                If UBound(g_strInsertData, 2) >= intNum Then
+                    If Not g_strInsertData(0, intNum) = "" Then
+                        g_strWriteCom = "1"
+                        g_strText(0) = g_strInsertData(0, intNum)
+                    End If
+                End If
+
+                If g_strWriteCom = "1" And Not g_strText(0) = "" Then
+
+                    If g_strText(1) = "" Then
+                        g_strText(1) = "ＭＳ ゴシック"
+                    End If
+
+                    If g_strText(2) = "" Then
+                        g_strText(2) = "14.25"
+                    ElseIf Not IsNumeric(g_strText(2)) Then
+                        g_strText(2) = "14.25"
+                    End If
+
+                    Dim objFont As Font
+                    Select Case g_strText(4)
+                        ' The style is matched by its displayed name. Unknown names fall back to
+                        ' Regular.
+                        Case "斜体"
+                            objFont = New Font(g_strText(1), CSng(g_strText(2)), System.Drawing.FontStyle.Italic)
+                        Case "太字"
+                            objFont = New Font(g_strText(1), CSng(g_strText(2)), System.Drawing.FontStyle.Bold)
+                        Case "太字 斜体"
+                            objFont = New Font(g_strText(1), CSng(g_strText(2)), System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic)
+                        Case Else
+                            objFont = New Font(g_strText(1), CSng(g_strText(2)), System.Drawing.FontStyle.Regular)
+                    End Select
+
+                    If Not IsNumeric(g_strText(9)) Then g_strText(9) = "0"
+                    If Not IsNumeric(g_strText(10)) Then g_strText(10) = "0"
+                    Dim MarX As Single = Single.Parse(g_strText(9))
+                    Dim MarY As Single = Single.Parse(g_strText(10))
+                    If g_strText(7) = "" Then
+                        g_strText(7) = "10:10"
+                    End If
+                    Dim Strn2 As String() = Split(g_strText(7), ":")
+                    If Not UBound(Strn2, 1) = 1 Then
+                        Strn2(0) = "10"
+                        Strn2(1) = "10"
+                    End If
+
+                    ' g_strText(9) and (10) are subtracted as the text's own extent, and Strn2
+                    ' gives the distance from the edge. Right-aligned on an 800-wide image with an
+                    ' extent of 200 and an edge distance of 10, x is 590.
+                    If g_strText(5) = "2" Then
+                        MarX = After_Img.Width - MarX - CSng(Strn2(0))
+                    ElseIf g_strText(5) = "3" Then
+                        MarX = (After_Img.Width - MarX) / 2
+                    Else
+                        MarX = CSng(Strn2(0))
+                    End If
+
+                    If g_strText(6) = "2" Then
+                        MarY = After_Img.Height - MarY - CSng(Strn2(1))
+                    ElseIf g_strText(6) = "3" Then
+                        MarY = (After_Img.Height - MarY) / 2
+                    Else
+                        MarY = CSng(Strn2(1))
+                    End If
+
+
+                    ' "#CRLF#" marks the stored line breaks.
+                    Dim Text_Strn As String() = Split(g_strText(0), "#CRLF#")
+                    Dim TextTmp1 As String = ""
+
+                    ' g_strText(17) is a character count per line, and 0 means no wrapping. It
+                    ' must parse as an integer, or the exception ends the call. With 3, "abcdefg"
+                    ' becomes "abc", "def", "g".
+                    If Integer.Parse(g_strText(17)) > 0 Then
+                        Dim str1 As String = Text_Strn(0)
+                        Text_Strn(0) = ""
+                        Dim intCnt1 As Integer = 0
+                        For ii As Integer = 1 To Len(str1)
+                            intCnt1 = intCnt1 + 1
+                            If intCnt1 > Integer.Parse(g_strText(17)) Then
+                                intCnt1 = 1
+                                Text_Strn(0) += vbCrLf
+                            End If
+                            Text_Strn(0) += Mid(str1, ii, 1)
+                        Next
+                    End If
+                    TextTmp1 += Text_Strn(0)
+
+
+                    For ii As Integer = 1 To UBound(Text_Strn, 1)
+                        If Integer.Parse(g_strText(17)) > 0 Then
+                            Dim str1 As String = Text_Strn(ii)
+                            Text_Strn(ii) = ""
+                            Dim intCnt1 As Integer = 0
+                            For jj As Integer = 1 To Len(str1)
+                                intCnt1 = intCnt1 + 1
+                                If intCnt1 > Integer.Parse(g_strText(17)) Then
+                                    intCnt1 = 1
+                                    Text_Strn(ii) += vbCrLf
+                                End If
+                                Text_Strn(ii) += Mid(str1, jj, 1)
+                            Next
+                        End If
+
+                        TextTmp1 += vbCrLf + Text_Strn(ii)
+                    Next
+
+
+                    ' The shadow is drawn first at the offset in g_strText(14) and (15), so the
+                    ' main text drawn afterwards lands on top of it.
+                    If g_strText(11) = "1" Then
+                        If g_strText(12) = "" Then
+                            g_strText(12) = "0:0:0"
+                        End If
+                        Dim Strn3() As String = Split(g_strText(12), ":")
+                        If Not UBound(Strn3, 1) = 2 Then
+                            Strn3(0) = "0"
+                            Strn3(1) = "0"
+                            Strn3(2) = "0"
+                        End If
+
+                        If g_strText(13) = "" Then g_strText(13) = "150" Else If Not IsNumeric(g_strText(13)) Then g_strText(13) = "150"
+                        If g_strText(14) = "" Then g_strText(14) = "5" Else If Not IsNumeric(g_strText(14)) Then g_strText(14) = "5"
+                        If g_strText(15) = "" Then g_strText(15) = "5" Else If Not IsNumeric(g_strText(15)) Then g_strText(15) = "5"
+
+                        ' Alpha from g_strText(13) (default 150) and from g_strText(8) (default
+                        ' 255) must be in 0 to 255, or Color.FromArgb throws and the call returns
+                        ' the message.
+                        Dim sbTextbrush As SolidBrush = New SolidBrush(Color.FromArgb(Integer.Parse(g_strText(13)), ColorTranslator.FromWin32(RGB(Integer.Parse(Strn3(0)), Integer.Parse(Strn3(1)), Integer.Parse(Strn3(2))))))
+                        If g_strText(16) = "1" Then
+                            objGraphics.TextRenderingHint = TextRenderingHint.AntiAlias
+                        End If
+
+                        objGraphics.DrawString(TextTmp1, objFont, sbTextbrush, MarX + CSng(g_strText(14)), MarY + CSng(g_strText(15)))
+                    End If
+
+                    If g_strText(3) = "" Then
+                        g_strText(3) = "0:0:0"
+                    End If
+
+                    Dim Strn4() As String = Split(g_strText(3), ":")
+                    If Not UBound(Strn4, 1) = 2 Then
+                        Strn4(0) = "0"
+                        Strn4(1) = "0"
+                        Strn4(2) = "0"
+                    End If
+
+                    If g_strText(8) = "" Then g_strText(8) = "255" Else If Not IsNumeric(g_strText(8)) Then g_strText(8) = "255"
+                    Dim sbTextbrush2 As SolidBrush = New SolidBrush(Color.FromArgb(Integer.Parse(g_strText(8)), ColorTranslator.FromWin32(RGB(Integer.Parse(Strn4(0)), Integer.Parse(Strn4(1)), Integer.Parse(Strn4(2))))))
+
+                    If g_strText(16) = "1" Then
+                        objGraphics.TextRenderingHint = TextRenderingHint.AntiAlias
+                    End If
+
+                    objGraphics.DrawString(TextTmp1, objFont, sbTextbrush2, MarX, MarY)
+                End If
+
+            End If
+            objGraphics.Dispose()
+
+
+            ' With intFlg 0, strSavePath is a path without an extension; the extension and the
+            ' returned strFileName come from intKind. Otherwise strSavePath is a folder prefix and
+            ' strFileName is appended to it.
+            If intFlg = 0 Then
+                Select Case intKind
+                    Case 0 '"Bmp"
+                        strSavePath = strSavePath & ".bmp"
+                    Case 1 '"Jpeg"
+                        strSavePath = strSavePath & ".jpg"
+                    Case 2 '"Gif"
+                        strSavePath = strSavePath & ".gif"
+                    Case 3 '"Png"
+                        strSavePath = strSavePath & ".png"
+                    Case Else '"Tiff"
+                        strSavePath = strSavePath & ".tiff"
+                End Select
+
+                strFileName = Path.GetFileName(strSavePath)
+            Else
+                strSavePath = strSavePath & strFileName
+            End If
+
+
+            Select Case intKind
+                Case 0 '"Bmp"
+                    After_Img.Save(strSavePath, System.Drawing.Imaging.ImageFormat.Bmp)
+                Case 1 '"Jpeg"
+                    ' JPEG output uses the caller's encoder settings, or the ones filled in by the
+                    ' method 8 step.
+                    After_Img.Save(strSavePath, encInfo, encParams)
+                Case 2 '"Gif"
+                    After_Img.Save(strSavePath, System.Drawing.Imaging.ImageFormat.Gif)
+                Case 3 '"Png"
+                    ' The PNG is made transparent again right before saving, so the fill colour
+                    ' saved to disk is transparent.
+                    If blnTransparent Then After_Img.MakeTransparent()
+                    After_Img.Save(strSavePath, System.Drawing.Imaging.ImageFormat.Png)
+                Case Else '"Tiff"
+                    After_Img.Save(strSavePath, System.Drawing.Imaging.ImageFormat.Tiff)
+            End Select
+
+            System.IO.File.SetCreationTime(strSavePath, dtWritingTime)
+            System.IO.File.SetLastWriteTime(strSavePath, DateTime.Now)
+            System.IO.File.SetLastAccessTime(strSavePath, DateTime.Now)
+
+            ' For "HTML" jobs the caller gets back the size actually drawn, not the canvas size.
+            If strKind = "HTML" Then
+                intSize(0) = intResizeTw
+                intSize(1) = intResizeTh
+            End If
+
+            strMsg = ""
+        Catch ex As Exception
+            strMsg = ex.Message
+        Finally
+            Try
+                If Not FS Is Nothing Then FS.Close()
+            Catch : End Try
+            Try
+                If Not objImg Is Nothing Then objImg.Dispose()
+            Catch : End Try
+            Try
+                If Not objGr_wm Is Nothing Then objGr_wm.Dispose()
+            Catch : End Try
+            Try
+                If Not After_Img Is Nothing Then After_Img.Dispose()
+            Catch : End Try
+            Try
+                If Not Before_Img Is Nothing Then Before_Img.Dispose()
+            Catch : End Try
+            Try
+                ' These fixed names are relative to the current directory. Any that a step left
+                ' behind are removed whether the call succeeded or failed.
+                If System.IO.File.Exists("tmpx.png") Then System.IO.File.Delete("tmpx.png")
+            Catch : End Try
+            Try
+                If System.IO.File.Exists("tmp.png") Then System.IO.File.Delete("tmp.png")
+            Catch : End Try
+            Try
+                If System.IO.File.Exists("tmp2.png") Then System.IO.File.Delete("tmp2.png")
+            Catch : End Try
+            Try
+                If System.IO.File.Exists("tmp3.png") Then System.IO.File.Delete("tmp3.png")
+            Catch : End Try
+        End Try
+        Return strMsg
+    End Function
+End Module
