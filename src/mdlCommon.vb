@@ -8,10 +8,6 @@ Imports System.Windows.Media
 
 Module mdlCommon
 
-    ''' <summary>バイト数を単位付きの文字列に変換します</summary>
-    ''' <remarks>64bit版</remarks>
-    Private Declare Function StrFormatByteSize64A Lib "SHLWAPI.DLL" _
-    (ByVal qdw As Long, ByVal pszBuf As String, ByVal uiBufSize As Integer) As Integer
 
     ''' <summary>イメージファイルの形式を取得します</summary>
     Public Function GetImageFormat(ByVal strPath As String, ByRef intW As Integer, ByRef intH As Integer, Optional ByRef strAngle As String = "0") As String

@@ -508,7 +508,7 @@ Module mdlMain
             End If
             '処理実行判断
             If intFlg = MsgBoxResult.No Then
-                Application.Run(New FclsMain)
+                Application.Run(FclsMain)
             Else
                 If intFlg = MsgBoxResult.Cancel Then Return False
 

@@ -130,6 +130,8 @@ canExit:
 
                     ' The result is used as top, bottom, left, right amounts: indexes 2 and 3
                     ' shrink the width, 0 and 1 shrink the height.
+                    ' A colour without ":" is read as white, as FclsMarginSetUp reads it.
+                    If InStr(g_strMargin(0), ":") = 0 Then g_strMargin(0) = "255:255:255"
                     _PosMgn = GetDrawPosition(Before_Img, g_strMargin(0), g_strMargin(1), g_strMargin(2), g_strMargin(3), g_strMargin(4), CInt(g_strMargin(5)), CInt((g_strMargin(7))))
                     ' A negative draw offset crops. With _PosMgn(2) = 9 the image is drawn at x =
                     ' -10, so its first 10 columns fall outside poImage.
@@ -1115,5 +1117,67 @@ canExit:
             Catch : End Try
         End Try
         Return strMsg
+    End Function
+
+    ''' <summary>
+    ''' Converts one image through StrImgSave, with the tmp folder under g_strDataPath in place. With
+    ''' g_blnWebp set, a saved JPEG is also written as a .webp file beside it. Returns "" or the error text.
+    ''' </summary>
+    Public Function MakeImg(ByVal strKind As String, ByVal intFlg As Integer, ByVal intNum As Integer, ByVal strFilePath As String, ByVal encInfo As ImageCodecInfo, ByVal encParams As EncoderParameters, ByVal objMyBrush As SolidBrush, ByVal intMethod As Integer, ByVal intType As Integer, ByVal intKind As Integer, ByVal strAngle As String, ByRef strFileName As String, ByRef strSavePath As String, ByRef intSize() As Integer, ByVal intCaseSmall As Integer, ByVal intCaseBig As Integer, ByVal intDPI As Integer, ByVal intPoint0 As Integer, ByVal intPoint1 As Integer, ByVal intPoint2 As Integer, ByVal intPoint3 As Integer, ByVal intPoint4 As Integer, ByVal blnTransparent As Boolean, ByVal strOption As String) As String
+        Try
+            If Directory.Exists(g_strDataPath & "tmp") = False Then
+                Directory.CreateDirectory(g_strDataPath & "tmp")
+            End If
+            Dim strMsg As String = StrImgSave(strKind, strFilePath, intMethod, intType, intSize, intKind, strFileName, strAngle, encInfo, encParams, objMyBrush, intFlg, strSavePath, intNum, intCaseSmall, intCaseBig, intDPI, intPoint0, intPoint1, intPoint2, intPoint3, intPoint4, blnTransparent)
+            If strMsg = "" And intKind = 1 And g_blnWebp Then
+                Using objWebp As SixLabors.ImageSharp.Image = SixLabors.ImageSharp.Image.Load(strSavePath)
+                    SixLabors.ImageSharp.ImageExtensions.SaveAsWebp(objWebp, Path.ChangeExtension(strSavePath, ".webp"))
+                End Using
+            End If
+            Return strMsg
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Finds the margin of the colour strColor ("R:G:B") on each side whose start position is above 0.
+    ''' From that position the scan moves inward past the rows or columns whose pixels all lie within
+    ''' intTolerance of the colour. Returns top, bottom, left and right amounts, each less intBuffer and
+    ''' never negative.
+    ''' </summary>
+    Public Function GetDrawPosition(ByVal objBmp As Bitmap, ByVal strColor As String, ByVal intTop As Integer, ByVal intBottom As Integer, ByVal intLeft As Integer, ByVal intRight As Integer, ByVal intBuffer As Integer, ByVal intTolerance As Integer) As Integer()
+        Dim strRGB() As String = Split(strColor, ":")
+        Dim objColor As Color = Color.FromArgb(CInt(strRGB(0)), CInt(strRGB(1)), CInt(strRGB(2)))
+        Dim intW As Integer = objBmp.Width
+        Dim intH As Integer = objBmp.Height
+        Dim intPos() As Integer = {0, 0, 0, 0}
+        ' Each scan stops before the opposite side's margin, so at least one row and column stay.
+        If intTop > 0 Then intPos(0) = IntScanMargin(objBmp, objColor, intTolerance, intTop - 1, intH - 1, False, False)
+        If intBottom > 0 Then intPos(1) = IntScanMargin(objBmp, objColor, intTolerance, intBottom - 1, intH - 1 - intPos(0), False, True)
+        If intLeft > 0 Then intPos(2) = IntScanMargin(objBmp, objColor, intTolerance, intLeft - 1, intW - 1, True, False)
+        If intRight > 0 Then intPos(3) = IntScanMargin(objBmp, objColor, intTolerance, intRight - 1, intW - 1 - intPos(2), True, True)
+        For i As Integer = 0 To 3
+            intPos(i) = Math.Max(intPos(i) - intBuffer, 0)
+        Next
+        Return intPos
+    End Function
+
+    ''' <summary>Counts the lines from the edge to the first line, at or after intStart, that is not all margin; 0 when the start line is not margin.</summary>
+    Private Function IntScanMargin(ByVal objBmp As Bitmap, ByVal objColor As Color, ByVal intTolerance As Integer, ByVal intStart As Integer, ByVal intLimit As Integer, ByVal blnColumn As Boolean, ByVal blnFromEnd As Boolean) As Integer
+        Dim intLength As Integer = If(blnColumn, objBmp.Height, objBmp.Width)
+        Dim intEdge As Integer = If(blnColumn, objBmp.Width, objBmp.Height) - 1
+        Dim intLine As Integer = intStart
+        Do While intLine < intLimit
+            Dim intIndex As Integer = If(blnFromEnd, intEdge - intLine, intLine)
+            For j As Integer = 0 To intLength - 1
+                Dim objPixel As Color = If(blnColumn, objBmp.GetPixel(intIndex, j), objBmp.GetPixel(j, intIndex))
+                If Math.Abs(CInt(objPixel.R) - objColor.R) > intTolerance Or Math.Abs(CInt(objPixel.G) - objColor.G) > intTolerance Or Math.Abs(CInt(objPixel.B) - objColor.B) > intTolerance Then
+                    Return If(intLine > intStart, intLine, 0)
+                End If
+            Next
+            intLine += 1
+        Loop
+        Return If(intLine > intStart, intLine, 0)
     End Function
 End Module
