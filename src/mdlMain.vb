@@ -236,7 +236,7 @@ Module mdlMain
                 If Directory.Exists(strSelFile(0)) = False Then Return 0
 
                 '保存フォルダ(出力先)チェック
-                If Directory.Exists(Left(strSelFile(1), 3)) = False Then
+                If Directory.Exists(Path.GetPathRoot(strSelFile(1))) = False Then
                     Return 0
                 End If
 
@@ -248,7 +248,7 @@ Module mdlMain
                     Directory.CreateDirectory(strSelFile(1))
                 End If
 
-                Dim strSFol As String = strSelFile(1) & "\"
+                Dim strSFol As String = strSelFile(1) & Path.DirectorySeparatorChar
 
                 '保存ファイル名書式または拡張子未指定の場合
                 If blnFlg = True Then strSelFile(2) = g_strFName & "," & g_strLName
@@ -614,11 +614,14 @@ Module mdlMain
                         strKind = ".tiff"
                 End Select
                 Dim intRateSize(1) As Integer
-                ' Type 4 takes the background width and height. Every other type, including 6,
-                ' uses g_strSize for both sides.
+                ' Type 4 takes the background width and height, type 6 the rate g_strRate, and every
+                ' other type uses g_strSize for both sides.
                 If g_intType = 4 Then
                     intRateSize(0) = CInt(g_strBgWidth)
                     intRateSize(1) = CInt(g_strBgHeight)
+                ElseIf g_intType = 6 Then
+                    intRateSize(0) = CInt(g_strRate)
+                    intRateSize(1) = CInt(g_strRate)
                 Else
                     intRateSize(0) = CInt(g_strSize)
                     intRateSize(1) = CInt(g_strSize)
@@ -654,7 +657,7 @@ Module mdlMain
                     ' g_strSubFrd when one is set, creating it if needed. Otherwise every file
                     ' goes to g_strSavePath.
                     If g_intSaveKind = 1 Then
-                        strSFol = Left(strFile, InStrRev(strFile, "\"))
+                        strSFol = Left(strFile, InStrRev(strFile, Path.DirectorySeparatorChar))
                         If g_strSubFrd <> "" Then
                             strSFol = strSFol & g_strSubFrd
                             If Directory.Exists(strSFol) = False Then
@@ -662,11 +665,11 @@ Module mdlMain
                             End If
                         End If
                     End If
-                    ' The save folder ends with a backslash in both cases.
-                    If Right(strSFol, 1) <> "\" Then strSFol = strSFol & "\"
+                    ' The save folder ends with a path separator in both cases.
+                    If Right(strSFol, 1) <> Path.DirectorySeparatorChar Then strSFol = strSFol & Path.DirectorySeparatorChar
                     Dim intA As Integer() = {intRateSize(0), intRateSize(1)}
 
-                    Dim strError As String = MakeImg("", 1, intC, strFile, pImgEinfo, pEncoderParams, pSBrush, g_intMethod, g_intType, g_intKind, strOFile, strOFile, strSFol, intA, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTra, "")
+                    Dim strError As String = MakeImg("", 1, intC, strFile, pImgEinfo, pEncoderParams, pSBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, intC), strOFile, strSFol, intA, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTra, "")
                     ' The first failing file stops the whole batch; files already written are
                     ' kept.
                     If strError <> "" Then

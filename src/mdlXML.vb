@@ -136,13 +136,15 @@ Module mdlXML
             Dim xmlReaderSettings As New XmlReaderSettings With {
                 .ConformanceLevel = ConformanceLevel.Fragment,
                 .IgnoreWhitespace = True,
-                .IgnoreComments = True
+                .IgnoreComments = True,
+                .CloseInput = True
             }
             ' Holds the last section start tag seen. Width and Height occur under both main and
             ' pre, Path under main and img, and FName, LName and Color under img and page. This
             ' name decides which global takes the value.
             Dim strName As String = ""
-            Using xmlReader As XmlReader = XmlReader.Create(g_strDataPath & "ini.xml", xmlReaderSettings)
+            ' The file is opened as a file, not as a URI, which would read "\" in g_strDataPath as "/".
+            Using xmlReader As XmlReader = XmlReader.Create(File.OpenRead(g_strDataPath & "ini.xml"), xmlReaderSettings)
                 ' Each child element must come in the order the If chains below test it, which is
                 ' the order WriteKeys writes. ReadElementString leaves the reader on the next
                 ' node, so one pass reads a whole section only while names keep matching in

@@ -1,0 +1,83 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Answers the modal windows that open while a test drives the program.</summary>
+Friend NotInheritable Class ModalAnswer
+    Implements IDisposable
+
+    ''' <summary>The texts of the message boxes that were answered.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly m_answer As DialogResult
+    Private ReadOnly m_handler As Action(Of Form)
+    Private ReadOnly m_handled As New HashSet(Of Form)
+    Private WithEvents m_timer As New Timer With {.Interval = 100}
+
+    ''' <param name="answer">The button pressed in each message box.</param>
+    ''' <param name="handler">Works in each other modal form, then closes it.</param>
+    Public Sub New(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal handler As Action(Of Form) = Nothing)
+        m_answer = answer
+        m_handler = handler
+        m_timer.Start()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_timer.Tick
+        For Each objForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not objForm.Modal OrElse Not objForm.Visible OrElse m_handled.Contains(objForm) Then Continue For
+            m_handled.Add(objForm)
+            Dim objText As FieldInfo = objForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If objText IsNot Nothing Then
+                Messages.Add(CStr(objText.GetValue(objForm)))
+                objForm.DialogResult = m_answer
+            ElseIf m_handler IsNot Nothing Then
+                m_handler(objForm)
+                objForm.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_timer.Dispose()
+    End Sub
+End Class
+
+Friend Module TestFiles
+    ''' <summary>Default settings, saved, and an empty list: the state of a first start.</summary>
+    Public Sub ResetState()
+        SetDefaultValue()
+        g_intBatchKind = 0
+        g_intSaveFlg = 0
+        g_blnWebp = False
+        WriteKeys()
+        ReDim g_strSelPath(5, 0)
+        g_intSNum = -1
+        g_strCmd = Nothing
+    End Sub
+
+    ''' <summary>A new empty folder under the temporary folder.</summary>
+    Public Function NewFolder() As String
+        Dim strPath As String = Path.Combine(Path.GetTempPath(), "isc_pro-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(strPath)
+        Return strPath
+    End Function
+
+    ''' <summary>Writes a picture of one colour, with a margin of another colour when intMargin is above 0.</summary>
+    Public Function MakeImage(ByVal strPath As String, ByVal intW As Integer, ByVal intH As Integer, Optional ByVal intMargin As Integer = 0) As String
+        Using objBmp As New Bitmap(intW, intH), objGr As Graphics = Graphics.FromImage(objBmp)
+            objGr.Clear(Color.White)
+            objGr.FillRectangle(Brushes.Blue, intMargin, intMargin, intW - intMargin * 2, intH - intMargin * 2)
+            Select Case Path.GetExtension(strPath)
+                Case ".jpg" : objBmp.Save(strPath, Imaging.ImageFormat.Jpeg)
+                Case Else : objBmp.Save(strPath, Imaging.ImageFormat.Png)
+            End Select
+        End Using
+        Return strPath
+    End Function
+
+    ''' <summary>Width and height of a picture file.</summary>
+    Public Function ImageSize(ByVal strPath As String) As Size
+        Using objBmp As New Bitmap(strPath)
+            Return objBmp.Size
+        End Using
+    End Function
+End Module
