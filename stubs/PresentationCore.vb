@@ -1,11 +1,10 @@
 ' Stand-in for the WPF imaging types of PresentationCore (System.Windows.Media and
 ' System.Windows.Media.Imaging), which Mono does not have. Only the members that CMYKCheck and
 ' CMYKConvert (mdlCommon.vb) call are here. SixLabors.ImageSharp decodes the file, CMYK JPEG included,
-' to RGB pixels, and writes the JPEG.
+' to RGB pixels, and writes the JPEG; the JPEG frame header tells a CMYK file.
 Imports System.Collections.ObjectModel
 Imports System.IO
 Imports SixLabors.ImageSharp
-Imports SixLabors.ImageSharp.Formats.Jpeg
 Imports SixLabors.ImageSharp.PixelFormats
 
 Namespace Global.System.Windows.Media
@@ -61,15 +60,29 @@ Namespace Global.System.Windows.Media.Imaging
         End Property
 
         Public Shared Function Create(ByVal stream As Stream) As BitmapFrame
-            Dim frame As New BitmapFrame
-            frame.Pixels = Image.Load(Of Rgb24)(stream)
-            Dim jpeg As JpegMetadata = frame.Pixels.Metadata.GetJpegMetadata()
-            If jpeg IsNot Nothing AndAlso jpeg.ColorType = JpegColorType.Cmyk Then
-                frame.Format = PixelFormats.Cmyk32
-            Else
-                frame.Format = PixelFormats.Bgr24
-            End If
+            Dim bytes() As Byte
+            Using copy As New MemoryStream
+                stream.CopyTo(copy)
+                bytes = copy.ToArray()
+            End Using
+            Dim frame As New BitmapFrame With {.Pixels = Image.Load(Of Rgb24)(bytes)}
+            frame.Format = If(JpegComponents(bytes) = 4, PixelFormats.Cmyk32, PixelFormats.Bgr24)
             Return frame
+        End Function
+
+        ''' <summary>The number of colour components in a JPEG's frame header (4 for CMYK), or 0.</summary>
+        Private Shared Function JpegComponents(ByVal bytes() As Byte) As Integer
+            If bytes.Length < 4 OrElse bytes(0) <> &HFF OrElse bytes(1) <> &HD8 Then Return 0
+            Dim pos As Integer = 2
+            Do While pos + 9 < bytes.Length AndAlso bytes(pos) = &HFF
+                Dim marker As Byte = bytes(pos + 1)
+                ' SOF0 to SOF15 less DHT (C4), JPG (C8) and DAC (CC) hold the frame header.
+                If marker >= &HC0 AndAlso marker <= &HCF AndAlso marker <> &HC4 AndAlso marker <> &HC8 AndAlso marker <> &HCC Then
+                    Return bytes(pos + 9)
+                End If
+                pos += 2 + (CInt(bytes(pos + 2)) << 8 Or bytes(pos + 3))
+            Loop
+            Return 0
         End Function
 
         Public Shared Function Create(ByVal source As BitmapSource) As BitmapFrame
