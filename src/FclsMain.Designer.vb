@@ -40,6 +40,9 @@ Partial Class FclsMain
         Me.mnuSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuSaveFlg = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuVersion = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuReName = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuPreview = New System.Windows.Forms.ToolStripMenuItem
         Me.lvwSelectFile = New System.Windows.Forms.ListView
         Me.clmName = New System.Windows.Forms.ColumnHeader
         Me.clmWidth = New System.Windows.Forms.ColumnHeader
@@ -107,6 +110,7 @@ Partial Class FclsMain
         '
         'mnuTool
         '
+        Me.mnuTool.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPreview, Me.mnuReName})
         Me.mnuTool.Name = "mnuTool"
         Me.mnuTool.Text = "ツール(&T)"
         '
@@ -142,8 +146,24 @@ Partial Class FclsMain
         '
         'mnuHelp
         '
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuVersion})
         Me.mnuHelp.Name = "mnuHelp"
         Me.mnuHelp.Text = "ヘルプ(&H)"
+        '
+        'mnuPreview
+        '
+        Me.mnuPreview.Name = "mnuPreview"
+        Me.mnuPreview.Text = "プレビュー(&P)"
+        '
+        'mnuReName
+        '
+        Me.mnuReName.Name = "mnuReName"
+        Me.mnuReName.Text = "ファイル名の一括変換(&R)"
+        '
+        'mnuVersion
+        '
+        Me.mnuVersion.Name = "mnuVersion"
+        Me.mnuVersion.Text = "バージョン情報(&A)"
         '
         'lvwSelectFile
         '
@@ -249,6 +269,9 @@ Partial Class FclsMain
     Friend WithEvents mnuSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuSaveFlg As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVersion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReName As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPreview As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lvwSelectFile As System.Windows.Forms.ListView
     Friend WithEvents clmName As System.Windows.Forms.ColumnHeader
     Friend WithEvents clmWidth As System.Windows.Forms.ColumnHeader

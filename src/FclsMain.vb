@@ -142,6 +142,37 @@ Public Class FclsMain
     End Sub
 #End Region
 
+#Region "他のフォーム"
+    ''' <summary>The forms that work on images open only when the list holds some.</summary>
+    Private Sub MnuTool_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTool.DropDownOpening
+        For Each objItem As ToolStripItem In mnuTool.DropDownItems
+            objItem.Enabled = (g_intSNum >= 0)
+        Next
+    End Sub
+
+    Private Sub MnuPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPreview.Click
+        If g_intSNum < 0 Then Exit Sub
+        g_intPreImg = 0
+        If lvwSelectFile.SelectedIndices.Count > 0 Then g_intPreImg = lvwSelectFile.SelectedIndices(0)
+        Dim frm As New FclsPreview With {.Width = g_intPreFormWidth, .Height = g_intPreFormHeight}
+        frm.ShowDialog(Me)
+    End Sub
+
+    Private Sub MnuReName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuReName.Click
+        If g_intSNum < 0 Then Exit Sub
+        Dim frm As New FclsReName
+        frm.ShowDialog(Me)
+        ' The paths may have changed on disk as well as the names.
+        SetList()
+    End Sub
+
+    Private Sub MnuVersion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVersion.Click
+        Dim frm As New FclsVersion
+        frm.ShowDialog(Me)
+        Me.Text = g_strTitle
+    End Sub
+#End Region
+
 #Region "一覧"
     Private Sub LvwSelectFile_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvwSelectFile.DragEnter, MyBase.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy

@@ -334,7 +334,7 @@ Public Class FclsReName
                 End If
                 If flg = True Then
                     ' The file is renamed within the folder of the original.
-                    Dim strNewPath As String = System.IO.Path.GetDirectoryName(g_strSelPath(0, i)) & "\" _
+                    Dim strNewPath As String = System.IO.Path.GetDirectoryName(g_strSelPath(0, i)) & System.IO.Path.DirectorySeparatorChar _
                         & g_strSelPath(2, i)
                     ' If the move throws, the Catch returns its message. Files earlier in the list
                     ' stay renamed.

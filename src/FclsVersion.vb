@@ -71,6 +71,8 @@ Public Class FclsVersion
         If g_blnUser Then
             g_strKey1 = Me.txtSerial1.Text
             g_strKey2 = Me.txtSerial2.Text
+            g_strTitle = c_strMainFormName & " Pro"
+            Call WriteKeys()
             Me.lblSerial1.Visible = False
             Me.lblSerial2.Visible = False
             Me.txtSerial1.Visible = False

@@ -30,8 +30,12 @@ Friend NotInheritable Class ModalAnswer
                 Messages.Add(CStr(objText.GetValue(objForm)))
                 objForm.DialogResult = m_answer
             ElseIf m_handler IsNot Nothing Then
-                m_handler(objForm)
-                objForm.Close()
+                ' Posted, so that the timer ticks again for the message boxes that the handler opens.
+                Dim objDialog As Form = objForm
+                objForm.BeginInvoke(Sub()
+                                        m_handler(objDialog)
+                                        objDialog.Close()
+                                    End Sub)
             End If
         Next
     End Sub
@@ -73,6 +77,11 @@ Friend Module TestFiles
         End Using
         Return strPath
     End Function
+
+    ''' <summary>Clicks a button of a toolbar, as the user does.</summary>
+    Public Sub ClickToolBar(ByVal objToolBar As ToolBar, ByVal intButton As Integer)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objToolBar, {New ToolBarButtonClickEventArgs(objToolBar.Buttons(intButton))})
+    End Sub
 
     ''' <summary>Width and height of a picture file.</summary>
     Public Function ImageSize(ByVal strPath As String) As Size
