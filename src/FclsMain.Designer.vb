@@ -40,6 +40,7 @@ Partial Class FclsMain
         Me.mnuSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuSaveFlg = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuMakeBatchFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuVersion = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuReName = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuPreview = New System.Windows.Forms.ToolStripMenuItem
@@ -68,7 +69,7 @@ Partial Class FclsMain
         '
         'mnuFile
         '
-        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddFile, Me.mnuAddFolder, Me.mnuClear, Me.mnuSeparator1, Me.mnuExit})
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddFile, Me.mnuAddFolder, Me.mnuClear, Me.mnuSeparator1, Me.mnuMakeBatchFile, Me.mnuExit})
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Text = "ファイル(&F)"
         '
@@ -164,6 +165,11 @@ Partial Class FclsMain
         '
         Me.mnuVersion.Name = "mnuVersion"
         Me.mnuVersion.Text = "バージョン情報(&A)"
+        '
+        'mnuMakeBatchFile
+        '
+        Me.mnuMakeBatchFile.Name = "mnuMakeBatchFile"
+        Me.mnuMakeBatchFile.Text = "バッチファイルの作成(&B)..."
         '
         'lvwSelectFile
         '
@@ -269,6 +275,7 @@ Partial Class FclsMain
     Friend WithEvents mnuSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuSaveFlg As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMakeBatchFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuVersion As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuReName As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPreview As System.Windows.Forms.ToolStripMenuItem

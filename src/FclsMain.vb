@@ -166,6 +166,11 @@ Public Class FclsMain
         SetList()
     End Sub
 
+    Private Sub MnuMakeBatchFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMakeBatchFile.Click
+        Dim frm As New FclsMakeBatchFile
+        frm.ShowDialog(Me)
+    End Sub
+
     Private Sub MnuVersion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVersion.Click
         Dim frm As New FclsVersion
         frm.ShowDialog(Me)

@@ -83,6 +83,12 @@ Friend Module TestFiles
         GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objToolBar, {New ToolBarButtonClickEventArgs(objToolBar.Buttons(intButton))})
     End Sub
 
+    ''' <summary>Types a path into Mono's open or save dialog and presses its OK button.</summary>
+    Public Sub AnswerFileDialog(ByVal objForm As Form, ByVal strPath As String)
+        objForm.Controls.OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = strPath
+        objForm.Controls.OfType(Of Button)().First(Function(x) x.Text = "Save" Or x.Text = "Open").PerformClick()
+    End Sub
+
     ''' <summary>Width and height of a picture file.</summary>
     Public Function ImageSize(ByVal strPath As String) As Size
         Using objBmp As New Bitmap(strPath)
