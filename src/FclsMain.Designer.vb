@@ -40,6 +40,7 @@ Partial Class FclsMain
         Me.mnuSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuSaveFlg = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSizeChange = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuMakeBatchFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuVersion = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuReName = New System.Windows.Forms.ToolStripMenuItem
@@ -111,7 +112,7 @@ Partial Class FclsMain
         '
         'mnuTool
         '
-        Me.mnuTool.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPreview, Me.mnuReName})
+        Me.mnuTool.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSizeChange, Me.mnuPreview, Me.mnuReName})
         Me.mnuTool.Name = "mnuTool"
         Me.mnuTool.Text = "ツール(&T)"
         '
@@ -170,6 +171,11 @@ Partial Class FclsMain
         '
         Me.mnuMakeBatchFile.Name = "mnuMakeBatchFile"
         Me.mnuMakeBatchFile.Text = "バッチファイルの作成(&B)..."
+        '
+        'mnuSizeChange
+        '
+        Me.mnuSizeChange.Name = "mnuSizeChange"
+        Me.mnuSizeChange.Text = "サイズ変換(&S)..."
         '
         'lvwSelectFile
         '
@@ -275,6 +281,7 @@ Partial Class FclsMain
     Friend WithEvents mnuSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuSaveFlg As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSizeChange As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuMakeBatchFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuVersion As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuReName As System.Windows.Forms.ToolStripMenuItem

@@ -150,6 +150,12 @@ Public Class FclsMain
         Next
     End Sub
 
+    Private Sub MnuSizeChange_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSizeChange.Click
+        If g_intSNum < 0 Then Exit Sub
+        Dim frm As New FclsSizeChange
+        frm.ShowDialog(Me)
+    End Sub
+
     Private Sub MnuPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPreview.Click
         If g_intSNum < 0 Then Exit Sub
         g_intPreImg = 0

@@ -9,9 +9,6 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Public Class FclsMarginSetUp
 
-    Private Declare Function GetDesktopWindow Lib "user32" () As IntPtr
-    Private Declare Function GetDC Lib "user32" (hwnd As IntPtr) As IntPtr
-    Private Declare Function GetPixel Lib "gdi32" (hdc As IntPtr, nXPos As Integer, nYPos As Integer) As Integer
 
     Private Const cmstrTitle As String = "余白切り取り設定"
 

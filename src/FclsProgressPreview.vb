@@ -11,6 +11,8 @@ Public Class FclsProgressPreview
     Delegate Sub CloseDelegate() ' デリゲートの宣言
 
     Dim m_strSelPath(,) As String = New String(5, 0) {}
+    ' The column of g_strSelPath that txtNo selects, or 0 when the loop index is the column.
+    Dim m_intNo As Integer = 0
 
     Dim _canceled As Boolean = False
     Private ReadOnly canceledSyncObject As New Object()
@@ -42,6 +44,7 @@ Public Class FclsProgressPreview
         ' integer within range.
         If txtNo.Text <> "" Then
             g_intMaxNum = 1
+            m_intNo = Integer.Parse(txtNo.Text)
             ReDim m_strSelPath(5, 0)
             m_strSelPath(0, 0) = g_strSelPath(0, Integer.Parse(txtNo.Text))
             m_strSelPath(1, 0) = g_strSelPath(1, Integer.Parse(txtNo.Text))
@@ -110,7 +113,7 @@ Public Class FclsProgressPreview
                     GoTo EndWith
                 End If
                 'クオリティーを設定
-                myEncoderParameters.Param(0) = New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, CLng(g_intQuality))
+                myEncoderParameters.Param(0) = New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, CLng(g_strQuality))
             End If
             If Directory.Exists(g_strDataPath & "tmp") = False Then
                 Directory.CreateDirectory(g_strDataPath & "tmp")
@@ -182,7 +185,7 @@ Public Class FclsProgressPreview
                 ' MakeImg gets its own array for each file, so any change it makes does not carry
                 ' over to the next one.
                 Dim i4() As Integer = {tmp_i4(0), tmp_i4(1)}
-                tmp_str = MakeImg("", 0, p1, m_strSelPath(0, p1), ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, m_strSelPath(1, p1), tmp_filename, tmp_savepath, i4, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
+                tmp_str = MakeImg("", 0, p1 + m_intNo, m_strSelPath(0, p1), ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, m_strSelPath(1, p1), tmp_filename, tmp_savepath, i4, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
 
                 If tmp_str <> "" Then
                     MsgBox("画像のサイズ変更処理でエラーが発生しました。" & vbNewLine & "エラー内容：" & tmp_str, vbCritical, g_strTitle)

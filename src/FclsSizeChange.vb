@@ -15,9 +15,6 @@ Public Class FclsSizeChange
     Private m_intDetailBt_L As Integer  ' 「詳細設定」ボタンの座標（左）
 
     '色情報のコピー
-    Private Declare Function GetPixel Lib "gdi32" (ByVal hdc As IntPtr, ByVal nXPos As Integer, ByVal nYPos As Integer) As Integer
-    Private Declare Function GetDC Lib "user32" Alias "GetDC" (ByVal hwnd As IntPtr) As IntPtr
-    Private Declare Function GetDesktopWindow Lib "user32" () As IntPtr
     Private hwnd As IntPtr
     Private hdc As IntPtr
 
@@ -566,7 +563,7 @@ Public Class FclsSizeChange
 #End Region
 
 #Region "テキストボックス制御"
-    Private Sub TxtSize_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtSize_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSize.KeyPress
         '押されたキーが 0～9でバックスペースキー以外の時は、イベントをキャンセルする
         If ((e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack) Then
             e.Handled = True
@@ -595,8 +592,8 @@ Public Class FclsSizeChange
         End If
         ' An empty result (cancelled dialog) leaves the current path untouched.
         If strMsg <> "" Then
-            '最後に\をつける
-            If Not Strings.Right(strMsg, 1) = "\" Then strMsg = strMsg & "\"
+            '最後に区切り文字をつける
+            If Not Strings.Right(strMsg, 1) = Path.DirectorySeparatorChar Then strMsg = strMsg & Path.DirectorySeparatorChar
             '結果を表示する
             Me.txtSaveDir.Text = strMsg
         End If
@@ -897,8 +894,8 @@ Public Class FclsSizeChange
             g_intSaveKind = 0
             If Trim(Me.txtSaveDir.Text) = "" Then Return "保存先フォルダを指定してください。"
             g_strSavePath = Trim(Me.txtSaveDir.Text)
-            ' The trailing backslash lets file names be appended by plain concatenation.
-            If Not Strings.Right(g_strSavePath, 1) = "\" Then g_strSavePath = g_strSavePath & "\"
+            ' The trailing separator lets file names be appended by plain concatenation.
+            If Not Strings.Right(g_strSavePath, 1) = Path.DirectorySeparatorChar Then g_strSavePath = g_strSavePath & Path.DirectorySeparatorChar
             If Not Directory.Exists(g_strSavePath) Then Return "保存先フォルダが見つかりません。"
         Else
             g_intSaveKind = 1
@@ -912,7 +909,7 @@ Public Class FclsSizeChange
             If Not IsNumeric(Me.txtQuality.Text) Then Return "画質に数値以外が指定されています。"
             memCnt = Integer.Parse(Me.txtQuality.Text)
             If memCnt < 10 Or memCnt > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
-            g_intQuality = Integer.Parse(Me.txtQuality.Text)    '画質（JPEG時のみ必須、数値が大きい程きれいだがファイル大きい
+            g_strQuality = Me.txtQuality.Text    '画質（JPEG時のみ必須、数値が大きい程きれいだがファイル大きい
         End If
 
         '形式
@@ -1319,4 +1316,85 @@ Public Class FclsSizeChange
         ' this, and it needs no sync since the value is the same.
         g_blnWebp = ChkWebp.Checked
     End Sub
+
+#Region "比較表示"
+    ''' <summary>
+    ''' The left/right comparison. intSide 0 is both sides, 1 the left (picComp1), 2 the right
+    ''' (picComp2). intFlg 0 first stores the dialog's settings for that side; intFlg 1 redraws both
+    ''' sides with their stored settings at image m_intNum.
+    ''' </summary>
+    Private Sub DrawPreview(ByVal intFlg As Integer, ByVal intSide As Integer)
+        If intFlg = 0 Then
+            If intSide <> 2 Then
+                StoreSide(m_intLData, m_intLPoint)
+                m_objBrush(0) = New SolidBrush(m_BgClrL)
+            End If
+            If intSide <> 1 Then
+                StoreSide(m_intRData, m_intRPoint)
+                m_objBrush(1) = New SolidBrush(m_BgClrR)
+            End If
+        End If
+        Call ButtonControl(0)
+        Call CursorWaite(0)
+        Try
+            If intFlg = 1 Or intSide <> 2 Then DrawSide(m_intLData, m_intLPoint, m_objBrush(0), "L", Me.picComp1, Me.lblCompL1, Me.lblCompL2)
+            If intFlg = 1 Or intSide <> 1 Then DrawSide(m_intRData, m_intRPoint, m_objBrush(1), "R", Me.picComp2, Me.lblCompR1, Me.lblCompR2)
+        Catch ex As Exception
+            MsgBox("予期せぬエラーが発生しました。" & vbNewLine & "エラー内容：" & ex.Message, MsgBoxStyle.Critical, Nothing)
+        Finally
+            Call ButtonControl(1)
+            Call CursorWaite(1)
+        End Try
+    End Sub
+
+    ''' <summary>Stores the dialog's settings in the slot order of m_intLData, and the positions.</summary>
+    Private Sub StoreSide(ByVal intData() As Integer, ByVal intPoint() As Integer)
+        intData(0) = Me.cboKind.SelectedIndex
+        intData(1) = Me.tkbQuality.Value
+        intData(2) = CInt(Val(Me.txtSize.Text))
+        intData(3) = Me.cboType.SelectedIndex
+        intData(4) = Me.cboMethod.SelectedIndex
+        intData(5) = g_intCaseSmall
+        intData(6) = g_intCaseBig
+        intData(7) = CInt(Val(Me.txtWidth.Text))
+        intData(8) = CInt(Val(Me.txtHeight.Text))
+        intData(9) = Me.tkbRate.Value
+        Array.Copy(g_intPoint, intPoint, intPoint.Length)
+    End Sub
+
+    ''' <summary>Converts image m_intNum into the tmp folder with one side's settings and shows it.</summary>
+    Private Sub DrawSide(ByVal intData() As Integer, ByVal intPoint() As Integer, ByVal objBrush As SolidBrush, ByVal strSide As String, ByVal picComp As PictureBox, ByVal lblComp1 As Label, ByVal lblComp2 As Label)
+        Dim encInfo As Imaging.ImageCodecInfo = Nothing
+        Dim encParams As New Imaging.EncoderParameters
+        If intData(0) = 1 Then
+            encInfo = GetEncoderInfo("image/jpeg")
+            encParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(intData(1)))
+        End If
+        ' Type 4 takes width and height, type 6 the rate, the others one size for both sides.
+        Dim intSize() As Integer = {intData(2), intData(2)}
+        If intData(3) = 4 Then intSize = New Integer() {intData(7), intData(8)}
+        If intData(3) = 6 Then intSize = New Integer() {intData(9), intData(9)}
+        If Directory.Exists(g_strDataPath & "tmp") = False Then Directory.CreateDirectory(g_strDataPath & "tmp")
+        ' Each side has its own tmp file, named after the source without its extension.
+        Dim strSource As String = g_strSelPath(0, m_intNum)
+        Dim strSavePath As String = g_strDataPath & "tmp\" & strSide & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intNum))
+        If CMYKCheck(strSource) Then
+            If CMYKConvert(strSource, strSavePath) = "" Then strSource = strSavePath
+        End If
+        Dim strFileName As String = ""
+        Dim strMsg As String = MakeImg("", 0, m_intNum, strSource, encInfo, encParams, objBrush, intData(4), intData(3), intData(0), g_strSelPath(1, m_intNum), strFileName, strSavePath, intSize, intData(5), intData(6), g_intDPI, intPoint(0), intPoint(1), intPoint(2), intPoint(3), intPoint(4), intData(0) = 3 And Me.chkTransparent.Checked, "")
+        If strMsg <> "" Then
+            MsgBox("画像のサイズ変更処理でエラーが発生しました。" & vbNewLine & "エラー内容：" & strMsg, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
+        End If
+        ' The picture is copied out of the file, so the tmp file is not held open.
+        Dim bytImage() As Byte = File.ReadAllBytes(strSavePath)
+        Using msImage As New MemoryStream(bytImage), img As Image = Image.FromStream(msImage)
+            picComp.Image = New Bitmap(img)
+        End Using
+        picComp.Size = picComp.Image.Size
+        lblComp1.Text = strFileName & " （" & CStr(picComp.Image.Width) & " x " & CStr(picComp.Image.Height) & " px）"
+        lblComp2.Text = "ファイルサイズ：" & StrGetFormatByteSize(bytImage.Length)
+    End Sub
+#End Region
 End Class

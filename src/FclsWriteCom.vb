@@ -35,11 +35,6 @@ Public Class FclsWriteCom
     Private m_intPnlTop As Integer = -1
 
     'デスクトップのハンドル、デバイスコンテキストハンドル
-    Private Declare Function GetPixel Lib "gdi32" (ByVal hdc As IntPtr, _
-                                    ByVal nXPos As Integer, _
-                                    ByVal nYPos As Integer) As Integer
-    Private Declare Function GetDesktopWindow Lib "user32" () As IntPtr
-    Private Declare Function GetDC Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
     Private hwnd As IntPtr
     Private hdc As IntPtr
 
@@ -397,7 +392,7 @@ Public Class FclsWriteCom
 
             ' The bitmap holds its file open until disposed. It is disposed below before Finally
             ' deletes the tmp folder.
-            objbmpImg = New Bitmap(g_strDataPath & "tmp\" & g_strSelPath(2, m_intIndex))
+            objbmpImg = New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & (New String() {".bmp", ".jpg", ".gif", ".png", ".tiff"})(Math.Min(g_intKind, 4)))
 
             m_intImgWidth = objbmpImg.Width
             m_intImgHeight = objbmpImg.Height

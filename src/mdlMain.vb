@@ -598,7 +598,7 @@ Module mdlMain
                         MsgBox("ImageCodeInfoオブジェクトが取得できませんでした。", MsgBoxStyle.Critical, g_strTitle)
                         Return False
                     End If
-                    pEncoderParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CInt(g_intQuality))
+                    pEncoderParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CInt(g_strQuality))
                 End If
                 Dim strKind As String
                 Select Case g_intKind

@@ -23,7 +23,8 @@ Friend NotInheritable Class ModalAnswer
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_timer.Tick
         For Each objForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not objForm.Modal OrElse Not objForm.Visible OrElse m_handled.Contains(objForm) Then Continue For
+            ' The progress windows run and close by themselves.
+            If Not objForm.Modal OrElse Not objForm.Visible OrElse m_handled.Contains(objForm) OrElse TypeOf objForm Is FclsProgressPreview OrElse TypeOf objForm Is FclsProgressPractice Then Continue For
             m_handled.Add(objForm)
             Dim objText As FieldInfo = objForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If objText IsNot Nothing Then
@@ -34,7 +35,7 @@ Friend NotInheritable Class ModalAnswer
                 Dim objDialog As Form = objForm
                 objForm.BeginInvoke(Sub()
                                         m_handler(objDialog)
-                                        objDialog.Close()
+                                        If objDialog.DialogResult = DialogResult.None Then objDialog.Close()
                                     End Sub)
             End If
         Next
@@ -77,6 +78,11 @@ Friend Module TestFiles
         End Using
         Return strPath
     End Function
+
+    ''' <summary>Clicks a control that has no PerformClick, such as a check box, as the user does.</summary>
+    Public Sub ClickControl(ByVal objControl As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objControl, {EventArgs.Empty})
+    End Sub
 
     ''' <summary>Clicks a button of a toolbar, as the user does.</summary>
     Public Sub ClickToolBar(ByVal objToolBar As ToolBar, ByVal intButton As Integer)
