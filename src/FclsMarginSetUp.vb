@@ -213,7 +213,7 @@ Public Class FclsMarginSetUp
 
         Dim myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim ico As Icon = My.Resources.cur
-        Dim cCursor As Cursor = New Cursor(ico.Handle)
+        Dim cCursor As Cursor = CursorFromIcon(ico)
         Cursor.Current = cCursor
 
         pnlBgColor.Focus()

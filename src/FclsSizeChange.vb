@@ -480,7 +480,7 @@ Public Class FclsSizeChange
         sampleAssembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim objIcon As Icon
         objIcon = My.Resources.cur
-        Dim objCursor As New Cursor(objIcon.Handle)
+        Dim objCursor As Cursor = CursorFromIcon(objIcon)
         Cursor.Current = objCursor
         Me.pnlBgColor.Focus()
     End Sub

@@ -842,7 +842,7 @@ Public Class FclsWriteCom
 
         'カーソル変更
         ic = My.Resources.cur
-        mc = New Cursor(ic.Handle)
+        mc = CursorFromIcon(ic)
         Cursor.Current = mc
 
         pnlColor.Focus()
@@ -904,7 +904,7 @@ Public Class FclsWriteCom
 
         'カーソル変更
         ic = My.Resources.cur
-        mc = New Cursor(ic.Handle)
+        mc = CursorFromIcon(ic)
         Cursor.Current = mc
 
         pnlShadow.Focus()

@@ -211,6 +211,15 @@ Module mdlCommon
 
     End Function
 
+    ''' <summary>アイコンからカーソルを作成します</summary>
+    ''' <remarks>Mono takes no icon handle for a cursor, so the cursor is read from the icon's data.</remarks>
+    Public Function CursorFromIcon(ByVal objIcon As Icon) As Cursor
+        Dim msIcon As New MemoryStream
+        objIcon.Save(msIcon)
+        msIcon.Position = 0
+        Return New Cursor(msIcon)
+    End Function
+
     ''' <summary>単位を変換する</summary>
     Public Function StrGetFormatByteSize(ByVal lngSize As Long) As String
         Dim strWk As String = New String(vbNullChar, 64)
