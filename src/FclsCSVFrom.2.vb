@@ -5,7 +5,7 @@ Partial Public Class FclsCSVFrom
     ''' Runs when the window closes. Saves only if StrInputCheck reports no errors. Otherwise the
     ''' user chooses between closing unsaved and staying to correct the entries.
     ''' </summary>
-    Private Sub FclsCSVFrom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FclsCSVFrom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim TmpStr As String
         ' An empty result means every entry passed the checks. Any other text is the error list
         ' shown to the user below.

@@ -4,6 +4,208 @@ Imports System.Drawing.Imaging
 Partial Public Class FclsCSVFrom
     Inherits System.Windows.Forms.Form
 
+    Private Sub FclsCSVFrom_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim strList() As String
+
+        Me.Text = c_strTitle
+        Timer1.Interval = 10
+        Timer2.Interval = 10
+        Timer3.Interval = 10
+        ' A zero window handle stands for the whole screen, so the timers read any pixel on it.
+        hwnd = IntPtr.Zero
+        hdc = GetDC(hwnd)
+        m_intDetailBt_T = btnSizeDetail.Top
+        m_intDetailBt_L = btnSizeDetail.Left
+
+        '＜変換の設定＞
+        txtSize.Text = g_strSize
+        txtWidth.Text = g_strBgWidth
+        txtHeight.Text = g_strBgHeight
+        txtRate.Text = g_strRate
+        cboType.SelectedIndex = g_intType
+        cboMethod.SelectedIndex = g_intMethod
+        cboKind.SelectedIndex = g_intKind
+        txtQuality.Text = g_strQuality
+        txtDpi.Text = g_intDPI.ToString
+        txtFName.Text = g_strFName
+        txtLName.Text = g_strLName
+        txtSaveDir.Text = g_strSavePath
+        txtSubFld.Text = g_strSubFrd
+        If g_intSaveKind = 1 Then
+            optSave1.Checked = True
+        Else
+            optSave0.Checked = True
+        End If
+        chkExif.Checked = (g_strExif = "1")
+        chkDeleteMargin.Checked = (g_strDeleteMargin = "1")
+        btnDeleteMargin.Enabled = chkDeleteMargin.Checked
+        ' The same edition rule as FclsSizeChange.
+        If g_blnUser = False Then
+            chkDeleteMargin.Checked = False
+            chkDeleteMargin.Enabled = False
+        End If
+
+        ' The background colour is "R,G,B" or a colour name such as the default "White".
+        m_strColor = g_strColor
+        strList = Split(m_strColor, ",")
+        If UBound(strList) = 2 Then
+            pnlBgColor.BackColor = Drawing.Color.FromArgb(Integer.Parse(strList(0)), Integer.Parse(strList(1)), Integer.Parse(strList(2)))
+        Else
+            pnlBgColor.BackColor = Drawing.ColorTranslator.FromHtml(m_strColor)
+            m_strColor = pnlBgColor.BackColor.R.ToString & "," & pnlBgColor.BackColor.G.ToString & "," & pnlBgColor.BackColor.B.ToString
+        End If
+
+        '＜文字の設定＞ (g_strText, as FclsWriteCom reads it; the opacities are 0 to 255 here)
+        m_strText = CType(g_strText.Clone(), String())
+        txtFontInfo.Text = m_strText(1) & " ｜ " & m_strText(4) & " ｜ " & m_strText(2)
+        strList = Split(m_strText(3), ":")
+        pnlColor.BackColor = Drawing.Color.FromArgb(Integer.Parse(strList(0)), Integer.Parse(strList(1)), Integer.Parse(strList(2)))
+        optComXKind2.Checked = (m_strText(5) = "2")
+        optComXKind3.Checked = (m_strText(5) = "3")
+        optComXKind1.Checked = Not (optComXKind2.Checked Or optComXKind3.Checked)
+        optComYKind2.Checked = (m_strText(6) = "2")
+        optComYKind3.Checked = (m_strText(6) = "3")
+        optComYKind1.Checked = Not (optComYKind2.Checked Or optComYKind3.Checked)
+        strList = Split(m_strText(7) & ":", ":")
+        txtComSpace1.Text = strList(0)
+        txtComSpace2.Text = strList(1)
+        tkbComAlpha.Value = Integer.Parse(m_strText(8))
+        txtComAlpha.Text = m_strText(8)
+        chkShadow.Checked = (m_strText(11) = "1")
+        strList = Split(m_strText(12), ":")
+        pnlShadow.BackColor = Drawing.Color.FromArgb(Integer.Parse(strList(0)), Integer.Parse(strList(1)), Integer.Parse(strList(2)))
+        tkbShadow.Value = Integer.Parse(m_strText(13))
+        txtShadow.Text = m_strText(13)
+        txtShadowX.Text = m_strText(14)
+        txtShadowY.Text = m_strText(15)
+        optAntiAliasOff.Checked = (m_strText(16) = "0")
+        optAntiAliasOn.Checked = Not optAntiAliasOff.Checked
+        txtLineBreak.Text = m_strText(17)
+
+        '＜画像の設定＞ (g_strImg, as FclsWriteImg reads it; the opacity is 10 to 100 here)
+        m_strImg = CType(g_strImg.Clone(), String())
+        optImgXKind2.Checked = (m_strImg(1) = "2")
+        optImgXKind3.Checked = (m_strImg(1) = "3")
+        optImgXKind1.Checked = Not (optImgXKind2.Checked Or optImgXKind3.Checked)
+        optImgYKind2.Checked = (m_strImg(2) = "2")
+        optImgYKind3.Checked = (m_strImg(2) = "3")
+        optImgYKind1.Checked = Not (optImgYKind2.Checked Or optImgYKind3.Checked)
+        ' The image margins are unset until FclsWriteImg stores them; they start as the text's default.
+        strList = Split(m_strImg(3) & ":", ":")
+        txtImgSpace1.Text = If(IsNumeric(strList(0)), strList(0), "10")
+        txtImgSpace2.Text = If(IsNumeric(strList(1)), strList(1), "10")
+        If IsNumeric(m_strImg(4)) AndAlso Integer.Parse(m_strImg(4)) >= 10 AndAlso Integer.Parse(m_strImg(4)) <= 100 Then
+            tkbImgAlpha.Value = Integer.Parse(m_strImg(4))
+        End If
+        txtImgAlpha.Text = tkbImgAlpha.Value.ToString
+    End Sub
+
+    Private Sub BtnBgColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBgColor.Click
+        Dim objColorDialog As New ColorDialog With {.Color = pnlBgColor.BackColor}
+        If objColorDialog.ShowDialog() = DialogResult.OK Then
+            pnlBgColor.BackColor = objColorDialog.Color
+            m_strColor = objColorDialog.Color.R.ToString & "," & objColorDialog.Color.G.ToString & "," & objColorDialog.Color.B.ToString()
+        End If
+    End Sub
+
+    Private Sub BtnDeleteMargin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteMargin.Click
+        Dim frm1 As New FclsMarginSetUp
+        frm1.StartPosition = FormStartPosition.CenterScreen
+        frm1.ShowInTaskbar = False
+        frm1.ShowDialog(Me)
+        frm1.Dispose()
+    End Sub
+
+    Private Sub ChkDeleteMargin_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDeleteMargin.CheckedChanged
+        btnDeleteMargin.Enabled = chkDeleteMargin.Checked
+    End Sub
+
+    Private Sub BtnSaveDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDir.Click
+        Dim objFolderDialog As New Ookii.Dialogs.VistaFolderBrowserDialog With {
+            .RootFolder = Environment.SpecialFolder.Desktop,
+            .Description = "保存先フォルダを指定してください。",
+            .SelectedPath = txtSaveDir.Text
+        }
+        If objFolderDialog.ShowDialog(Me) = DialogResult.OK Then txtSaveDir.Text = objFolderDialog.SelectedPath
+    End Sub
+
+    Private Sub BtnSizeDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSizeDetail.Click
+        ' Type 7 has its own detail form, as in FclsSizeChange.
+        g_intType = cboType.SelectedIndex
+        Dim frm1 As Form
+        If g_intType = 7 Then
+            frm1 = New FclsSizeDetail2
+        Else
+            frm1 = New FclsSizeDetail
+        End If
+        frm1.StartPosition = FormStartPosition.CenterScreen
+        frm1.ShowInTaskbar = False
+        frm1.ShowDialog(Me)
+        frm1.Dispose()
+    End Sub
+
+    Private Sub CboKind_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboKind.SelectedIndexChanged
+        ' The quality applies to JPEG only.
+        lblQuality.Enabled = (cboKind.SelectedIndex = 1)
+        txtQuality.Enabled = lblQuality.Enabled
+        tkbQuality.Enabled = lblQuality.Enabled
+    End Sub
+
+    Private Sub CboType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboType.SelectedIndexChanged
+        ' Type 4 takes width and height, type 6 a rate, type 7 no size, the others one size.
+        pnlSize.Visible = (cboType.SelectedIndex = 4)
+        pnlRate.Visible = (cboType.SelectedIndex = 6)
+        txtSize.Visible = (cboType.SelectedIndex <> 6 And cboType.SelectedIndex <> 7)
+        lblPx.Visible = txtSize.Visible
+        btnSizeDetail.Visible = (cboType.SelectedIndex <> 6)
+        If cboType.SelectedIndex = 6 Then
+            lblSize.Text = "縮小率"
+        ElseIf cboType.SelectedIndex = 7 Then
+            lblSize.Text = "余白を加えて正方形にします"
+        Else
+            lblSize.Text = "サイズ"
+        End If
+        If cboType.SelectedIndex = 4 Then
+            btnSizeDetail.Location = New Point(pnlSize.Left + pnlSize.Width, m_intDetailBt_T)
+        ElseIf cboType.SelectedIndex = 7 Then
+            btnSizeDetail.Location = New Point(lblSize.Left + lblSize.Width, m_intDetailBt_T)
+        Else
+            btnSizeDetail.Location = New Point(m_intDetailBt_L, m_intDetailBt_T)
+        End If
+    End Sub
+
+    Private Sub OptSave_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSave0.CheckedChanged, optSave1.CheckedChanged
+        txtSaveDir.Visible = optSave0.Checked
+        btnSaveDir.Visible = optSave0.Checked
+        txtSubFld.Visible = optSave1.Checked
+        lblSubFld.Visible = optSave1.Checked
+        If optSave1.Checked Then
+            lblSaveDir.Text = "元画像フォルダの配下にサブフォルダを作成 -> サブフォルダ名"
+        Else
+            lblSaveDir.Text = "保存フォルダ"
+        End If
+    End Sub
+
+    Private Sub TxtSubFld_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSubFld.TextChanged
+        g_strSubFrd = Trim(txtSubFld.Text)
+    End Sub
+
+    Private Sub TkbQuality_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbQuality.Scroll
+        txtQuality.Text = tkbQuality.Value.ToString()
+    End Sub
+
+    Private Sub TkbRate_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbRate.Scroll
+        txtRate.Text = tkbRate.Value.ToString()
+    End Sub
+
+    Private Sub TxtQuality_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtQuality.TextChanged, txtRate.TextChanged
+        ' The trackbars take 10 to 100 only, so only text in that range moves them.
+        Dim txtBox As TextBox = CType(sender, TextBox)
+        If Not IsNumeric(txtBox.Text) Then Exit Sub
+        If Integer.Parse(txtBox.Text) < 10 Or Integer.Parse(txtBox.Text) > 100 Then Exit Sub
+        If txtBox Is txtQuality Then tkbQuality.Value = Integer.Parse(txtBox.Text) Else tkbRate.Value = Integer.Parse(txtBox.Text)
+    End Sub
+
     Private Sub Timer1_Tick(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs) Handles Timer1.Tick
         ' GetPixel returns a COLORREF in blue-green-red byte order, and FromWin32 converts it to a
         ' Color. The mouse position is in screen coordinates, so the sample is taken from wherever
@@ -29,7 +231,7 @@ Partial Public Class FclsCSVFrom
         'マウスカーソルをアイコンに変える
         Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
-        Dim icon1 As Cursor = New Cursor(iconResource.Handle)
+        Dim icon1 As Cursor = CursorFromIcon(iconResource)
 
         Cursor.Current = icon1
 
@@ -119,7 +321,7 @@ Partial Public Class FclsCSVFrom
         'マウスカーソルをアイコンに変える
         Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
-        Dim icon2 As Cursor = New Cursor(iconResource.Handle)
+        Dim icon2 As Cursor = CursorFromIcon(iconResource)
 
         Cursor.Current = icon2
 
@@ -161,7 +363,7 @@ Partial Public Class FclsCSVFrom
         'マウスカーソルをアイコンに変える
         Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
-        Dim icon3 As Cursor = New Cursor(iconResource.Handle)
+        Dim icon3 As Cursor = CursorFromIcon(iconResource)
 
         Cursor.Current = icon3
 
@@ -449,7 +651,7 @@ Partial Public Class FclsCSVFrom
         If IsNumeric(txtComSpace2.Text) = False Then txtComSpace2.Text = "0"
         g_strText(7) = txtComSpace1.Text & ":" & txtComSpace2.Text      '間隔（ドット）
 
-        g_strText(8) = tkbComAlpha.Text                                 'アルファチャンネル
+        g_strText(8) = txtComAlpha.Text                                 'アルファチャンネル
 
         'グローバル変数に数値指定された文字入力データを設定
         SetLenSite()
@@ -592,10 +794,10 @@ Partial Public Class FclsCSVFrom
 
             Dim strTmpSaDir As String = Trim(txtSaveDir.Text)
 
-            ' A trailing backslash is added before the existence check, so "C:\out" and "C:\out\"
+            ' A trailing separator is added before the existence check, so "C:\out" and "C:\out\"
             ' are treated the same.
-            If Strings.Right(strTmpSaDir, 1) <> "\" Then
-                strTmpSaDir &= "\"
+            If Strings.Right(strTmpSaDir, 1) <> Path.DirectorySeparatorChar Then
+                strTmpSaDir &= Path.DirectorySeparatorChar
             End If
 
             If Directory.Exists(strTmpSaDir) = False Then    '保存先フォルダ存在チェック
@@ -632,8 +834,8 @@ Partial Public Class FclsCSVFrom
 
         ' Cleared before reading so that an empty or failed read leaves no rows from the previous
         ' run.
-        g_strSelPath = Nothing
-        g_strInsertData = Nothing
+        ReDim g_strSelPath(5, 0)
+        ReDim g_strInsertData(1, 0)
 
         g_strWriteCom = ""                              '名前フォルダ書き込み用
         g_strText(0) = ""
@@ -725,6 +927,8 @@ Partial Public Class FclsCSVFrom
             objPracProg.ShowDialog(Me)
 
             objPracProg.Dispose()
+            ' The main list shows the CSV's images.
+            FclsMain.SetList()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, c_strTitle)
             Return
@@ -749,7 +953,7 @@ Partial Public Class FclsCSVFrom
         If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> ChrW(Keys.Back) Then e.Handled = True
     End Sub
 
-    Private Sub TxtComSpace1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtComSpace1.KeyPress
+    Private Sub TxtComSpace1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtComSpace1.KeyPress, txtComSpace2.KeyPress, txtImgSpace1.KeyPress, txtImgSpace2.KeyPress, txtLineBreak.KeyPress, txtQuality.KeyPress, txtRate.KeyPress
         If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> ChrW(Keys.Back) Then e.Handled = True
     End Sub
 

@@ -100,18 +100,4 @@ Partial Public Class FclsCSVFrom
     ''' </summary>
     Private m_strImg() As String   'バックグラウンド画像 入力されて有
 
-    ''' <summary>
-    ''' GetPixel returns a COLORREF with red in the low byte (0x00BBGGRR), so pure red comes back as
-    ''' 255, not in Color.ToArgb order. Convert it with ColorTranslator.FromWin32 before use. A
-    ''' point outside the DC's clipping region returns CLR_INVALID, which reads as -1 in this
-    ''' Integer.
-    ''' </summary>
-    Private Declare Function GetPixel Lib "gdi32" (ByVal hdc As IntPtr, ByVal nXPos As Integer, ByVal nYPos As Integer) As Integer
-    ''' <summary>
-    ''' The desktop window spans the primary screen. A DC taken from its handle lets GetPixel read
-    ''' whatever is drawn on screen, with coordinates measured from the screen's top-left.
-    ''' </summary>
-    Private Declare Function GetDesktopWindow Lib "user32" () As IntPtr
-    Private Declare Function GetDC Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
-
 End Class

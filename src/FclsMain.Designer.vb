@@ -40,6 +40,7 @@ Partial Class FclsMain
         Me.mnuSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.mnuSaveFlg = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuCSVFrom = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSizeChange = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuMakeBatchFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuVersion = New System.Windows.Forms.ToolStripMenuItem
@@ -70,7 +71,7 @@ Partial Class FclsMain
         '
         'mnuFile
         '
-        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddFile, Me.mnuAddFolder, Me.mnuClear, Me.mnuSeparator1, Me.mnuMakeBatchFile, Me.mnuExit})
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddFile, Me.mnuAddFolder, Me.mnuClear, Me.mnuSeparator1, Me.mnuCSVFrom, Me.mnuMakeBatchFile, Me.mnuExit})
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Text = "ファイル(&F)"
         '
@@ -177,6 +178,11 @@ Partial Class FclsMain
         Me.mnuSizeChange.Name = "mnuSizeChange"
         Me.mnuSizeChange.Text = "サイズ変換(&S)..."
         '
+        'mnuCSVFrom
+        '
+        Me.mnuCSVFrom.Name = "mnuCSVFrom"
+        Me.mnuCSVFrom.Text = "CSVファイルで画像指定(&V)..."
+        '
         'lvwSelectFile
         '
         Me.lvwSelectFile.AllowDrop = True
@@ -281,6 +287,7 @@ Partial Class FclsMain
     Friend WithEvents mnuSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuSaveFlg As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCSVFrom As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSizeChange As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuMakeBatchFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuVersion As System.Windows.Forms.ToolStripMenuItem

@@ -78,7 +78,7 @@ Public Class FclsMain
     End Sub
 
     ''' <summary>Rebuilds the list from g_strSelPath in the view that g_intFileFlg selects.</summary>
-    Private Sub SetList()
+    Friend Sub SetList()
         lvwSelectFile.BeginUpdate()
         lvwSelectFile.Items.Clear()
         iltSelectThum.Images.Clear()
@@ -118,6 +118,7 @@ Public Class FclsMain
 
     Private Sub MnuClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuClear.Click
         ReDim g_strSelPath(5, 0)
+        ReDim g_strInsertData(1, 0)
         g_intSNum = -1
         SetList()
     End Sub
@@ -170,6 +171,11 @@ Public Class FclsMain
         frm.ShowDialog(Me)
         ' The paths may have changed on disk as well as the names.
         SetList()
+    End Sub
+
+    Private Sub MnuCSVFrom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCSVFrom.Click
+        Dim frm As New FclsCSVFrom
+        frm.ShowDialog(Me)
     End Sub
 
     Private Sub MnuMakeBatchFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMakeBatchFile.Click

@@ -782,7 +782,7 @@ canExit:
 
             If strKind = "" Then
                 ' Per-item entries in g_strInsertData override the global watermark settings. This
-                ' writes to globals, so the override stays switched on for later calls.
+                ' writes to globals, which MakeImg puts back after the call.
                 If UBound(g_strInsertData, 2) >= intNum Then
                     If Not g_strInsertData(1, intNum) = "" Then
                         g_strWriteImg = "1"
@@ -1128,7 +1128,13 @@ canExit:
             If Directory.Exists(g_strDataPath & "tmp") = False Then
                 Directory.CreateDirectory(g_strDataPath & "tmp")
             End If
+            ' StrImgSave switches the text and the image on for an item of g_strInsertData. They are
+            ' put back afterwards, so that each item gets only its own.
+            Dim strWriteCom As String = g_strWriteCom, strText As String = g_strText(0)
+            Dim strWriteImg As String = g_strWriteImg, strImg As String = g_strImg(0)
             Dim strMsg As String = StrImgSave(strKind, strFilePath, intMethod, intType, intSize, intKind, strFileName, strAngle, encInfo, encParams, objMyBrush, intFlg, strSavePath, intNum, intCaseSmall, intCaseBig, intDPI, intPoint0, intPoint1, intPoint2, intPoint3, intPoint4, blnTransparent)
+            g_strWriteCom = strWriteCom : g_strText(0) = strText
+            g_strWriteImg = strWriteImg : g_strImg(0) = strImg
             If strMsg = "" And intKind = 1 And g_blnWebp Then
                 Using objWebp As SixLabors.ImageSharp.Image = SixLabors.ImageSharp.Image.Load(strSavePath)
                     SixLabors.ImageSharp.ImageExtensions.SaveAsWebp(objWebp, Path.ChangeExtension(strSavePath, ".webp"))

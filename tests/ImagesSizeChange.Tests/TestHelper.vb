@@ -55,6 +55,7 @@ Friend Module TestFiles
         g_blnWebp = False
         WriteKeys()
         ReDim g_strSelPath(5, 0)
+        ReDim g_strInsertData(1, 0)
         g_intSNum = -1
         g_strCmd = Nothing
     End Sub
