@@ -68,8 +68,10 @@ Public Class StartTests
         g_strSavePath = strOut
         g_intSaveKind = 0
         g_intKind = 3
-        g_intType = 1
-        g_strSize = "60"
+        ' Type 6 scales by the rate, not by the size.
+        g_intType = 6
+        g_strRate = "20"
+        g_strSize = "100"
         WriteKeys()
         Try
             Using objAnswer As New ModalAnswer()
