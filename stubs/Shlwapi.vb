@@ -1,6 +1,6 @@
 ' Stand-in for SHLWAPI.DLL's StrFormatByteSize64A, which this machine does not have. It writes the
-' size with three significant digits and the unit that LngChangSize reads back ("バイト", "KB",
-' "MB", "GB").
+' size with three significant digits in the current culture's number format, and the unit that
+' LngChangSize reads back ("バイト", "KB", "MB", "GB").
 Module Shlwapi
     Public Function StrFormatByteSize64A(ByVal qdw As Long, ByRef pszBuf As String, ByVal uiBufSize As Integer) As Integer
         If qdw < 1024 Then
@@ -16,7 +16,7 @@ Module Shlwapi
         Loop
         Dim intDigits As Integer = If(dblSize < 10, 2, If(dblSize < 100, 1, 0))
         dblSize = Math.Floor(dblSize * 10 ^ intDigits) / 10 ^ intDigits
-        pszBuf = dblSize.ToString("F" & intDigits, Globalization.CultureInfo.InvariantCulture) & " " & units(intUnit)
+        pszBuf = dblSize.ToString("F" & intDigits) & " " & units(intUnit)
         Return pszBuf.Length
     End Function
 End Module
