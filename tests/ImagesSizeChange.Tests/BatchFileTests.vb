@@ -8,9 +8,7 @@ Public Class BatchFileTests
 
     Public Sub New()
         ResetState()
-        Assert.True(mdlMain.Main({"isc_pro.exe"}))
-        m_objMain = Global.Images_Size_Change.My.MyProject.Forms.FclsMain
-        m_objMain.Show()
+        m_objMain = StartMainWindow()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

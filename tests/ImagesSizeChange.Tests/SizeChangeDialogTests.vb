@@ -8,13 +8,8 @@ Public Class SizeChangeDialogTests
 
     Public Sub New()
         ResetState()
-        Assert.True(mdlMain.Main({"isc_pro.exe"}))
-        m_objMain = Global.Images_Size_Change.My.MyProject.Forms.FclsMain
-        m_objMain.Show()
-        MakeImage(Path.Combine(m_strFolder, "wide.png"), 200, 100)
-        MakeImage(Path.Combine(m_strFolder, "tall.png"), 100, 200)
-        Dim objData As New DataObject(DataFormats.FileDrop, {Path.Combine(m_strFolder, "wide.png"), Path.Combine(m_strFolder, "tall.png")})
-        m_objMain.GetType().GetMethod("LvwSelectFile_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_objMain, {m_objMain.lvwSelectFile, New DragEventArgs(objData, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+        m_objMain = StartMainWindow()
+        Drop(m_objMain, MakeImage(Path.Combine(m_strFolder, "wide.png"), 200, 100), MakeImage(Path.Combine(m_strFolder, "tall.png"), 100, 200))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -110,11 +110,6 @@ Public Class StartTests
         ResetState()
     End Sub
 
-    Private Shared Sub Drop(ByVal objForm As FclsMain, ByVal ParamArray strPaths() As String)
-        Dim objData As New DataObject(DataFormats.FileDrop, strPaths)
-        objForm.GetType().GetMethod("LvwSelectFile_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objForm, {objForm.lvwSelectFile, New DragEventArgs(objData, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
-    End Sub
-
     <Fact>
     Public Sub TheMainWindowListsTheImagesAddedToIt()
         Dim strIn As String = NewFolder()

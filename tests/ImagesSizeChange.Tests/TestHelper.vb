@@ -90,6 +90,20 @@ Friend Module TestFiles
         GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objToolBar, {New ToolBarButtonClickEventArgs(objToolBar.Buttons(intButton))})
     End Sub
 
+    ''' <summary>Starts the program with no arguments and shows its main window, as Sub Main does.</summary>
+    Public Function StartMainWindow() As FclsMain
+        Assert.True(mdlMain.Main({"isc_pro.exe"}))
+        Dim objMain As FclsMain = Global.Images_Size_Change.My.MyProject.Forms.FclsMain
+        objMain.Show()
+        Return objMain
+    End Function
+
+    ''' <summary>Drops files and folders on the main window's list.</summary>
+    Public Sub Drop(ByVal objMain As FclsMain, ByVal ParamArray strPaths() As String)
+        Dim objData As New DataObject(DataFormats.FileDrop, strPaths)
+        objMain.GetType().GetMethod("LvwSelectFile_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objMain, {objMain.lvwSelectFile, New DragEventArgs(objData, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+    End Sub
+
     ''' <summary>Types a path into Mono's open or save dialog and presses its OK button.</summary>
     Public Sub AnswerFileDialog(ByVal objForm As Form, ByVal strPath As String)
         objForm.Controls.OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = strPath

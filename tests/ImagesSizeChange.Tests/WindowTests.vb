@@ -7,13 +7,8 @@ Public Class WindowTests
 
     Public Sub New()
         ResetState()
-        Assert.True(mdlMain.Main({"isc_pro.exe"}))
-        m_objMain = Global.Images_Size_Change.My.MyProject.Forms.FclsMain
-        MakeImage(Path.Combine(m_strFolder, "one.png"), 40, 20)
-        MakeImage(Path.Combine(m_strFolder, "two.png"), 20, 40)
-        m_objMain.Show()
-        Dim objData As New DataObject(DataFormats.FileDrop, {Path.Combine(m_strFolder, "one.png"), Path.Combine(m_strFolder, "two.png")})
-        m_objMain.GetType().GetMethod("LvwSelectFile_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_objMain, {m_objMain.lvwSelectFile, New DragEventArgs(objData, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+        m_objMain = StartMainWindow()
+        Drop(m_objMain, MakeImage(Path.Combine(m_strFolder, "one.png"), 40, 20), MakeImage(Path.Combine(m_strFolder, "two.png"), 20, 40))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
