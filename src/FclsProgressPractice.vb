@@ -141,12 +141,6 @@ Public Class FclsProgressPractice
                     End If
                 End If
 
-                ' A CMYK source is converted to RGB in the tmp folder first.
-                If CMYKCheck(strFile) Then
-                    Dim strTmp As String = g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, p1))
-                    If CMYKConvert(strFile, strTmp) = "" Then strFile = strTmp
-                End If
-
                 ' intNum is the column, so the CSV rows' g_strInsertData apply.
                 Dim intA() As Integer = {intSize(0), intSize(1)}
                 Dim strError As String = MakeImg("", 1, p1, strFile, ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, p1), strFileName, strSFol, intA, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")

@@ -1376,13 +1376,9 @@ Public Class FclsSizeChange
         If intData(3) = 6 Then intSize = New Integer() {intData(9), intData(9)}
         If Directory.Exists(g_strDataPath & "tmp") = False Then Directory.CreateDirectory(g_strDataPath & "tmp")
         ' Each side has its own tmp file, named after the source without its extension.
-        Dim strSource As String = g_strSelPath(0, m_intNum)
         Dim strSavePath As String = g_strDataPath & "tmp\" & strSide & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intNum))
-        If CMYKCheck(strSource) Then
-            If CMYKConvert(strSource, strSavePath) = "" Then strSource = strSavePath
-        End If
         Dim strFileName As String = ""
-        Dim strMsg As String = MakeImg("", 0, m_intNum, strSource, encInfo, encParams, objBrush, intData(4), intData(3), intData(0), g_strSelPath(1, m_intNum), strFileName, strSavePath, intSize, intData(5), intData(6), g_intDPI, intPoint(0), intPoint(1), intPoint(2), intPoint(3), intPoint(4), intData(0) = 3 And Me.chkTransparent.Checked, "")
+        Dim strMsg As String = MakeImg("", 0, m_intNum, g_strSelPath(0, m_intNum), encInfo, encParams, objBrush, intData(4), intData(3), intData(0), g_strSelPath(1, m_intNum), strFileName, strSavePath, intSize, intData(5), intData(6), g_intDPI, intPoint(0), intPoint(1), intPoint(2), intPoint(3), intPoint(4), intData(0) = 3 And Me.chkTransparent.Checked, "")
         If strMsg <> "" Then
             MsgBox("画像のサイズ変更処理でエラーが発生しました。" & vbNewLine & "エラー内容：" & strMsg, MsgBoxStyle.Critical, Me.Text)
             Exit Sub

@@ -72,7 +72,11 @@ RollBack:
                             ' Every other property item is copied.
                             If (mypi.Id = &H11A Or mypi.Id = &H11B) And mypi.Type = 5 Then
                             Else
-                                _imgBitmap.SetPropertyItem(mypi)
+                                ' A graphics library that refuses the property leaves it out.
+                                Try
+                                    _imgBitmap.SetPropertyItem(mypi)
+                                Catch ex As NotSupportedException
+                                End Try
                             End If
                         Next
                     End If
@@ -133,10 +137,10 @@ canExit:
                     ' A colour without ":" is read as white, as FclsMarginSetUp reads it.
                     If InStr(g_strMargin(0), ":") = 0 Then g_strMargin(0) = "255:255:255"
                     _PosMgn = GetDrawPosition(Before_Img, g_strMargin(0), g_strMargin(1), g_strMargin(2), g_strMargin(3), g_strMargin(4), CInt(g_strMargin(5)), CInt((g_strMargin(7))))
-                    ' A negative draw offset crops. With _PosMgn(2) = 9 the image is drawn at x =
+                    ' A negative draw offset crops. With _PosMgn(2) = 10 the image is drawn at x =
                     ' -10, so its first 10 columns fall outside poImage.
-                    Dim xMgn As Integer = (_PosMgn(2) + 1) * -1
-                    Dim yMgn As Integer = (_PosMgn(0) + 1) * -1
+                    Dim xMgn As Integer = _PosMgn(2) * -1
+                    Dim yMgn As Integer = _PosMgn(0) * -1
                     Dim wMgn As Integer = Before_Img.Width - _PosMgn(2) - _PosMgn(3)
                     Dim hMgn As Integer = Before_Img.Height - _PosMgn(0) - _PosMgn(1)
 
@@ -523,7 +527,10 @@ canExit:
                             mypi = Before_Img.PropertyItems(ii)
                             If (mypi.Id = &H11A Or mypi.Id = &H11B) And mypi.Type = 5 Then
                             Else
-                                After_Img.SetPropertyItem(mypi)
+                                Try
+                                    After_Img.SetPropertyItem(mypi)
+                                Catch ex As NotSupportedException
+                                End Try
                             End If
                         Next
                     End If
@@ -588,15 +595,16 @@ canExit:
                         ' The four flips cancel out. Rotate180, FlipX, Rotate180, FlipX leave
                         ' Before_Img back in its original orientation, and that is the orientation
                         ' scaled into After_Img3 below. Changing or removing one flip leaves the
-                        ' final image mirrored or upside down.
+                        ' final image mirrored or upside down. A copy is drawn before each flip, as
+                        ' libgdiplus can abort when it rotates a bitmap that has just been drawn.
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(Before_Img, 0, 0, intW, inttH)
+                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, 0, intW, inttH)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                        objGraphics2.DrawImage(Before_Img, intW, 0, intW, inttH)
+                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), intW, 0, intW, inttH)
 
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(Before_Img, 0, inttH, intW, inttH)
+                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, inttH, intW, inttH)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
                         objGraphics2.DrawImage(Before_Img, intW, inttH, intW, inttH)
@@ -701,13 +709,13 @@ canExit:
                         ' Same four flips as the other branch. After the last FlipX, Before_Img is
                         ' upright again for the scale step below.
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(Before_Img, 0, 0, Before_Img.Width, Before_Img.Height)
+                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, 0, Before_Img.Width, Before_Img.Height)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                        objGraphics2.DrawImage(Before_Img, Before_Img.Width, 0, Before_Img.Width, Before_Img.Height)
+                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), Before_Img.Width, 0, Before_Img.Width, Before_Img.Height)
 
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(Before_Img, 0, Before_Img.Height, Before_Img.Width, Before_Img.Height)
+                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, Before_Img.Height, Before_Img.Width, Before_Img.Height)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
                         objGraphics2.DrawImage(Before_Img, Before_Img.Width, Before_Img.Height, Before_Img.Width, Before_Img.Height)
@@ -1132,10 +1140,15 @@ canExit:
             ' put back afterwards, so that each item gets only its own.
             Dim strWriteCom As String = g_strWriteCom, strText As String = g_strText(0)
             Dim strWriteImg As String = g_strWriteImg, strImg As String = g_strImg(0)
+            ' A CMYK source is converted to RGB in the tmp folder first.
+            If CMYKCheck(strFilePath) Then
+                Dim strTmp As String = g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(strFilePath)
+                If CMYKConvert(strFilePath, strTmp) = "" Then strFilePath = strTmp
+            End If
             Dim strMsg As String = StrImgSave(strKind, strFilePath, intMethod, intType, intSize, intKind, strFileName, strAngle, encInfo, encParams, objMyBrush, intFlg, strSavePath, intNum, intCaseSmall, intCaseBig, intDPI, intPoint0, intPoint1, intPoint2, intPoint3, intPoint4, blnTransparent)
             g_strWriteCom = strWriteCom : g_strText(0) = strText
             g_strWriteImg = strWriteImg : g_strImg(0) = strImg
-            If strMsg = "" And intKind = 1 And g_blnWebp Then
+            If strMsg = "" And intFlg = 1 And intKind = 1 And g_blnWebp Then
                 Using objWebp As SixLabors.ImageSharp.Image = SixLabors.ImageSharp.Image.Load(strSavePath)
                     SixLabors.ImageSharp.ImageExtensions.SaveAsWebp(objWebp, Path.ChangeExtension(strSavePath, ".webp"))
                 End Using

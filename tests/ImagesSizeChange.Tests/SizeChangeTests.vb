@@ -41,8 +41,9 @@ Public Class SizeChangeTests
         ' The 80 x 40 content fills the output with no white border.
         Using objBmp As New Bitmap(strOut)
             Assert.Equal(New Size(80, 40), objBmp.Size)
-            Assert.Equal(Color.Blue.ToArgb(), objBmp.GetPixel(40, 20).ToArgb())
-            Assert.True(objBmp.GetPixel(78, 38).B > 200 And objBmp.GetPixel(78, 38).R < 60)
+            For Each objPoint As Point In {New Point(0, 0), New Point(40, 20), New Point(79, 39)}
+                Assert.Equal(Color.Blue.ToArgb(), objBmp.GetPixel(objPoint.X, objPoint.Y).ToArgb())
+            Next
         End Using
     End Sub
 
@@ -54,14 +55,15 @@ Public Class SizeChangeTests
         g_strSelPath(3, 0) = "50" : g_strSelPath(4, 0) = "50" : g_strSelPath(5, 0) = "PNG"
         Dim objParams As New Imaging.EncoderParameters
         objParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, 90L)
-        For Each blnWebp As Boolean In {False, True}
-            g_blnWebp = blnWebp
-            Dim strOut As String = NewFolder() & Path.DirectorySeparatorChar
+        ' Case 0 has the box off, case 1 saves, case 2 is a preview (intFlg 0): only case 1 gets a copy.
+        For intCase As Integer = 0 To 2
+            g_blnWebp = intCase > 0
+            Dim strOut As String = NewFolder() & Path.DirectorySeparatorChar & If(intCase = 2, "w", "")
             Dim strName As String = "w.jpg"
-            Assert.Equal("", MakeImg("", 1, 0, strFile, GetEncoderInfo("image/jpeg"), objParams, New SolidBrush(Color.White), 0, 3, 1, "0", strName, strOut, {40, 40}, 0, 0, 72, 1, 2, 2, 5, 5, False, ""))
+            Assert.Equal("", MakeImg("", If(intCase = 2, 0, 1), 0, strFile, GetEncoderInfo("image/jpeg"), objParams, New SolidBrush(Color.White), 0, 3, 1, "0", strName, strOut, {40, 40}, 0, 0, 72, 1, 2, 2, 5, 5, False, ""))
             Dim strWebp As String = Path.ChangeExtension(strOut, ".webp")
-            Assert.Equal(blnWebp, File.Exists(strWebp))
-            If blnWebp Then Assert.Equal("WEBP", Text.Encoding.ASCII.GetString(File.ReadAllBytes(strWebp), 8, 4))
+            Assert.Equal(intCase = 1, File.Exists(strWebp))
+            If intCase = 1 Then Assert.Equal("WEBP", Text.Encoding.ASCII.GetString(File.ReadAllBytes(strWebp), 8, 4))
         Next
         g_blnWebp = False
     End Sub

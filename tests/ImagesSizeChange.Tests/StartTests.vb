@@ -36,6 +36,26 @@ Public Class StartTests
         Assert.StartsWith("エラーが発生しましたので処理を中止しました。", strErr)
     End Sub
 
+    ''' <summary>A CMYK JPEG, metadata kept with Exif on (a PNG's gamma, a camera JPEG's tags), and method 8.</summary>
+    <Theory>
+    <InlineData("cmyk.jpg", "7", "0", True)>
+    <InlineData("", "7", "1", False)>
+    <InlineData("exif6.jpg", "8", "1", False)>
+    Public Sub ParameterModeConvertsWhatTheGraphicsLibraryAloneCannot(ByVal strData As String, ByVal strMethod As String, ByVal strExif As String, ByVal blnRed As Boolean)
+        Dim strIn As String = NewFolder()
+        If strData = "" Then MakeImage(Path.Combine(strIn, "a.png"), 60, 40) Else File.Copy(Path.Combine("data", strData), Path.Combine(strIn, strData))
+        Dim strOut As String = NewFolder()
+
+        Assert.False(mdlMain.Main({"isc_pro.exe", strIn, strOut, ",_s", "3", "90", "100", "0", strMethod, "0", "0", "72", "255,255,255", "0", strExif, "0", "0"}))
+
+        Assert.False(File.Exists(Path.Combine(strOut, "err.txt")))
+        Using objBmp As New Bitmap(Directory.GetFiles(strOut).Single())
+            Dim objPixel As Color = objBmp.GetPixel(objBmp.Width \ 2, objBmp.Height \ 2)
+            Assert.Equal(blnRed, objPixel.R > 200 And objPixel.B < 60)
+            Assert.Equal(Not blnRed, objPixel.B > 200 And objPixel.R < 60)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("1", "abc", "3")>
     <InlineData("1", "5:50", "4")>
