@@ -22,7 +22,8 @@ Partial Public Class FclsCSVFrom
         txtWidth.Text = g_strBgWidth
         txtHeight.Text = g_strBgHeight
         txtRate.Text = g_strRate
-        cboType.SelectedIndex = g_intType
+        ' The CSV list has the types 0 to 6.
+        cboType.SelectedIndex = Math.Min(g_intType, 6)
         cboMethod.SelectedIndex = g_intMethod
         cboKind.SelectedIndex = g_intKind
         txtQuality.Text = g_strQuality
@@ -130,14 +131,8 @@ Partial Public Class FclsCSVFrom
     End Sub
 
     Private Sub BtnSizeDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSizeDetail.Click
-        ' Type 7 has its own detail form, as in FclsSizeChange.
         g_intType = cboType.SelectedIndex
-        Dim frm1 As Form
-        If g_intType = 7 Then
-            frm1 = New FclsSizeDetail2
-        Else
-            frm1 = New FclsSizeDetail
-        End If
+        Dim frm1 As New FclsSizeDetail
         frm1.StartPosition = FormStartPosition.CenterScreen
         frm1.ShowInTaskbar = False
         frm1.ShowDialog(Me)
@@ -152,23 +147,19 @@ Partial Public Class FclsCSVFrom
     End Sub
 
     Private Sub CboType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboType.SelectedIndexChanged
-        ' Type 4 takes width and height, type 6 a rate, type 7 no size, the others one size.
+        ' Type 4 takes width and height, type 6 a rate, the others one size.
         pnlSize.Visible = (cboType.SelectedIndex = 4)
         pnlRate.Visible = (cboType.SelectedIndex = 6)
-        txtSize.Visible = (cboType.SelectedIndex <> 6 And cboType.SelectedIndex <> 7)
+        txtSize.Visible = (cboType.SelectedIndex <> 6)
         lblPx.Visible = txtSize.Visible
         btnSizeDetail.Visible = (cboType.SelectedIndex <> 6)
         If cboType.SelectedIndex = 6 Then
             lblSize.Text = "縮小率"
-        ElseIf cboType.SelectedIndex = 7 Then
-            lblSize.Text = "余白を加えて正方形にします"
         Else
             lblSize.Text = "サイズ"
         End If
         If cboType.SelectedIndex = 4 Then
             btnSizeDetail.Location = New Point(pnlSize.Left + pnlSize.Width, m_intDetailBt_T)
-        ElseIf cboType.SelectedIndex = 7 Then
-            btnSizeDetail.Location = New Point(lblSize.Left + lblSize.Width, m_intDetailBt_T)
         Else
             btnSizeDetail.Location = New Point(m_intDetailBt_L, m_intDetailBt_T)
         End If

@@ -83,6 +83,8 @@ Public Class FclsMain
         lvwSelectFile.Items.Clear()
         iltSelectThum.Images.Clear()
         iltSelectThum.ImageSize = New Size(g_intThumSize, g_intThumSize)
+        ' Mono's image list copies the images added to it only once its handle exists.
+        Dim objHandle As IntPtr = iltSelectThum.Handle
         If g_intFileFlg = -1 Then
             lvwSelectFile.View = View.LargeIcon
         Else
@@ -155,6 +157,7 @@ Public Class FclsMain
         If g_intSNum < 0 Then Exit Sub
         Dim frm As New FclsSizeChange
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub MnuPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPreview.Click
@@ -163,12 +166,14 @@ Public Class FclsMain
         If lvwSelectFile.SelectedIndices.Count > 0 Then g_intPreImg = lvwSelectFile.SelectedIndices(0)
         Dim frm As New FclsPreview With {.Width = g_intPreFormWidth, .Height = g_intPreFormHeight}
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub MnuReName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuReName.Click
         If g_intSNum < 0 Then Exit Sub
         Dim frm As New FclsReName
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The paths may have changed on disk as well as the names.
         SetList()
     End Sub
@@ -176,16 +181,19 @@ Public Class FclsMain
     Private Sub MnuCSVFrom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCSVFrom.Click
         Dim frm As New FclsCSVFrom
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub MnuMakeBatchFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMakeBatchFile.Click
         Dim frm As New FclsMakeBatchFile
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub MnuVersion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVersion.Click
         Dim frm As New FclsVersion
         frm.ShowDialog(Me)
+        frm.Dispose()
         Me.Text = g_strTitle
     End Sub
 #End Region

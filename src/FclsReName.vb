@@ -120,6 +120,8 @@ Public Class FclsReName
         Else
 
             ' The dialog closes only on success. On error it stays open and is enabled again.
+            ' A disabled form ignores Close, so it is enabled first.
+            Me.Enabled = True
             Me.Close()
 
         End If

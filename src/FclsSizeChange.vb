@@ -223,7 +223,6 @@ Public Class FclsSizeChange
         ChkWebp.Checked = g_blnWebp
 
         'JPEG時の画質
-        Me.tkbQuality.Value = Integer.Parse(g_strQuality)
         Me.txtQuality.Text = g_strQuality     'サイズ変更後の画質（JPEG時のみ有効
         Me.txtDpi.Text = g_intDPI.ToString()             '解像度
         Me.txtQuality.ContextMenu = New ContextMenu
@@ -733,6 +732,7 @@ Public Class FclsSizeChange
         ' Later writes through either name change both.
         g_intPoint = m_intLPoint
         Me.pnlBgColor.BackColor = m_BgClrL          '背景色
+        m_strColor = m_BgClrL.R.ToString & "," & m_BgClrL.G.ToString & "," & m_BgClrL.B.ToString()
     End Sub
 
     Private Sub BtnComp2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComp2.Click
@@ -760,6 +760,7 @@ Public Class FclsSizeChange
         Me.tkbRate.Value = m_intRData(9)        '縮小率
         g_intPoint = m_intRPoint
         Me.pnlBgColor.BackColor = m_BgClrR          '背景色
+        m_strColor = m_BgClrR.R.ToString & "," & m_BgClrR.G.ToString & "," & m_BgClrR.B.ToString()
     End Sub
 #End Region
 
@@ -1389,7 +1390,7 @@ Public Class FclsSizeChange
             picComp.Image = New Bitmap(img)
         End Using
         picComp.Size = picComp.Image.Size
-        lblComp1.Text = strFileName & " （" & CStr(picComp.Image.Width) & " x " & CStr(picComp.Image.Height) & " px）"
+        lblComp1.Text = g_strFName & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intNum)) & g_strLName & Path.GetExtension(strSavePath) & " （" & CStr(picComp.Image.Width) & " x " & CStr(picComp.Image.Height) & " px）"
         lblComp2.Text = "ファイルサイズ：" & StrGetFormatByteSize(bytImage.Length)
     End Sub
 #End Region

@@ -13,15 +13,14 @@ Module mdlCommon
     Public Function GetImageFormat(ByVal strPath As String, ByRef intW As Integer, ByRef intH As Integer, Optional ByRef strAngle As String = "0") As String
 
         Dim strWk As String
-        Dim fsWk As FileStream = Nothing
         Dim imgWk As Image = Nothing
 
         strAngle = 0
         Try
 
             'ファイルを開く
-            fsWk = File.OpenRead(strPath)
-            imgWk = System.Drawing.Image.FromStream(fsWk, False, False)
+            ' Read by path: an image read from a stream gives no property items under libgdiplus.
+            imgWk = System.Drawing.Image.FromFile(strPath)
 
             '画像の横サイズを取得
             intW = imgWk.Width
@@ -80,12 +79,6 @@ Module mdlCommon
             Try
                 'オブジェクトの解放
                 imgWk.Dispose()
-            Catch ex As Exception
-                'ｷｬｯﾁ処理なし
-            End Try
-            Try
-                'ファイルを閉じる
-                fsWk.Close()
             Catch ex As Exception
                 'ｷｬｯﾁ処理なし
             End Try

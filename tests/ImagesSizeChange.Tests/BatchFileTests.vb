@@ -35,6 +35,7 @@ Public Class BatchFileTests
         Dim strIn As String = NewFolder()
         MakeImage(Path.Combine(strIn, "big.png"), 400, 200)
         Dim strOut As String = Path.Combine(NewFolder(), "out dir")
+        g_strColor = "0,128,64"
         Dim strBatch As String = Path.Combine(NewFolder(), "run.bat")
         Dim strMessages As List(Of String) = MakeBatchFile(Sub(objForm)
                                                                objForm.txtInDir.Text = strIn
@@ -60,6 +61,7 @@ Public Class BatchFileTests
         Dim strArgs() As String = Regex.Matches(strLines(0), """([^""]*)""|(\S+)").Cast(Of Match)().Select(Function(x) If(x.Groups(1).Success, x.Groups(1).Value, x.Value)).ToArray()
         Assert.Equal(22, strArgs.Length)
         Assert.Equal({strIn, strOut, ",_small", "3"}, strArgs.Skip(1).Take(4))
+        Assert.Equal("0,128,64", strArgs(12))
         Assert.Equal("2", strArgs(17))
 
         ResetState()

@@ -67,6 +67,8 @@ Public Class CsvTests
 
     <Fact>
     Public Sub ACsvWithNoUsableRowReportsNoData()
+        ' Type 7 was chosen in the size dialog: the CSV list has no such entry.
+        g_intType = 7
         Dim strMessages As List(Of String) = RunCsv(WhiteImage("a.png") & ",only two", Path.Combine(m_strFolder, "missing.png") & ",x,")
         Assert.Equal({"データがありませんでした。"}, strMessages)
         Assert.Empty(Directory.GetFiles(m_strOut))

@@ -62,6 +62,9 @@ Public Class SizeChangeDialogTests
                       objDialog.btnComparison.PerformClick()
                       ' The right side is redrawn at 80, then the left settings are put back.
                       objDialog.txtSize.Text = "80"
+                      ' Blue chosen for the right side, as the colour dialog sets it.
+                      objDialog.pnlBgColor.BackColor = Color.Blue
+                      objDialog.GetType().GetField("m_strColor", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(objDialog, "0,0,255")
                       objDialog.btnComp2.PerformClick()
                       objSizes.Add(objDialog.picComp1.Image.Size)
                       objSizes.Add(objDialog.picComp2.Image.Size)
@@ -71,9 +74,11 @@ Public Class SizeChangeDialogTests
                       strTexts.Add(objDialog.txtSize.Text)
                   End Sub)
         Assert.Equal({New Size(50, 25), New Size(80, 40)}, objSizes)
-        Assert.Contains("50 x 25", strTexts(0))
+        Assert.Equal("wide.png （50 x 25 px）", strTexts(0))
         Assert.Matches("^ファイルサイズ：\d+ バイト$", strTexts(1))
         Assert.Equal("50", strTexts(2))
+        ' Closing keeps the left side's white.
+        Assert.Equal("255,255,255", g_strColor)
     End Sub
 
     <Fact>
@@ -107,6 +112,15 @@ Public Class SizeChangeDialogTests
                       objDialog.btnPractice.PerformClick()
                   End Sub)
         Assert.Equal(New Size(50, 25), ImageSize(Path.Combine(m_strFolder, "small", "wide.png")))
+    End Sub
+
+    <Fact>
+    Public Sub AQualityBelowTheSliderIsKeptAndTheNextOpeningStillLocksTheFreeEdition()
+        RunDialog(Sub(objDialog) objDialog.txtQuality.Text = "5")
+        Assert.Equal("5", g_strQuality)
+        Dim blnLocked As Boolean
+        RunDialog(Sub(objDialog) blnLocked = Not objDialog.chkWriteCom.Enabled)
+        Assert.True(blnLocked)
     End Sub
 
     <Fact>

@@ -136,24 +136,28 @@ Public Class StartTests
         MakeImage(Path.Combine(strIn, "wide.png"), 90, 30)
         MakeImage(Path.Combine(strIn, "tall.jpg"), 20, 60)
         File.WriteAllText(Path.Combine(strIn, "note.txt"), "no image")
+        ' A camera picture whose Exif orientation (6) asks for a quarter turn.
+        File.Copy(Path.Combine("data", "exif6.jpg"), Path.Combine(strIn, "turned.jpg"))
         Dim objMain As FclsMain = Global.Images_Size_Change.My.MyProject.Forms.FclsMain
         objMain.Show()
         Try
             Drop(objMain, strIn)
-            Assert.Equal(2, objMain.lvwSelectFile.Items.Count)
-            Assert.Equal(1, g_intSNum)
+            Assert.Equal(3, objMain.lvwSelectFile.Items.Count)
+            Assert.Equal(2, g_intSNum)
             Assert.Equal(strIn, g_strPath)
             Dim objRow As ListViewItem = objMain.lvwSelectFile.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "tall.jpg")
             Assert.Equal({"tall.jpg", "20", "60"}, {objRow.SubItems(0).Text, objRow.SubItems(1).Text, objRow.SubItems(2).Text})
             Assert.Matches("^\d+ バイト$", objRow.SubItems(3).Text)
             Assert.Equal("JPEG", objRow.SubItems(4).Text)
+            Assert.Equal("1", objMain.lvwSelectFile.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "turned.jpg").SubItems(7).Text)
 
             objMain.mnuThumbnail.PerformClick()
             Assert.Equal(View.LargeIcon, objMain.lvwSelectFile.View)
-            Assert.Equal(2, objMain.iltSelectThum.Images.Count)
+            Assert.All(objMain.iltSelectThum.Images.Cast(Of Image), Sub(x) Assert.Equal(g_intThumSize, x.Width))
+            Assert.Equal(3, objMain.iltSelectThum.Images.Count)
             objMain.mnuThumbnail.PerformClick()
             Assert.Equal(View.Details, objMain.lvwSelectFile.View)
-            Assert.Equal(2, objMain.lvwSelectFile.Items.Count)
+            Assert.Equal(3, objMain.lvwSelectFile.Items.Count)
         Finally
             objMain.Close()
             g_intFileFlg = 1

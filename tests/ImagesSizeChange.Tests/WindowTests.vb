@@ -52,6 +52,29 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub SettingNewNamesChangesTheListOnlyAndClosesTheWindow()
+        Dim objShown As Form = Nothing
+        Dim blnClosed As Boolean
+        Using New ModalAnswer(handler:=Sub(objForm)
+                                           objShown = objForm
+                                           Dim objReName As FclsReName = DirectCast(objForm, FclsReName)
+                                           objReName.btnFile.Checked = True
+                                           objReName.optFile2.Checked = True
+                                           objReName.txtName.Text = "pic"
+                                           objReName.txtBeam.Text = "2"
+                                           objReName.txtStart.Text = "1"
+                                           objReName.btnSetup.PerformClick()
+                                           blnClosed = Not objForm.Visible
+                                       End Sub)
+            m_objMain.mnuReName.PerformClick()
+        End Using
+        Assert.True(blnClosed)
+        Assert.True(objShown.IsDisposed)
+        Assert.Equal({"pic01.png", "pic02.png"}, m_objMain.lvwSelectFile.Items.Cast(Of ListViewItem).Select(Function(x) x.Text))
+        Assert.Equal({"one.png", "two.png"}, Directory.GetFiles(m_strFolder).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x))
+    End Sub
+
+    <Fact>
     Public Sub AWrongSerialLeavesTheFreeEdition()
         Using objAnswer As New ModalAnswer(handler:=Sub(objForm)
                                                         Dim objVersion As FclsVersion = DirectCast(objForm, FclsVersion)
