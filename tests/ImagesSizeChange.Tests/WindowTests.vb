@@ -32,20 +32,33 @@ Public Class WindowTests
         Assert.Equal("one.png", m_objMain.lvwSelectFile.Items(0).Text)
     End Sub
 
-    <Fact>
-    Public Sub RenamingOnDiskMovesTheFilesWithinTheirFolder()
+    ''' <summary>
+    ''' Opens the rename window, asks for the names pic01 and pic02 and presses the button that pickButton
+    ''' picks (変更 or 設定). Returns the message boxes' texts, the window, and whether it had closed itself.
+    ''' </summary>
+    Private Function RunReName(ByVal pickButton As Func(Of FclsReName, Button), ByRef objShown As FclsReName, ByRef blnClosed As Boolean) As List(Of String)
+        Dim objWindow As FclsReName = Nothing
+        Dim blnHidden As Boolean
         Using objAnswer As New ModalAnswer(handler:=Sub(objForm)
-                                                        Dim objReName As FclsReName = DirectCast(objForm, FclsReName)
-                                                        objReName.btnFile.Checked = True
-                                                        objReName.optFile2.Checked = True
-                                                        objReName.txtName.Text = "pic"
-                                                        objReName.txtBeam.Text = "2"
-                                                        objReName.txtStart.Text = "1"
-                                                        objReName.btnReName.PerformClick()
+                                                        objWindow = DirectCast(objForm, FclsReName)
+                                                        objWindow.btnFile.Checked = True
+                                                        objWindow.optFile2.Checked = True
+                                                        objWindow.txtName.Text = "pic"
+                                                        objWindow.txtBeam.Text = "2"
+                                                        objWindow.txtStart.Text = "1"
+                                                        pickButton(objWindow).PerformClick()
+                                                        blnHidden = Not objWindow.Visible
                                                     End Sub)
             m_objMain.mnuReName.PerformClick()
-            Assert.Contains("ファイル名を変更しました。", objAnswer.Messages)
+            objShown = objWindow
+            blnClosed = blnHidden
+            Return objAnswer.Messages
         End Using
+    End Function
+
+    <Fact>
+    Public Sub RenamingOnDiskMovesTheFilesWithinTheirFolder()
+        Assert.Contains("ファイル名を変更しました。", RunReName(Function(x) x.btnReName, Nothing, False))
         Assert.Equal({"pic01.png", "pic02.png"}, Directory.GetFiles(m_strFolder).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x))
         Assert.Equal(Path.Combine(m_strFolder, "pic02.png"), g_strSelPath(0, 1))
         Assert.Equal({"pic01.png", "pic02.png"}, m_objMain.lvwSelectFile.Items.Cast(Of ListViewItem).Select(Function(x) x.Text))
@@ -53,21 +66,9 @@ Public Class WindowTests
 
     <Fact>
     Public Sub SettingNewNamesChangesTheListOnlyAndClosesTheWindow()
-        Dim objShown As Form = Nothing
+        Dim objShown As FclsReName = Nothing
         Dim blnClosed As Boolean
-        Using New ModalAnswer(handler:=Sub(objForm)
-                                           objShown = objForm
-                                           Dim objReName As FclsReName = DirectCast(objForm, FclsReName)
-                                           objReName.btnFile.Checked = True
-                                           objReName.optFile2.Checked = True
-                                           objReName.txtName.Text = "pic"
-                                           objReName.txtBeam.Text = "2"
-                                           objReName.txtStart.Text = "1"
-                                           objReName.btnSetup.PerformClick()
-                                           blnClosed = Not objForm.Visible
-                                       End Sub)
-            m_objMain.mnuReName.PerformClick()
-        End Using
+        RunReName(Function(x) x.btnSetup, objShown, blnClosed)
         Assert.True(blnClosed)
         Assert.True(objShown.IsDisposed)
         Assert.Equal({"pic01.png", "pic02.png"}, m_objMain.lvwSelectFile.Items.Cast(Of ListViewItem).Select(Function(x) x.Text))
