@@ -595,16 +595,15 @@ canExit:
                         ' The four flips cancel out. Rotate180, FlipX, Rotate180, FlipX leave
                         ' Before_Img back in its original orientation, and that is the orientation
                         ' scaled into After_Img3 below. Changing or removing one flip leaves the
-                        ' final image mirrored or upside down. A copy is drawn before each flip, as
-                        ' libgdiplus can abort when it rotates a bitmap that has just been drawn.
+                        ' final image mirrored or upside down.
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, 0, intW, inttH)
+                        DrawCopy(objGraphics2, Before_Img, 0, 0, intW, inttH)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), intW, 0, intW, inttH)
+                        DrawCopy(objGraphics2, Before_Img, intW, 0, intW, inttH)
 
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, inttH, intW, inttH)
+                        DrawCopy(objGraphics2, Before_Img, 0, inttH, intW, inttH)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
                         objGraphics2.DrawImage(Before_Img, intW, inttH, intW, inttH)
@@ -709,13 +708,13 @@ canExit:
                         ' Same four flips as the other branch. After the last FlipX, Before_Img is
                         ' upright again for the scale step below.
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, 0, Before_Img.Width, Before_Img.Height)
+                        DrawCopy(objGraphics2, Before_Img, 0, 0, Before_Img.Width, Before_Img.Height)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), Before_Img.Width, 0, Before_Img.Width, Before_Img.Height)
+                        DrawCopy(objGraphics2, Before_Img, Before_Img.Width, 0, Before_Img.Width, Before_Img.Height)
 
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        objGraphics2.DrawImage(CType(Before_Img.Clone(), Bitmap), 0, Before_Img.Height, Before_Img.Width, Before_Img.Height)
+                        DrawCopy(objGraphics2, Before_Img, 0, Before_Img.Height, Before_Img.Width, Before_Img.Height)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
                         objGraphics2.DrawImage(Before_Img, Before_Img.Width, Before_Img.Height, Before_Img.Width, Before_Img.Height)
@@ -1158,6 +1157,13 @@ canExit:
             Return ex.Message
         End Try
     End Function
+
+    ''' <summary>Draws a copy of objBmp, as libgdiplus can abort when it rotates a bitmap that has just been drawn.</summary>
+    Private Sub DrawCopy(ByVal objGraphics As Graphics, ByVal objBmp As Bitmap, ByVal intX As Integer, ByVal intY As Integer, ByVal intW As Integer, ByVal intH As Integer)
+        Using objCopy As Bitmap = CType(objBmp.Clone(), Bitmap)
+            objGraphics.DrawImage(objCopy, intX, intY, intW, intH)
+        End Using
+    End Sub
 
     ''' <summary>
     ''' Finds the margin of the colour strColor ("R:G:B") on each side whose start position is above 0.
