@@ -46,15 +46,10 @@ Partial Public Class FclsCSVFrom
             chkDeleteMargin.Enabled = False
         End If
 
-        ' The background colour is "R,G,B" or a colour name such as the default "White".
+        ' A colour name such as the default "White" is kept as "R,G,B".
         m_strColor = g_strColor
-        strList = Split(m_strColor, ",")
-        If UBound(strList) = 2 Then
-            pnlBgColor.BackColor = Drawing.Color.FromArgb(Integer.Parse(strList(0)), Integer.Parse(strList(1)), Integer.Parse(strList(2)))
-        Else
-            pnlBgColor.BackColor = Drawing.ColorTranslator.FromHtml(m_strColor)
-            m_strColor = pnlBgColor.BackColor.R.ToString & "," & pnlBgColor.BackColor.G.ToString & "," & pnlBgColor.BackColor.B.ToString
-        End If
+        pnlBgColor.BackColor = ColorFromSetting(m_strColor)
+        If UBound(Split(m_strColor, ",")) <> 2 Then m_strColor = pnlBgColor.BackColor.R.ToString & "," & pnlBgColor.BackColor.G.ToString & "," & pnlBgColor.BackColor.B.ToString
 
         '＜文字の設定＞ (g_strText, as FclsWriteCom reads it; the opacities are 0 to 255 here)
         m_strText = CType(g_strText.Clone(), String())

@@ -33,13 +33,7 @@ Public Class FclsMakeBatchFile
         txtPoint2.Text = g_intPoint(2).ToString
         txtPoint3.Text = g_intPoint(3).ToString
         txtPoint4.Text = g_intPoint(4).ToString
-        ' The background colour is "R,G,B" or a colour name such as the default "White".
-        Dim strList() As String = Split(g_strColor, ",")
-        If UBound(strList) = 2 Then
-            pnlBgColor.BackColor = Color.FromArgb(Integer.Parse(strList(0)), Integer.Parse(strList(1)), Integer.Parse(strList(2)))
-        Else
-            pnlBgColor.BackColor = ColorTranslator.FromHtml(g_strColor)
-        End If
+        pnlBgColor.BackColor = ColorFromSetting(g_strColor)
     End Sub
 #End Region
 

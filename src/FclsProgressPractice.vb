@@ -70,22 +70,7 @@ Public Class FclsProgressPractice
                 End If
                 myEncoderParameters.Param(0) = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, CLng(g_strQuality))
             End If
-            If Directory.Exists(g_strDataPath & "tmp") = False Then
-                Directory.CreateDirectory(g_strDataPath & "tmp")
-            End If
-
-            Select Case g_intKind
-                Case 0
-                    strExt = ".bmp"
-                Case 1
-                    strExt = ".jpg"
-                Case 2
-                    strExt = ".gif"
-                Case 3
-                    strExt = ".png"
-                Case Else
-                    strExt = ".tiff"
-            End Select
+            strExt = StrKindExtension(g_intKind)
 
             ' The same sizes as FclsProgressPreview: type 6 the rate, type 4 width and height.
             Dim intSize() As Integer = {g_intSize(2), g_intSize(2)}
@@ -106,19 +91,7 @@ Public Class FclsProgressPractice
 
                 Dim strFile As String = g_strSelPath(0, p1)
                 Dim strFileName As String = g_strFName & Path.GetFileNameWithoutExtension(g_strSelPath(2, p1)) & g_strLName & strExt
-                Dim strSFol As String = g_strSavePath
-                ' Save kind 1 writes next to each source file, inside the subfolder g_strSubFrd
-                ' when one is set, creating it if needed.
-                If g_intSaveKind = 1 Then
-                    strSFol = Strings.Left(strFile, InStrRev(strFile, Path.DirectorySeparatorChar))
-                    If g_strSubFrd <> "" Then
-                        strSFol = strSFol & g_strSubFrd
-                        If Directory.Exists(strSFol) = False Then
-                            Directory.CreateDirectory(strSFol)
-                        End If
-                    End If
-                End If
-                If Strings.Right(strSFol, 1) <> Path.DirectorySeparatorChar Then strSFol = strSFol & Path.DirectorySeparatorChar
+                Dim strSFol As String = StrSaveFolder(strFile)
 
                 ' An existing file is asked about, unless "all" or "none" was answered before.
                 If File.Exists(strSFol & strFileName) Then

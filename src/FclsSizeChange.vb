@@ -1375,7 +1375,6 @@ Public Class FclsSizeChange
         Dim intSize() As Integer = {intData(2), intData(2)}
         If intData(3) = 4 Then intSize = New Integer() {intData(7), intData(8)}
         If intData(3) = 6 Then intSize = New Integer() {intData(9), intData(9)}
-        If Directory.Exists(g_strDataPath & "tmp") = False Then Directory.CreateDirectory(g_strDataPath & "tmp")
         ' Each side has its own tmp file, named after the source without its extension.
         Dim strSavePath As String = g_strDataPath & "tmp\" & strSide & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intNum))
         Dim strFileName As String = ""

@@ -392,7 +392,7 @@ Public Class FclsWriteCom
 
             ' The bitmap holds its file open until disposed. It is disposed below before Finally
             ' deletes the tmp folder.
-            objbmpImg = New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & (New String() {".bmp", ".jpg", ".gif", ".png", ".tiff"})(Math.Min(g_intKind, 4)))
+            objbmpImg = New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & StrKindExtension(g_intKind))
 
             m_intImgWidth = objbmpImg.Width
             m_intImgHeight = objbmpImg.Height

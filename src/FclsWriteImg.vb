@@ -352,7 +352,7 @@ Public Class FclsWriteImg
             ' 待機メッセージが消えるのを待つ
             Application.DoEvents()
             ' 画像選択
-            Dim bmpImg As New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & (New String() {".bmp", ".jpg", ".gif", ".png", ".tiff"})(Math.Min(g_intKind, 4)))
+            Dim bmpImg As New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & StrKindExtension(g_intKind))
             ' 画像幅取得
             m_intImgWidth = bmpImg.Width
             ' 画像高さ取得

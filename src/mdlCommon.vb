@@ -204,6 +204,13 @@ Module mdlCommon
 
     End Function
 
+    ''' <summary>背景色の設定値（"R,G,B" または "White" などの色名）から色を返します</summary>
+    Public Function ColorFromSetting(ByVal strColor As String) As System.Drawing.Color
+        Dim strList() As String = Split(strColor, ",")
+        If UBound(strList) = 2 Then Return System.Drawing.Color.FromArgb(Integer.Parse(strList(0)), Integer.Parse(strList(1)), Integer.Parse(strList(2)))
+        Return System.Drawing.ColorTranslator.FromHtml(strColor)
+    End Function
+
     ''' <summary>アイコンからカーソルを作成します</summary>
     ''' <remarks>Mono takes no icon handle for a cursor, so the cursor is read from the icon's data.</remarks>
     Public Function CursorFromIcon(ByVal objIcon As Icon) As Cursor

@@ -600,19 +600,7 @@ Module mdlMain
                     End If
                     pEncoderParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CInt(g_strQuality))
                 End If
-                Dim strKind As String
-                Select Case g_intKind
-                    Case 0
-                        strKind = ".bmp"
-                    Case 1
-                        strKind = ".jpg"
-                    Case 2
-                        strKind = ".gif"
-                    Case 3
-                        strKind = ".png"
-                    Case Else
-                        strKind = ".tiff"
-                End Select
+                Dim strKind As String = StrKindExtension(g_intKind)
                 Dim intRateSize(1) As Integer
                 ' Type 4 takes the background width and height, type 6 the rate g_strRate, and every
                 ' other type uses g_strSize for both sides.
@@ -652,21 +640,7 @@ Module mdlMain
                     Dim strFile As String = g_strSelPath(0, intC)
                     Dim strOFile As String = Path.GetFileNameWithoutExtension(g_strSelPath(2, intC))
                     strOFile = g_strFName & strOFile & g_strLName & strKind
-                    Dim strSFol As String = g_strSavePath
-                    ' Save kind 1 writes next to each source file, inside the subfolder
-                    ' g_strSubFrd when one is set, creating it if needed. Otherwise every file
-                    ' goes to g_strSavePath.
-                    If g_intSaveKind = 1 Then
-                        strSFol = Left(strFile, InStrRev(strFile, Path.DirectorySeparatorChar))
-                        If g_strSubFrd <> "" Then
-                            strSFol = strSFol & g_strSubFrd
-                            If Directory.Exists(strSFol) = False Then
-                                Directory.CreateDirectory(strSFol)
-                            End If
-                        End If
-                    End If
-                    ' The save folder ends with a path separator in both cases.
-                    If Right(strSFol, 1) <> Path.DirectorySeparatorChar Then strSFol = strSFol & Path.DirectorySeparatorChar
+                    Dim strSFol As String = StrSaveFolder(strFile)
                     Dim intA As Integer() = {intRateSize(0), intRateSize(1)}
 
                     Dim strError As String = MakeImg("", 1, intC, strFile, pImgEinfo, pEncoderParams, pSBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, intC), strOFile, strSFol, intA, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTra, "")
@@ -690,6 +664,42 @@ Module mdlMain
             Return True
         End If
 
+    End Function
+
+    ''' <summary>The extension of the output kind intKind: 0 BMP, 1 JPEG, 2 GIF, 3 PNG, any other TIFF.</summary>
+    Public Function StrKindExtension(ByVal intKind As Integer) As String
+        Select Case intKind
+            Case 0
+                Return ".bmp"
+            Case 1
+                Return ".jpg"
+            Case 2
+                Return ".gif"
+            Case 3
+                Return ".png"
+            Case Else
+                Return ".tiff"
+        End Select
+    End Function
+
+    ''' <summary>The folder that the output of strFile is saved in, ending with a path separator.</summary>
+    Public Function StrSaveFolder(ByVal strFile As String) As String
+        Dim strSFol As String = g_strSavePath
+        ' Save kind 1 writes next to each source file, inside the subfolder
+        ' g_strSubFrd when one is set, creating it if needed. Otherwise every file
+        ' goes to g_strSavePath.
+        If g_intSaveKind = 1 Then
+            strSFol = Left(strFile, InStrRev(strFile, Path.DirectorySeparatorChar))
+            If g_strSubFrd <> "" Then
+                strSFol = strSFol & g_strSubFrd
+                If Directory.Exists(strSFol) = False Then
+                    Directory.CreateDirectory(strSFol)
+                End If
+            End If
+        End If
+        ' The save folder ends with a path separator in both cases.
+        If Right(strSFol, 1) <> Path.DirectorySeparatorChar Then strSFol = strSFol & Path.DirectorySeparatorChar
+        Return strSFol
     End Function
 
 End Module
