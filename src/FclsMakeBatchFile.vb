@@ -64,6 +64,7 @@ Public Class FclsMakeBatchFile
         Dim frm As New FclsSizeDetail
         frm.txtType.Text = cboType.SelectedIndex.ToString
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 #End Region
 
