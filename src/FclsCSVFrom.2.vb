@@ -24,6 +24,8 @@ Partial Public Class FclsCSVFrom
             ' entries that fail the checks are never saved here.
             SaveData()
         End If
+        ' The screen device context taken at load is given back once the window really closes.
+        If Not e.Cancel Then ReleaseDC(hwnd, hdc)
     End Sub
 
 End Class

@@ -218,6 +218,8 @@ Partial Public Class FclsCSVFrom
         Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
         Dim icon1 As Cursor = CursorFromIcon(iconResource)
+        iconResource.Dispose()
+        m_objCursor = icon1
 
         Cursor.Current = icon1
 
@@ -226,6 +228,8 @@ Partial Public Class FclsCSVFrom
 
     Private Sub PnlBgColor_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlBgColor.MouseUp
         Timer1.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
     End Sub
 
     Private Sub BtnFontDialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFontDialog.Click
@@ -308,6 +312,8 @@ Partial Public Class FclsCSVFrom
         Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
         Dim icon2 As Cursor = CursorFromIcon(iconResource)
+        iconResource.Dispose()
+        m_objCursor = icon2
 
         Cursor.Current = icon2
 
@@ -316,6 +322,8 @@ Partial Public Class FclsCSVFrom
 
     Private Sub PnlColor_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlColor.MouseUp
         Timer2.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
     End Sub
 
     Private Sub BtnShadow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShadow.Click
@@ -350,6 +358,8 @@ Partial Public Class FclsCSVFrom
         Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
         Dim icon3 As Cursor = CursorFromIcon(iconResource)
+        iconResource.Dispose()
+        m_objCursor = icon3
 
         Cursor.Current = icon3
 
@@ -358,6 +368,8 @@ Partial Public Class FclsCSVFrom
 
     Private Sub PnlShadow_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlShadow.MouseUp
         Timer3.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
     End Sub
 
     Private Sub TkbComAlpha_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tkbComAlpha.Scroll

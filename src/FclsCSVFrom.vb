@@ -89,6 +89,7 @@ Partial Public Class FclsCSVFrom
     ''' cut them off there.
     ''' </summary>
     Private hdc As IntPtr        'デスクトップのデバイス・コンテキスト
+    Private m_objCursor As Cursor   'スポイトのカーソル（MouseUpで解放）
     ''' <summary>
     ''' Stays Nothing until an array is assigned, so reading Length or an element before that throws
     ''' NullReferenceException. Check for Nothing before indexing.

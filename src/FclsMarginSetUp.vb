@@ -32,6 +32,8 @@ Public Class FclsMarginSetUp
     Private m_blnMoveFlg As Boolean = False
     Private m_intMoveX As Integer = 0
     Private m_intMoveY As Integer = 0
+    ' The eyedropper cursor, from MouseDown on the colour panel until MouseUp releases it.
+    Private m_objCursor As Cursor
 
     Private Sub FclsMarginSetUp_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
@@ -63,6 +65,8 @@ Public Class FclsMarginSetUp
         If Directory.Exists(g_strDataPath & "tmp") Then
             Directory.Delete(g_strDataPath & "tmp", True)
         End If
+        ' The screen device context taken at load is given back; a cancelled close left above.
+        ReleaseDC(hwnd, hdc)
 
     End Sub
 
@@ -214,6 +218,8 @@ Public Class FclsMarginSetUp
         Dim myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim ico As Icon = My.Resources.cur
         Dim cCursor As Cursor = CursorFromIcon(ico)
+        ico.Dispose()
+        m_objCursor = cCursor
         Cursor.Current = cCursor
 
         pnlBgColor.Focus()
@@ -222,6 +228,8 @@ Public Class FclsMarginSetUp
 
     Private Sub PnlBgColor_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlBgColor.MouseUp
         Timer1.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
     End Sub
 
     Private Sub BtnBgColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBgColor.Click
@@ -348,6 +356,7 @@ Public Class FclsMarginSetUp
         ' scroll position is set.
         pnlPreview.AutoScroll = False
 
+        If picBox.Image IsNot Nothing Then picBox.Image.Dispose()
         picBox.Image = Nothing  ' 一旦クリア
         ' This lets the emptied preview paint before the possibly slow load and conversion below.
         Application.DoEvents()  ' ウインドウをカラにする
@@ -539,9 +548,12 @@ Public Class FclsMarginSetUp
         End If
         pnlPreview.AutoScrollPosition = New Point(m_intPnlLeft, m_intPnlTop)
         ' This recentres the picture against the form after a resize, using the same -12 / -81
-        ' form offsets as the first draw in DrawPreview.
-        m_intPicLeft = CInt(Math.Floor((Me.Width - 12 - m_intImgWidth * m_dblScale) / 2))
-        m_intPicTop = CInt(Math.Floor((Me.Height - 81 - m_intImgHeight * m_dblScale) / 2))
+        ' form offsets as the first draw in DrawPreview. The image sizes are already scaled, and a
+        ' picture larger than the form is pinned to 0 as DrawPreview pins it.
+        m_intPicLeft = CInt(Math.Floor((Me.Width - 12 - m_intImgWidth) / 2))
+        m_intPicTop = CInt(Math.Floor((Me.Height - 81 - m_intImgHeight) / 2))
+        If m_intPicLeft < 0 Then m_intPicLeft = 0
+        If m_intPicTop < 0 Then m_intPicTop = 0
         picPreview.Location = New Point(m_intPicLeft, m_intPicTop)
 
     End Sub
@@ -616,9 +628,11 @@ Public Class FclsMarginSetUp
 
         Dim str As String = txtS1.Text
         ' KeyPress blocks non-digits but pasted text can still arrive, so each value is checked
-        ' here. Scan start positions (1 to 4) become at least 1, while buffer, output margin and
-        ' tolerance become 0 when below 1.
-        If IsNumeric(str) = False Then
+        ' here, and text that is no whole number (a decimal, one too large) counts as empty. Scan
+        ' start positions (1 to 4) become at least 1, while buffer, output margin and tolerance
+        ' become 0 when below 1.
+        Dim intNum As Integer
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -627,7 +641,7 @@ Public Class FclsMarginSetUp
         g_strMargin(1) = txtS1.Text
 
         str = txtS2.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -636,7 +650,7 @@ Public Class FclsMarginSetUp
         g_strMargin(2) = txtS2.Text
 
         str = txtS3.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -645,7 +659,7 @@ Public Class FclsMarginSetUp
         g_strMargin(3) = txtS3.Text
 
         str = txtS4.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -655,7 +669,7 @@ Public Class FclsMarginSetUp
 
         ' Unlike the start positions, these three fields fall back to 0 rather than 1.
         str = txtBuffer.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "0"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
@@ -664,7 +678,7 @@ Public Class FclsMarginSetUp
         g_strMargin(5) = txtBuffer.Text
 
         str = txtImgMargin.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "0"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
@@ -673,7 +687,7 @@ Public Class FclsMarginSetUp
         g_strMargin(6) = txtImgMargin.Text
 
         str = txtGosa.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "0"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
@@ -691,11 +705,12 @@ Public Class FclsMarginSetUp
 
         Dim blnFlg As Boolean = False
         Dim str As String
+        Dim intNum As Integer
 
         If g_strMargin(0) <> m_strColor Then blnFlg = True
 
         str = txtS1.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -704,7 +719,7 @@ Public Class FclsMarginSetUp
         If CStr(g_strMargin(1)) <> txtS1.Text Then blnFlg = True
 
         str = txtS2.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -713,7 +728,7 @@ Public Class FclsMarginSetUp
         If CStr(g_strMargin(2)) <> txtS2.Text Then blnFlg = True
 
         str = txtS3.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -722,7 +737,7 @@ Public Class FclsMarginSetUp
         If CStr(g_strMargin(3)) <> txtS3.Text Then blnFlg = True
 
         str = txtS4.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "1"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
@@ -731,7 +746,7 @@ Public Class FclsMarginSetUp
         If CStr(g_strMargin(4)) <> txtS4.Text Then blnFlg = True
 
         str = txtBuffer.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "0"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
@@ -740,7 +755,7 @@ Public Class FclsMarginSetUp
         If CStr(g_strMargin(5)) <> txtBuffer.Text Then blnFlg = True
 
         str = txtImgMargin.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "0"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
@@ -749,7 +764,7 @@ Public Class FclsMarginSetUp
         If CStr(g_strMargin(6)) <> txtImgMargin.Text Then blnFlg = True
 
         str = txtGosa.Text
-        If IsNumeric(str) = False Then
+        If Integer.TryParse(str, intNum) = False Then
             str = "0"
         Else
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"

@@ -11,6 +11,7 @@ Public Class FclsSizeChange
     Private m_intHeight As Integer      ' このフォームの高さ
     Private m_strColor As String        ' 背景色
     Private m_preCursor As Cursor       ' カーソル状態保存用
+    Private m_objCursor As Cursor       ' スポイトのカーソル（MouseUpで解放）
     Private m_intDetailBt_T As Integer  ' 「詳細設定」ボタンの座標（上）
     Private m_intDetailBt_L As Integer  ' 「詳細設定」ボタンの座標（左）
 
@@ -107,7 +108,8 @@ Public Class FclsSizeChange
         Catch ex As Exception
 
         End Try
-
+        ' The screen device context taken at load is given back.
+        ReleaseDC(hwnd, hdc)
 
     End Sub
 #End Region
@@ -480,11 +482,15 @@ Public Class FclsSizeChange
         Dim objIcon As Icon
         objIcon = My.Resources.cur
         Dim objCursor As Cursor = CursorFromIcon(objIcon)
+        objIcon.Dispose()
+        m_objCursor = objCursor
         Cursor.Current = objCursor
         Me.pnlBgColor.Focus()
     End Sub
     Private Sub PnlBgColor_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlBgColor.MouseUp
         Timer1.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
     End Sub
 #End Region
 

@@ -54,6 +54,8 @@ Public Class FclsWriteCom
     Private m_blnMoveFlg As Boolean = False
     Private m_intMoveX As Integer = 0
     Private m_intMoveY As Integer = 0
+    ' The eyedropper cursor, from MouseDown on a colour panel until MouseUp releases it.
+    Private m_objCursor As Cursor
 
     '画像枚数
     Private m_intMax As Integer = -1
@@ -87,6 +89,8 @@ Public Class FclsWriteCom
                 e.Cancel = True
             End If
         End If
+        ' The screen device context taken at load is given back once the window really closes.
+        If Not e.Cancel Then ReleaseDC(hwnd, hdc)
 
     End Sub
 
@@ -843,6 +847,8 @@ Public Class FclsWriteCom
         'カーソル変更
         ic = My.Resources.cur
         mc = CursorFromIcon(ic)
+        ic.Dispose()
+        m_objCursor = mc
         Cursor.Current = mc
 
         pnlColor.Focus()
@@ -851,6 +857,8 @@ Public Class FclsWriteCom
     Private Sub PnlColor_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlColor.MouseUp
 
         Timer1.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
 
     End Sub
 
@@ -905,6 +913,8 @@ Public Class FclsWriteCom
         'カーソル変更
         ic = My.Resources.cur
         mc = CursorFromIcon(ic)
+        ic.Dispose()
+        m_objCursor = mc
         Cursor.Current = mc
 
         pnlShadow.Focus()
@@ -914,6 +924,8 @@ Public Class FclsWriteCom
     Private Sub PnlShadow_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlShadow.MouseUp
 
         Timer2.Stop()
+        Cursor.Current = Cursors.Default
+        m_objCursor.Dispose()
 
     End Sub
 
