@@ -90,7 +90,7 @@ Partial Public Class FclsCSVFrom
         strList = Split(m_strImg(3) & ":", ":")
         txtImgSpace1.Text = If(IsNumeric(strList(0)), strList(0), "10")
         txtImgSpace2.Text = If(IsNumeric(strList(1)), strList(1), "10")
-        If IsNumeric(m_strImg(4)) AndAlso Integer.Parse(m_strImg(4)) >= 10 AndAlso Integer.Parse(m_strImg(4)) <= 100 Then
+        If Integer.TryParse(m_strImg(4), Nothing) AndAlso Integer.Parse(m_strImg(4)) >= 10 AndAlso Integer.Parse(m_strImg(4)) <= 100 Then
             tkbImgAlpha.Value = Integer.Parse(m_strImg(4))
         End If
         txtImgAlpha.Text = tkbImgAlpha.Value.ToString
@@ -419,7 +419,9 @@ Partial Public Class FclsCSVFrom
     ''' <remarks></remarks>
     Private Function StrInputCheck() As String
         ' Returns only the first failing check's message, or "" when everything passes.
-        ' BtnPractice_Click then appends the folder and CSV checks to this result.
+        ' BtnPractice_Click then appends the folder and CSV checks to this result. Text that
+        ' IsNumeric takes but that is no whole number (a decimal, one too large) leaves the value
+        ' at 0 from TryParse (-1 for the line break), so the range checks refuse it.
         Dim strErrMsg As String
 
         'サイズ
@@ -430,7 +432,8 @@ Partial Public Class FclsCSVFrom
 
             If IsNumeric(txtWidth.Text) = False Then Return "幅に数値以外が指定されています。"
 
-            Dim intNum As Integer = Integer.Parse(txtWidth.Text)
+            Dim intNum As Integer
+            Integer.TryParse(txtWidth.Text, intNum)
 
             ' Width, height and single-size values share the range 5 to 10000 px. Only the fields
             ' of the visible panel are checked, and SaveData parses the same fields.
@@ -441,7 +444,7 @@ Partial Public Class FclsCSVFrom
 
             If IsNumeric(txtHeight.Text) = False Then Return "高さに数値以外が指定されています。"
 
-            intNum = Integer.Parse(txtHeight.Text)
+            Integer.TryParse(txtHeight.Text, intNum)
 
             If intNum < 5 Or intNum > 10000 Then Return "高さを " & 5 & " ～ " & 10000 & "px の範囲で指定してください。"
         ElseIf pnlRate.Visible = True Then
@@ -452,7 +455,8 @@ Partial Public Class FclsCSVFrom
 
             If IsNumeric(txtRate.Text) = False Then Return "縮小率に数値以外が指定されています。"
 
-            Dim intNum As Integer = Integer.Parse(txtRate.Text)
+            Dim intNum As Integer
+            Integer.TryParse(txtRate.Text, intNum)
 
             If intNum < 10 Or intNum > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
         Else
@@ -460,7 +464,8 @@ Partial Public Class FclsCSVFrom
 
             If IsNumeric(txtSize.Text) = False Then Return "サイズに数値以外が指定されています。"
 
-            Dim intNum As Integer = Integer.Parse(txtSize.Text)
+            Dim intNum As Integer
+            Integer.TryParse(txtSize.Text, intNum)
 
             If intNum < 5 Or intNum > 10000 Then Return "サイズを " & 5 & " ～ " & 10000 & "px の範囲で指定してください。"
         End If
@@ -469,7 +474,8 @@ Partial Public Class FclsCSVFrom
         If cboKind.SelectedIndex = 1 Then
             If IsNumeric(txtQuality.Text) = False Then Return "画質に数値以外が指定されています。"
 
-            Dim intNum As Integer = Integer.Parse(txtQuality.Text)
+            Dim intNum As Integer
+            Integer.TryParse(txtQuality.Text, intNum)
 
             If intNum < 10 Or intNum > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
         End If
@@ -477,7 +483,8 @@ Partial Public Class FclsCSVFrom
         '解像度
         If IsNumeric(txtDpi.Text) = False Then Return "解像度に数値以外が指定されています。"
 
-        Dim intDpi As Integer = Integer.Parse(txtDpi.Text)
+        Dim intDpi As Integer
+        Integer.TryParse(txtDpi.Text, intDpi)
 
         If intDpi < 1 Then Return "解像度は整数で指定してください。"
 
@@ -500,14 +507,16 @@ Partial Public Class FclsCSVFrom
         '陰の横位置（X）
         If IsNumeric(txtShadowX.Text) = False Then Return "陰の横位置（X）に数値以外が指定されています。"
 
-        Dim intShadowX As Integer = Integer.Parse(txtShadowX.Text)
+        Dim intShadowX As Integer
+        Integer.TryParse(txtShadowX.Text, intShadowX)
 
         If intShadowX < 1 Then Return "陰の横位置（X）は整数で指定してください。"
 
         '陰の縦位置（Y）
         If IsNumeric(txtShadowY.Text) = False Then Return "陰の縦位置（Y）に数値以外が指定されています。"
 
-        Dim intShadowY As Integer = Integer.Parse(txtShadowY.Text)
+        Dim intShadowY As Integer
+        Integer.TryParse(txtShadowY.Text, intShadowY)
 
         If intShadowY < 1 Then Return "陰の縦位置（Y）は整数で指定してください。"
 
@@ -515,7 +524,8 @@ Partial Public Class FclsCSVFrom
         If txtComSpace1.Enabled = True Then
             If IsNumeric(txtComSpace1.Text) = False Then Return "文字の横位置（X）に数値以外が指定されています。"
 
-            Dim intComSpace1 As Integer = Integer.Parse(txtComSpace1.Text)
+            Dim intComSpace1 As Integer
+            Integer.TryParse(txtComSpace1.Text, intComSpace1)
 
             If intComSpace1 < 1 Then Return "文字の横位置（X）は1以上の整数で指定してください。"
         End If
@@ -524,7 +534,8 @@ Partial Public Class FclsCSVFrom
         If txtComSpace2.Enabled = True Then
             If IsNumeric(txtComSpace2.Text) = False Then Return "文字の縦位置（Y）に数値以外が指定されています。"
 
-            Dim intComSpace2 As Integer = Integer.Parse(txtComSpace2.Text)
+            Dim intComSpace2 As Integer
+            Integer.TryParse(txtComSpace2.Text, intComSpace2)
 
             If intComSpace2 < 1 Then Return "文字の縦位置（Y）は1以上の整数で指定してください。"
         End If
@@ -532,7 +543,8 @@ Partial Public Class FclsCSVFrom
         '改行
         If IsNumeric(txtLineBreak.Text) = False Then Return "改行に数値以外が指定されています。"
 
-        Dim intLineBreak As Integer = Integer.Parse(txtLineBreak.Text)
+        Dim intLineBreak As Integer
+        If Not Integer.TryParse(txtLineBreak.Text, intLineBreak) Then intLineBreak = -1
 
         ' Zero is accepted here, unlike the position fields, which must be at least 1.
         If intLineBreak < 0 Then Return "改行は0以上の整数で指定してください。"
@@ -541,7 +553,8 @@ Partial Public Class FclsCSVFrom
         If txtImgSpace1.Enabled = True Then
             If IsNumeric(txtImgSpace1.Text) = False Then Return "画像の横位置（X）に数値以外が指定されています。"
 
-            Dim intImgSpace1 As Integer = Integer.Parse(txtImgSpace1.Text)
+            Dim intImgSpace1 As Integer
+            Integer.TryParse(txtImgSpace1.Text, intImgSpace1)
 
             If intImgSpace1 < 1 Then Return "画像の横位置（X）は1以上の整数で指定してください。"
         End If
@@ -550,7 +563,8 @@ Partial Public Class FclsCSVFrom
         If txtImgSpace2.Enabled = True Then
             If IsNumeric(txtImgSpace2.Text) = False Then Return "画像の縦位置（Y）に数値以外が指定されています。"
 
-            Dim intImgSpace2 As Integer = Integer.Parse(txtImgSpace2.Text)
+            Dim intImgSpace2 As Integer
+            Integer.TryParse(txtImgSpace2.Text, intImgSpace2)
 
             If intImgSpace2 < 1 Then Return "画像の縦位置（Y）は1以上の整数で指定してください。"
         End If
@@ -563,6 +577,7 @@ Partial Public Class FclsCSVFrom
     Private Sub SaveData()
         g_intType = cboType.SelectedIndex                               '変換タイプ
 
+        If g_objMyBrush IsNot Nothing Then g_objMyBrush.Dispose()
         g_objMyBrush = New System.Drawing.SolidBrush(pnlBgColor.BackColor)     '背景色
         g_strColor = m_strColor
 

@@ -124,27 +124,27 @@ Public Class FclsMakeBatchFile
         If cboType.SelectedIndex = 4 Then
             If Me.txtWidth.Text = "" Then Return "幅を指定して下さい。"
             If Not IsNumeric(Me.txtWidth.Text) Then Return "幅に数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtWidth.Text)
+            Integer.TryParse(Me.txtWidth.Text, memCnt)
             If memCnt < 5L Or memCnt > 10000L Then Return "幅を " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
             If Me.txtHeight.Text = "" Then Return "高さを指定して下さい。"
             If Not IsNumeric(Me.txtHeight.Text) Then Return "高さに数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtHeight.Text)
+            Integer.TryParse(Me.txtHeight.Text, memCnt)
             If memCnt < 5L Or memCnt > 10000L Then Return "高さを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
         ElseIf cboType.SelectedIndex = 6 Then
             If Me.txtRate.Text = "" Then Return "縮小率を指定して下さい。"
             If Not IsNumeric(Me.txtRate.Text) Then Return "縮小率に数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtRate.Text)
+            Integer.TryParse(Me.txtRate.Text, memCnt)
             If memCnt < 10 Or memCnt > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
         Else
             If Me.txtSize.Text = "" Then Return "サイズを指定して下さい。"
             If Not IsNumeric(Me.txtSize.Text) Then Return "サイズに数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtSize.Text)
+            Integer.TryParse(Me.txtSize.Text, memCnt)
             If memCnt < 5L Or memCnt > 10000L Then Return "サイズを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
         End If
 
         If Me.cboKind.SelectedIndex = 1 Then
             If Not IsNumeric(Me.txtQuality.Text) Then Return "画質に数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtQuality.Text)
+            Integer.TryParse(Me.txtQuality.Text, memCnt)
             If memCnt < 10 Or memCnt > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
         End If
         Return ""

@@ -88,6 +88,7 @@ Public Class FclsPreview
         m_strPath(3) = g_strSelPath(3, m_intIndex)
         m_strPath(4) = g_strSelPath(4, m_intIndex)
         m_strPath(5) = g_strSelPath(5, m_intIndex)
+        txtName.Text = Path.GetFileNameWithoutExtension(m_strPath(2))
 
         If m_intIndex = m_intMax Then
             tbbNext.Enabled = False
@@ -109,9 +110,9 @@ Public Class FclsPreview
 
     '向き変更時の保存ボタン処理
     Private Sub SaveButtonChange()
-        ' Only the orientation is compared here; rename changes are tracked in
-        ' TxtName_TextChanged.
-        If g_strSelPath(1, m_intIndex) <> m_strPath(1) Then
+        ' Saving stays possible while either edit is pending: the orientation or the name in
+        ' txtName.
+        If g_strSelPath(1, m_intIndex) <> m_strPath(1) Or txtName.Text <> Path.GetFileNameWithoutExtension(m_strPath(2)) Then
             tbbSave.Enabled = True
         Else
             tbbSave.Enabled = False
@@ -167,8 +168,11 @@ Public Class FclsPreview
         Dim fsFile As FileStream = Nothing
         Dim Img As Image = Nothing
         Dim grp As Graphics = Nothing
+        ' The file drawn: the source, or for CMYK its converted copy in tmp.
+        Dim strImgPath As String = m_strPath(0)
         Try
             pnlPreview.AutoScroll = False
+            If picPreview.Image IsNot Nothing Then picPreview.Image.Dispose()
             picPreview.Image = Nothing
             Application.DoEvents() 'フォーム切り替えがスムーズに
 
@@ -179,12 +183,12 @@ Public Class FclsPreview
                 End If
                 Dim strFile As String = g_strDataPath & "tmp\" & m_strPath(2)
                 If CMYKConvert(m_strPath(0), strFile) = "" Then
-                    m_strPath(0) = strFile
+                    strImgPath = strFile
                 End If
             End If
 
             'ストリームで処理（ロックなしで高速？小サイズでも早い）
-            fsFile = File.OpenRead(m_strPath(0))
+            fsFile = File.OpenRead(strImgPath)
             Img = Image.FromStream(fsFile, False, False)
             ' Orientation codes are quarter turns clockwise: "1" = 90, "2" = 180, "3" = 270;
             ' anything else draws unrotated. Rotating before reading Width/Height swaps the sizes
@@ -266,13 +270,14 @@ Public Class FclsPreview
             Else
                 tbbHand.Pushed = False
                 tbbHand.Enabled = False
+                pnlPreview.Cursor = Cursors.Default
+                m_blnFlg = False
             End If
 
             '画像情報表示
             Me.Text = m_strPath(2)
             tsslPath.Text = m_strPath(0)
             Dim fi As FileInfo = New FileInfo(m_strPath(0))
-            txtName.Text = Path.GetFileNameWithoutExtension(m_strPath(2))
             lblBName.Text = Path.GetFileNameWithoutExtension(m_strPath(0))
             lblKind.Text = GetImageFormat(m_strPath(0), m_intImgWidth, m_intImgHeight, "0")
             ' These are the scaled display sizes, not the file's pixel size.
@@ -282,6 +287,7 @@ Public Class FclsPreview
             txtDirectory.Text = fi.DirectoryName
 
         Catch ex As Exception
+            MsgBox("予期せぬエラーが発生しました。" & vbCrLf & "エラー：" & ex.Message, MsgBoxStyle.Critical, "画像サイズ一括変換")
         Finally '必ず後処理が行なわれる
             'メモリー解放
             Try
@@ -416,8 +422,8 @@ Public Class FclsPreview
 
     Private Sub TxtName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.TextChanged
         ' Compared against the stored output name without extension, so retyping the original name
-        ' disables saving again.
-        If txtName.Text <> Path.GetFileNameWithoutExtension(m_strPath(2)) Then
+        ' disables saving again, unless the orientation was changed too.
+        If txtName.Text <> Path.GetFileNameWithoutExtension(m_strPath(2)) Or g_strSelPath(1, m_intIndex) <> m_strPath(1) Then
             tbbSave.Enabled = True
         Else
             tbbSave.Enabled = False
@@ -468,6 +474,8 @@ Public Class FclsPreview
         Else
             tbbHand.Pushed = False
             tbbHand.Enabled = False
+            pnlPreview.Cursor = Cursors.Default
+            m_blnFlg = False
         End If
     End Sub
 #End Region
@@ -479,9 +487,12 @@ Public Class FclsPreview
         If m_intImgWidth > pnlPreview.Width Then m_intPnlLeft = CInt(Math.Floor((m_intImgWidth - pnlPreview.Width) / 2))
         If m_intImgHeight > pnlPreview.Height Then m_intPnlTop = CInt(Math.Floor((m_intImgHeight - pnlPreview.Height) / 2))
         pnlPreview.AutoScrollPosition = New Point(m_intPnlLeft, m_intPnlTop)
-        '中央寄せ
-        m_intPicLeft = CInt(Math.Floor(((Me.Width - 12) - (m_intImgWidth * m_dblScale)) / 2))
-        m_intPicTop = CInt(Math.Floor(((Me.Height - 81) - ((m_intImgHeight * m_dblScale))) / 2))
+        '中央寄せ (the image sizes are already scaled; a picture larger than the form is pinned to 0 as
+        ' DrawPreview pins it, so that all of it can be scrolled to)
+        m_intPicLeft = CInt(Math.Floor(((Me.Width - 12) - m_intImgWidth) / 2))
+        m_intPicTop = CInt(Math.Floor(((Me.Height - 81) - m_intImgHeight) / 2))
+        If m_intPicLeft < 0 Then m_intPicLeft = 0
+        If m_intPicTop < 0 Then m_intPicTop = 0
         picPreview.Location = New Point(m_intPicLeft, m_intPicTop)
     End Sub
 

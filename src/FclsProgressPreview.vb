@@ -172,7 +172,9 @@ Public Class FclsProgressPreview
                 I4_DenpyouSaveName = g_strFName & I4_DenpyouSaveName & g_strLName & tmp_str1
 
                 Dim tmp_filename As String = I4_DenpyouSaveName
-                Dim tmp_savepath As String = g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(m_strSelPath(2, p1))
+                ' Named after the whole file name, so that sources differing only by extension get
+                ' tmp files of their own.
+                Dim tmp_savepath As String = g_strDataPath & "tmp\" & Path.GetFileName(m_strSelPath(2, p1))
                 ' If conversion succeeds (empty return), the source becomes the converted copy in
                 ' tmp. Otherwise the original path is kept.
                 If CMYKCheck(m_strSelPath(0, p1)) Then

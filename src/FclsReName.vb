@@ -228,9 +228,9 @@ Public Class FclsReName
                     If optFile3.Checked = True Then
                         Dim ff As System.IO.FileInfo
                         ff = New System.IO.FileInfo(g_strSelPath(0, i))
-                        ' The name starts with the creation date as yyyyMMdd, for example
+                        ' The name starts with the last-modified date as yyyyMMdd, for example
                         ' 20230115.
-                        strCnt = ff.CreationTime.ToString("yyyyMMdd")
+                        strCnt = ff.LastWriteTime.ToString("yyyyMMdd")
                         strWork = ""
                         ' Scans only the entries already renamed in this pass. The last earlier
                         ' name with the same date supplies the counter, so list order decides the

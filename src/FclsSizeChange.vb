@@ -73,10 +73,10 @@ Public Class FclsSizeChange
                 g_blnWebp = False
             End If
             g_strQuality = txtQuality.Text       '画質
-            ' Integer.Parse throws on empty or non-numeric text. The Catch below then skips every
-            ' assignment after this line, so save path, subfolder, option flags and save kind
-            ' would not be stored.
-            g_intDPI = Integer.Parse(txtDpi.Text)  '解像度
+            ' Empty or non-numeric text keeps the last resolution, and the settings below are
+            ' still stored.
+            Dim intDpi As Integer
+            If Integer.TryParse(txtDpi.Text, intDpi) Then g_intDPI = intDpi  '解像度
             g_strSavePath = txtSaveDir.Text    'サイズ変更後の画像保存先
             g_strSubFrd = Trim(txtSubFld.Text)   'サブフォルダ名
             If chkExif.Checked Then                'Exif情報のコピー設定
@@ -620,6 +620,8 @@ Public Class FclsSizeChange
             Exit Sub
         End If
         Me.pnlComp.Visible = False        '比較パネルを非表示にする
+        If Me.picComp1.Image IsNot Nothing Then Me.picComp1.Image.Dispose()
+        If Me.picComp2.Image IsNot Nothing Then Me.picComp2.Image.Dispose()
         Me.picComp1.Image = Nothing
         Me.picComp2.Image = Nothing
         Me.Top = 0
@@ -678,6 +680,11 @@ Public Class FclsSizeChange
             Exit Sub
         End If
         pnlPreview.Visible = False
+        ' The preview's picture boxes and their bitmaps are released, not only removed.
+        For Each picOld As PictureBox In pnlPreview.Controls.OfType(Of PictureBox)().ToArray()
+            picOld.Image.Dispose()
+            picOld.Dispose()
+        Next
         pnlPreview.Controls.Clear()        '比較パネルの表示中は、プレビューパネルは非表示とする
         Me.Top = 0                            'フォームの左上を画面左上にする
         Me.Left = 0
@@ -851,6 +858,8 @@ Public Class FclsSizeChange
     ''' into the globals as it goes, so a later failure leaves the earlier globals already updated.
     ''' </summary>
     Private Function StrInputCheck() As String
+        ' Text that IsNumeric takes but that is no whole number (a decimal, one too large) leaves
+        ' memCnt at 0 from TryParse, so the range checks refuse it.
         Dim memCnt As Integer
 
         '接頭語
@@ -871,12 +880,12 @@ Public Class FclsSizeChange
         If pnlSize.Visible = True Then         '幅・高さ指定時
             If Me.txtWidth.Text = "" Then Return "幅を指定して下さい。"
             If Not IsNumeric(Me.txtWidth.Text) Then Return "幅に数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtWidth.Text)
+            Integer.TryParse(Me.txtWidth.Text, memCnt)
             If memCnt < 5L Or memCnt > 10000L Then Return "幅を " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
 
             If Me.txtHeight.Text = "" Then Return "高さを指定して下さい。"
             If Not IsNumeric(Me.txtHeight.Text) Then Return "高さに数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtHeight.Text)
+            Integer.TryParse(Me.txtHeight.Text, memCnt)
             If memCnt < 5L Or memCnt > 10000L Then Return "高さを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
 
             g_intSize(0) = Integer.Parse(Me.txtWidth.Text)
@@ -885,13 +894,13 @@ Public Class FclsSizeChange
         ElseIf pnlRate.Visible = True Then
             If Me.txtRate.Text = "" Then Return "縮小率を指定して下さい。"
             If Not IsNumeric(Me.txtRate.Text) Then Return "縮小率に数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtRate.Text)
+            Integer.TryParse(Me.txtRate.Text, memCnt)
             If memCnt < 10 Or memCnt > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
             g_intSize(3) = Integer.Parse(Me.txtRate.Text)
         Else                                  'サイズ指定時
             If Me.txtSize.Text = "" Then Return "サイズを指定して下さい。"
             If Not IsNumeric(Me.txtSize.Text) Then Return "サイズに数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtSize.Text)
+            Integer.TryParse(Me.txtSize.Text, memCnt)
             If memCnt < 5L Or memCnt > 10000L Then Return "サイズを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
             g_intSize(2) = Integer.Parse(Me.txtSize.Text)
         End If
@@ -914,7 +923,7 @@ Public Class FclsSizeChange
         '画質
         If Me.cboKind.SelectedIndex = 1 Then                            'JPEGの場合
             If Not IsNumeric(Me.txtQuality.Text) Then Return "画質に数値以外が指定されています。"
-            memCnt = Integer.Parse(Me.txtQuality.Text)
+            Integer.TryParse(Me.txtQuality.Text, memCnt)
             If memCnt < 10 Or memCnt > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
             g_strQuality = Me.txtQuality.Text    '画質（JPEG時のみ必須、数値が大きい程きれいだがファイル大きい
         End If
@@ -928,10 +937,14 @@ Public Class FclsSizeChange
         '補間方法
         g_intMethod = Me.cboMethod.SelectedIndex        '補間方法（高品質か低品質か）
 
-        '解像度
-        g_intDPI = Integer.Parse(Me.txtDpi.Text)
+        '解像度 (the same rule as the CSV window)
+        If Not IsNumeric(Me.txtDpi.Text) Then Return "解像度に数値以外が指定されています。"
+        Integer.TryParse(Me.txtDpi.Text, memCnt)
+        If memCnt < 1 Then Return "解像度は整数で指定してください。"
+        g_intDPI = memCnt
 
         '背景
+        If g_objMyBrush IsNot Nothing Then g_objMyBrush.Dispose()
         g_objMyBrush = New SolidBrush(Me.pnlBgColor.BackColor)      '背景色のブラシ生成
 
         ' 背景色を透過にするかチェック
@@ -1000,7 +1013,11 @@ Public Class FclsSizeChange
         Dim fi As FileInfo = Nothing
 
         Try
-            'プレビュー画面
+            'プレビュー画面 (the last preview's picture boxes and bitmaps are released first)
+            For Each picOld As PictureBox In Me.pnlPreview.Controls.OfType(Of PictureBox)().ToArray()
+                picOld.Image.Dispose()
+                picOld.Dispose()
+            Next
             Me.pnlPreview.Controls.Clear()
             intL = 4
             intT = 4
@@ -1024,13 +1041,14 @@ Public Class FclsSizeChange
                 End Select
                 memName = Path.GetFileNameWithoutExtension(g_strSelPath(2, i))
 
-                ' The tmp file name comes from the source base name plus the output extension.
-                ' Sources that differ only by extension therefore map to the same tmp file.
-                fsImg = File.OpenRead(g_strDataPath & "tmp\" & memName & memExt)
+                ' The tmp file name is the source's file name plus the output extension, as
+                ' FclsProgressPreview writes it, so sources that differ only by extension keep
+                ' tmp files of their own.
+                fsImg = File.OpenRead(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, i)) & memExt)
 
                 img = Image.FromStream(fsImg, False, False)
 
-                fi = New FileInfo(g_strDataPath & "tmp\" & memName & memExt)
+                fi = New FileInfo(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, i)) & memExt)
                 ' Size is kept in tenths of a KB. Example: 5,000 bytes gives floor(48.8) = 48,
                 ' shown as "4.8 KB". Above 10240 (1024 KB) the figure is redone in MB, so
                 ' 1,536,000 bytes shows as "1.5 MB".

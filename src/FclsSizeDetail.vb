@@ -3,6 +3,9 @@ Option Strict On
 
 Public Class FclsSizeDetail
 
+    ' True when Load locks the placement panels; the handlers below then leave them locked.
+    Private m_blnLock As Boolean = False
+
     Private Sub FclsSizeDetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim intType As Integer = g_intType
@@ -19,6 +22,7 @@ Public Class FclsSizeDetail
         If intType < 3 Or intType = 5 Then
             ' Types below 3 and type 5 use none of the placement settings, so those panels are
             ' locked.
+            m_blnLock = True
             pnlTypeB1.Enabled = False
             pnlPcB1.Visible = False
             pnlTypeB2.Enabled = False
@@ -255,8 +259,8 @@ Public Class FclsSizeDetail
 
     Private Sub CmbCaseSmall_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCaseSmall.SelectedIndexChanged
         ' Index 0 resizes smaller images too, so their placement has no effect. The panel opens
-        ' only for index 1 and only when g_intType is above 2.
-        If g_intType > 2 Then
+        ' only for index 1 and only when Load left the placement panels unlocked.
+        If Not m_blnLock Then
             If cmbCaseSmall.SelectedIndex = 0 Then
                 pnlTypeC.Enabled = False
                 pnlPcC.Visible = False
@@ -268,7 +272,7 @@ Public Class FclsSizeDetail
     End Sub
 
     Private Sub CmbCaseBig_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCaseBig.SelectedIndexChanged
-        If g_intType > 2 Then
+        If Not m_blnLock Then
             If cmbCaseBig.SelectedIndex = 0 Then
                 pnlTypeD.Enabled = False
                 pnlPcD.Visible = False
@@ -284,7 +288,7 @@ Public Class FclsSizeDetail
     ''' </summary>
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPoint_1.CheckedChanged
         '長辺も短辺も「必ず指定サイズ内に収める」なら関係なし
-        If g_intType > 2 Then
+        If Not m_blnLock Then
             pnlTypeB2.Enabled = True
             pnlPcB2.Visible = True
             pnlTypeB3.Enabled = True
@@ -295,13 +299,13 @@ Public Class FclsSizeDetail
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPoint_2.CheckedChanged
         '長辺は「必ず指定サイズ内に収める」なら短辺もそうなる関係んない
-        If g_intType > 2 Then
+        If Not m_blnLock Then
             pnlTypeB2.Enabled = False
             pnlPcB2.Visible = False
             pnlTypeB3.Enabled = False
             pnlPcB3.Visible = False
         End If
-        pnlPcB1.Visible = True
+        pnlPcB1.Visible = Not m_blnLock
     End Sub
 
     Private Sub BtnSaveDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDir.Click
@@ -310,7 +314,7 @@ Public Class FclsSizeDetail
         With dlgSave
             'デフォルトの設定
             .FileName = "" 'デフォルトのファイル
-            .InitialDirectory = txtBgImgDir.Text 'デフォルトのフォルダ
+            .InitialDirectory = If(txtBgImgDir.Text = "", "", IO.Path.GetDirectoryName(txtBgImgDir.Text)) 'デフォルトのフォルダ（選んである画像のフォルダ）
             .Filter = "JPEG (*.jpg)|*.jpg|" & _
                       "GIF (*.gif)|*.gif|" & _
                       "ビットマップ (*.bmp)|*.bmp|" & _

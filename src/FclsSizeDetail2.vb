@@ -95,7 +95,7 @@ Public Class FclsSizeDetail2
         ExampleSaveFileDialog.FileName = ""
 
         '初期表示するフォルダを指定
-        ExampleSaveFileDialog.InitialDirectory = txtBgImgDir.Text
+        ExampleSaveFileDialog.InitialDirectory = If(txtBgImgDir.Text = "", "", IO.Path.GetDirectoryName(txtBgImgDir.Text))
 
         '[ファイルの種類]に表示される選択肢を指定する
         With ExampleSaveFileDialog

@@ -373,7 +373,7 @@ Public Class FclsWriteCom
 
     Private Sub DrawPreview(Optional ByVal intKind As Integer = 0)
 
-        Dim objbmpImg As Bitmap
+        Dim objbmpImg As Bitmap = Nothing
         Dim tmpImg As Drawing.Graphics
         Dim frmLoad As FclsProgressPreview
 
@@ -391,12 +391,13 @@ Public Class FclsWriteCom
 
         Try
             pnlPreview.AutoScroll = False
+            If picPreview.Image IsNot Nothing Then picPreview.Image.Dispose()
             picPreview.Image = Nothing
             Application.DoEvents()
 
-            ' The bitmap holds its file open until disposed. It is disposed below before Finally
-            ' deletes the tmp folder.
-            objbmpImg = New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & StrKindExtension(g_intKind))
+            ' The bitmap holds its file open until disposed. It is disposed below, or in Finally
+            ' after an error, before Finally deletes the tmp folder.
+            objbmpImg = New Bitmap(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, m_intIndex)) & StrKindExtension(g_intKind))
 
             m_intImgWidth = objbmpImg.Width
             m_intImgHeight = objbmpImg.Height
@@ -499,6 +500,7 @@ Public Class FclsWriteCom
         Finally
             ' The tmp folder is removed after every draw, whether it succeeded or failed, and
             ' errors from the delete are ignored.
+            If objbmpImg IsNot Nothing Then objbmpImg.Dispose()
             Try
                 If Directory.Exists(g_strDataPath & "tmp") = True Then
                     Directory.Delete(g_strDataPath & "tmp", True)
@@ -726,6 +728,9 @@ Public Class FclsWriteCom
 
             m_intPicLeft = Math.Floor((Me.Width - 12 - m_intImgWidth * m_dblScale) / 2)
             m_intPicTop = Math.Floor((Me.Height - 183 - m_intImgHeight * m_dblScale) / 2)
+            ' A picture larger than the form is pinned to 0, as DrawPreview pins it.
+            If m_intPicLeft < 0 Then m_intPicLeft = 0
+            If m_intPicTop < 0 Then m_intPicTop = 0
             picPreview.Location = New Point(m_intPicLeft, m_intPicTop)
         End If
 

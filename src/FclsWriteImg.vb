@@ -167,8 +167,9 @@ Public Class FclsWriteImg
         g_strImg(3) = txtSpace1.Text & ":" & txtSpace2.Text
         m_strImg(3) = txtSpace1.Text & ":" & txtSpace2.Text
         ' The trackbars run from 10 to 100 and setting Value outside that range throws, so the
-        ' stored alpha is clamped before it reaches tkbAlpha.Value.
-        If IsNumeric(m_strImg(4)) = False Then
+        ' stored alpha is clamped before it reaches tkbAlpha.Value; one that is no whole number
+        ' (a decimal typed into the box) becomes 100.
+        If Integer.TryParse(m_strImg(4), Nothing) = False Then
             g_strImg(4) = "100"
             m_strImg(4) = "100"
         ElseIf Int32.Parse(m_strImg(4)) < 10 Then
@@ -181,7 +182,7 @@ Public Class FclsWriteImg
         txtAlpha.Text = m_strImg(4)
         tkbAlpha.Value = Int32.Parse(m_strImg(4))
         ' Clamped for the same reason before it reaches tkbRatio.Value.
-        If IsNumeric(m_strImg(5)) = False Then
+        If Integer.TryParse(m_strImg(5), Nothing) = False Then
             g_strImg(5) = "100"
             m_strImg(5) = "100"
         ElseIf Int32.Parse(m_strImg(5)) < 10 Then
@@ -247,7 +248,7 @@ Public Class FclsWriteImg
         ' 変数に保持情報設定
         g_strImg(0) = txtImgPth.Text
         ' The controls are pushed into g_strImg before drawing; non-numeric boxes are reset to
-        ' their defaults first.
+        ' their defaults first, and so are alpha and ratio boxes that hold no whole number.
         If optXKind1.Checked Then
             g_strImg(1) = "1"
         ElseIf optXKind2.Checked Then
@@ -269,11 +270,11 @@ Public Class FclsWriteImg
             txtSpace2.Text = "0"
         End If
         g_strImg(3) = txtSpace1.Text & ":" & txtSpace2.Text
-        If IsNumeric(txtAlpha.Text) = False Then
+        If Integer.TryParse(txtAlpha.Text, Nothing) = False Then
             txtAlpha.Text = "100"
         End If
         g_strImg(4) = txtAlpha.Text
-        If IsNumeric(txtRatio.Text) = False Then
+        If Integer.TryParse(txtRatio.Text, Nothing) = False Then
             txtRatio.Text = "100"
         End If
         g_strImg(5) = txtRatio.Text
@@ -335,6 +336,7 @@ Public Class FclsWriteImg
         ' 使用不可指定
         g_frm = Me
         g_frm.Enabled = False
+        Dim bmpImg As Bitmap = Nothing
 
         ' 待機メッセージ表示
         Dim Wait As New FclsProgressPreview()
@@ -348,11 +350,12 @@ Public Class FclsWriteImg
             ' スクロール一旦解除
             pnlPreview.AutoScroll = False
             ' 画像初期化
+            If picPreview.Image IsNot Nothing Then picPreview.Image.Dispose()
             picPreview.Image = Nothing
             ' 待機メッセージが消えるのを待つ
             Application.DoEvents()
             ' 画像選択
-            Dim bmpImg As New Bitmap(g_strDataPath & "tmp\" & Path.GetFileNameWithoutExtension(g_strSelPath(2, m_intIndex)) & StrKindExtension(g_intKind))
+            bmpImg = New Bitmap(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, m_intIndex)) & StrKindExtension(g_intKind))
             ' 画像幅取得
             m_intImgWidth = bmpImg.Width
             ' 画像高さ取得
@@ -448,6 +451,8 @@ Public Class FclsWriteImg
         Catch ex As Exception
             MsgBox("予期せぬエラーが発生しました。" & vbCrLf & "エラー：" & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "画像サイズ一括変換")
         Finally
+            ' The source bitmap is released after an error too, so that the tmp file can go.
+            If bmpImg IsNot Nothing Then bmpImg.Dispose()
             ' Tmpファイル削除
             Try
                 ' The whole tmp folder is removed after every draw, successful or not, so the file
@@ -652,6 +657,9 @@ Public Class FclsWriteImg
 
             m_intPicLeft = Math.Floor((Me.Width - 12 - (m_intImgWidth * m_dblScale)) / 2)
             m_intPicTop = Math.Floor((Me.Height - 183 - m_intImgHeight * m_dblScale) / 2)
+            ' A picture larger than the panel is pinned to 0, as DrawPreview pins it.
+            If m_intPicLeft < 0 Then m_intPicLeft = 0
+            If m_intPicTop < 0 Then m_intPicTop = 0
             picPreview.Location = New Point(m_intPicLeft, m_intPicTop)
         End If
 
@@ -761,9 +769,10 @@ Public Class FclsWriteImg
             End If
             ' 保存使用可能
             tbbSave.Enabled = True
-            ' The X margin box is enabled only while horizontal centring is not selected.
-            txtSpace1.Enabled = Not optXKind3.Checked
         End If
+        ' The X margin box is enabled only while horizontal centring is not selected, from load
+        ' on.
+        txtSpace1.Enabled = Not optXKind3.Checked
     End Sub
 
     ''' <summary> オプション変更時 </summary>
@@ -808,9 +817,9 @@ Public Class FclsWriteImg
             End If
             ' 保存使用可能
             tbbSave.Enabled = True
-            ' The Y margin box is enabled only while vertical centring is not selected.
-            txtSpace2.Enabled = Not optYKind3.Checked
         End If
+        ' The Y margin box is enabled only while vertical centring is not selected, from load on.
+        txtSpace2.Enabled = Not optYKind3.Checked
     End Sub
 
     ''' <summary> KeyPress </summary>

@@ -90,7 +90,7 @@ Module mdlCommon
     Public Function CMYKCheck(ByVal src As String) As Boolean
         Dim objImage As FileStream = Nothing
         Try
-            objImage = New FileStream(src, FileMode.Open)
+            objImage = New FileStream(src, FileMode.Open, FileAccess.Read)
             Dim decoder As BitmapDecoder = BitmapDecoder.Create(objImage, BitmapCreateOptions.PreservePixelFormat, BitmapCacheOption.Default)
             Dim frame As BitmapFrame = decoder.Frames(0)
             If frame.Format = PixelFormats.Cmyk32 Then
@@ -120,7 +120,7 @@ Module mdlCommon
         Dim bmp As Bitmap = Nothing
 
         Try
-            stream = New FileStream(src, FileMode.Open)
+            stream = New FileStream(src, FileMode.Open, FileAccess.Read)
 
             'デコーダー
             Dim bmpSource As BitmapSource = BitmapFrame.Create(stream)
@@ -133,7 +133,7 @@ Module mdlCommon
             Dim BGRAContexts As New ColorContext(PixelFormats.Bgra32)
 
             'プロファイル変換
-            Dim newBmp As New ColorConvertedBitmap(bmpSource, BGRAContexts, BGRAContexts, PixelFormats.Bgr32)
+            Dim newBmp As New ColorConvertedBitmap(bmpSource, bmpContexts, BGRAContexts, PixelFormats.Bgr32)
 
             'エンコーダーとファイル作成
             newStream = New MemoryStream
@@ -183,7 +183,7 @@ Module mdlCommon
         Dim gr As Graphics = Graphics.FromImage(resizeImage)
 
         '背景を白色で塗る
-        gr.FillRectangle(New SolidBrush(System.Drawing.Color.White), 0, 0, w, h)
+        gr.FillRectangle(Brushes.White, 0, 0, w, h)
 
         '最大の長方形を指定する
         Dim widthRate As Double = Double.Parse(w) / Double.Parse(image.Width)
@@ -251,22 +251,22 @@ Module mdlCommon
 
         Dim idx As Integer
         Dim ids() As Integer
-        Dim btm As Bitmap = New Bitmap(strPath)
-        '全てのプロパティIDを取得
-        ids = btm.PropertyIdList
+        ' The bitmap is disposed on every way out: no date tag, a short one, or the date.
+        Using btm As Bitmap = New Bitmap(strPath)
+            '全てのプロパティIDを取得
+            ids = btm.PropertyIdList
 
-        'プロパティID:デジカメで撮影した日を取得
-        idx = Array.IndexOf(ids, CInt(36867))
-        If idx = -1 Then
-            Return ""
-        End If
+            'プロパティID:デジカメで撮影した日を取得
+            idx = Array.IndexOf(ids, CInt(36867))
+            If idx = -1 Then
+                Return ""
+            End If
 
-        Dim pi As PropertyItem = btm.PropertyItems(idx)
-        Dim strWk As String = System.Text.Encoding.ASCII.GetString(pi.Value, 0, 19)
+            Dim pi As PropertyItem = btm.PropertyItems(idx)
+            Dim strWk As String = System.Text.Encoding.ASCII.GetString(pi.Value, 0, 19)
 
-        btm.Dispose()
-
-        Return strWk
+            Return strWk
+        End Using
     End Function
 
     ''' <summary>一覧表示を設定します</summary>

@@ -586,6 +586,9 @@ Module mdlMain
                         End If
                     End If
                 Next
+                ' With no image among them the run ends here, as parameter mode does, instead of
+                ' converting the empty column that g_strSelPath starts with.
+                If g_intSNum = -1 Then Return False
 
                 pImgEinfo = Nothing
                 pEncoderParams = New Imaging.EncoderParameters

@@ -203,18 +203,19 @@ canExit:
                     If tmp(0) < Before_Img.Width Then intBenefitFlg = True
                     If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
                 Case 2 '高さに合わせる
-                    If tmp(0) < Before_Img.Height Then intBenefitFlg = True
-                    If tmp(0) > Before_Img.Height Then intBenefitFlg2 = True
+                    If tmp(1) < Before_Img.Height Then intBenefitFlg = True
+                    If tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
                 Case 4 '幅と高さに合わせる
                     If tmp(0) < Before_Img.Width Or tmp(1) < Before_Img.Height Then intBenefitFlg = True
                     If tmp(0) > Before_Img.Width Or tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
                 Case 5 '幅と高さに合わせる
+                    ' Each flag compares the target of the side that the resize below fits.
                     If Before_Img.Width < Before_Img.Height Then
                         If tmp(0) < Before_Img.Width Then intBenefitFlg = True
                         If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
                     Else
-                        If tmp(0) < Before_Img.Height Then intBenefitFlg = True
-                        If tmp(0) > Before_Img.Height Then intBenefitFlg2 = True
+                        If tmp(1) < Before_Img.Height Then intBenefitFlg = True
+                        If tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
                     End If
                 Case 6 'スケール指定
                 Case 7
@@ -233,8 +234,8 @@ canExit:
                         If tmp(0) < Before_Img.Width Then intBenefitFlg = True
                         If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
                     Else
-                        If tmp(0) < Before_Img.Height Then intBenefitFlg = True
-                        If tmp(0) > Before_Img.Height Then intBenefitFlg2 = True
+                        If tmp(1) < Before_Img.Height Then intBenefitFlg = True
+                        If tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
                     End If
             End Select
 
@@ -781,6 +782,8 @@ canExit:
             ' skips the JPEG re-encode, so the retry always ends with intCnt at 0 and cannot loop.
             If intCnt = -1 Then
                 intMethod = 7
+                objGraphics.Dispose()
+                After_Img.Dispose()
                 GoTo RollBack
             End If
 
@@ -806,9 +809,9 @@ canExit:
 
                     If g_strImg(6) = "1" Then
                         ' Watermark scale is held to 10 through 100 percent of the output width,
-                        ' and a non-number becomes 100. On a 1000-wide output at 20, a 400x100
-                        ' mark is drawn 200x50.
-                        If Not IsNumeric(g_strImg(5)) Then
+                        ' and a value that is no whole number becomes 100. On a 1000-wide output at
+                        ' 20, a 400x100 mark is drawn 200x50.
+                        If Not Integer.TryParse(g_strImg(5), Nothing) Then
                             g_strImg(5) = "100"
                         ElseIf Integer.Parse(g_strImg(5)) < 10 Then
                             g_strImg(5) = "10"
@@ -873,6 +876,8 @@ canExit:
                     objGr_wm.Dispose()
                     ' The opacity-adjusted copy is drawn scaled to intWidth x intHeight.
                     objGraphics.DrawImage(objWM_Img, intStartX, intStartY, intWidth, intHeight)
+                    objWM_Img.Dispose()
+                    objIA.Dispose()
 
                 End If
 
@@ -919,6 +924,7 @@ canExit:
                     End If
                     Dim Strn2 As String() = Split(g_strText(7), ":")
                     If Not UBound(Strn2, 1) = 1 Then
+                        ReDim Strn2(1)
                         Strn2(0) = "10"
                         Strn2(1) = "10"
                     End If
@@ -993,6 +999,7 @@ canExit:
                         End If
                         Dim Strn3() As String = Split(g_strText(12), ":")
                         If Not UBound(Strn3, 1) = 2 Then
+                            ReDim Strn3(2)
                             Strn3(0) = "0"
                             Strn3(1) = "0"
                             Strn3(2) = "0"
@@ -1011,6 +1018,7 @@ canExit:
                         End If
 
                         objGraphics.DrawString(TextTmp1, objFont, sbTextbrush, MarX + CSng(g_strText(14)), MarY + CSng(g_strText(15)))
+                        sbTextbrush.Dispose()
                     End If
 
                     If g_strText(3) = "" Then
@@ -1019,6 +1027,7 @@ canExit:
 
                     Dim Strn4() As String = Split(g_strText(3), ":")
                     If Not UBound(Strn4, 1) = 2 Then
+                        ReDim Strn4(2)
                         Strn4(0) = "0"
                         Strn4(1) = "0"
                         Strn4(2) = "0"
@@ -1032,6 +1041,8 @@ canExit:
                     End If
 
                     objGraphics.DrawString(TextTmp1, objFont, sbTextbrush2, MarX, MarY)
+                    sbTextbrush2.Dispose()
+                    objFont.Dispose()
                 End If
 
             End If

@@ -115,15 +115,16 @@ Module mdlXML
                 File.Delete(g_strDataPath & "dat")
             End If
 
-            ''//データフォルダ削除
+            ''//データフォルダ削除 (the old data folder and dat file beside the program, whatever the
+            ' program's file is named)
             strPath = System.Reflection.Assembly.GetExecutingAssembly().Location
-            strPath = strPath.Replace("isc_pro.exe", "data")
+            strPath = Path.Combine(Path.GetDirectoryName(strPath), "data")
             If IO.Directory.Exists(strPath) = True Then
                 IO.Directory.Delete(strPath, True)
             End If
 
             ''//iniファイル削除
-            strPath = strPath.Replace("data", "dat")
+            strPath = Path.Combine(Path.GetDirectoryName(strPath), "dat")
             If File.Exists(strPath) = True Then
                 File.Delete(strPath)
             End If
@@ -559,7 +560,8 @@ Module mdlXML
     ''//レジストリへの登録
     Public Sub WriteKeys()
         ' The registry values are written first, so they persist even when g_intSaveFlg stops the
-        ' XML save. Any exception ends the save silently, and whatever was already written stays.
+        ' XML save. Any exception ends the save with a message, and whatever was already written
+        ' stays.
         Try
             Dim reg As RegistryKey
 
@@ -729,7 +731,7 @@ Module mdlXML
                 xmlWriter.Close()
             End Using
         Catch ex As Exception
-
+            MsgBox("設定の保存でエラーが発生しました。" & vbCrLf & "エラー内容：" & ex.Message, MsgBoxStyle.Critical, g_strTitle)
         End Try
     End Sub
 End Module
