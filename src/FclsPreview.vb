@@ -280,7 +280,8 @@ Public Class FclsPreview
             Dim fi As FileInfo = New FileInfo(m_strPath(0))
             lblBName.Text = Path.GetFileNameWithoutExtension(m_strPath(0))
             lblKind.Text = GetImageFormat(m_strPath(0), m_intImgWidth, m_intImgHeight, "0")
-            ' These are the scaled display sizes, not the file's pixel size.
+            ' GetImageFormat takes the sizes ByRef and puts the file's own pixel size back into
+            ' them, so this shows that size, and Resize scales it again by m_dblScale.
             lblSize1.Text = CStr(m_intImgWidth) & " X " & CStr(m_intImgHeight)
             lblSize2.Text = StrGetFormatByteSize(fi.Length) & " ( " & CStr(fi.Length) & " バイト )"
             lblCreatTime.Text = fi.CreationTime.ToString
@@ -487,10 +488,10 @@ Public Class FclsPreview
         If m_intImgWidth > pnlPreview.Width Then m_intPnlLeft = CInt(Math.Floor((m_intImgWidth - pnlPreview.Width) / 2))
         If m_intImgHeight > pnlPreview.Height Then m_intPnlTop = CInt(Math.Floor((m_intImgHeight - pnlPreview.Height) / 2))
         pnlPreview.AutoScrollPosition = New Point(m_intPnlLeft, m_intPnlTop)
-        '中央寄せ (the image sizes are already scaled; a picture larger than the form is pinned to 0 as
-        ' DrawPreview pins it, so that all of it can be scrolled to)
-        m_intPicLeft = CInt(Math.Floor(((Me.Width - 12) - m_intImgWidth) / 2))
-        m_intPicTop = CInt(Math.Floor(((Me.Height - 81) - m_intImgHeight) / 2))
+        '中央寄せ (a picture larger than the form is pinned to 0 as DrawPreview pins it, so that all of
+        ' it can be scrolled to)
+        m_intPicLeft = CInt(Math.Floor(((Me.Width - 12) - (m_intImgWidth * m_dblScale)) / 2))
+        m_intPicTop = CInt(Math.Floor(((Me.Height - 81) - ((m_intImgHeight * m_dblScale))) / 2))
         If m_intPicLeft < 0 Then m_intPicLeft = 0
         If m_intPicTop < 0 Then m_intPicTop = 0
         picPreview.Location = New Point(m_intPicLeft, m_intPicTop)

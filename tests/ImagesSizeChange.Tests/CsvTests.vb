@@ -5,6 +5,8 @@ Public Class CsvTests
     Private ReadOnly m_objMain As FclsMain
     Private ReadOnly m_strFolder As String = NewFolder()
     Private ReadOnly m_strOut As String = NewFolder()
+    ' The size that RunCsv types into the form.
+    Private m_strSize As String = "120"
 
     Public Sub New()
         ResetState()
@@ -40,7 +42,10 @@ Public Class CsvTests
                                                         objCsv.txtImgPth.Text = strCsv
                                                         objCsv.cboKind.SelectedIndex = 3
                                                         objCsv.cboType.SelectedIndex = 1
-                                                        objCsv.txtSize.Text = "120"
+                                                        objCsv.txtSize.Text = m_strSize
+                                                        ' The text opacity slider, moved as the user moves it.
+                                                        objCsv.tkbComAlpha.Value = 128
+                                                        objCsv.GetType().GetMethod("TkbComAlpha_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(objCsv, {objCsv.tkbComAlpha, EventArgs.Empty})
                                                         objCsv.optSave0.Checked = True
                                                         objCsv.optComYKind1.Checked = True
                                                         objCsv.txtSaveDir.Text = m_strOut
@@ -63,6 +68,16 @@ Public Class CsvTests
         ' The row with two fields is skipped.
         Assert.Equal({"first.png", "third.png"}, m_objMain.lvwSelectFile.Items.Cast(Of ListViewItem).Select(Function(x) x.Text))
         Assert.Equal(strThird, g_strSelPath(0, 1))
+        Assert.Equal("128", g_strText(8))
+    End Sub
+
+    <Fact>
+    Public Sub ASizeThatIsNoWholeNumberIsRefusedByTheInputCheck()
+        m_strSize = "100.5"
+        Dim strMessages As List(Of String) = RunCsv(WhiteImage("a.png") & ",x,")
+        ' The second message is the closing window's question about the same error.
+        Assert.Equal("サイズを 5 ～ 10000px の範囲で指定してください。", strMessages(0))
+        Assert.Empty(Directory.GetFiles(m_strOut))
     End Sub
 
     <Fact>

@@ -123,13 +123,18 @@ Public Class SizeChangeDialogTests
         Assert.True(blnLocked)
     End Sub
 
-    <Fact>
-    Public Sub TheInputCheckRefusesAnEmptySize()
+    ''' <summary>An empty size, one that is no whole number, and an empty resolution.</summary>
+    <Theory>
+    <InlineData("", "72", "サイズを指定して下さい。")>
+    <InlineData("50.5", "72", "サイズを 5 ～ 10000px の範囲で指定してください。")>
+    <InlineData("50", "", "解像度に数値以外が指定されています。")>
+    Public Sub TheInputCheckRefusesWhatItCannotConvert(ByVal strSize As String, ByVal strDpi As String, ByVal strMessage As String)
         Dim strMessages As List(Of String) = RunDialog(Sub(objDialog)
-                                                           objDialog.txtSize.Text = ""
+                                                           objDialog.txtSize.Text = strSize
+                                                           objDialog.txtDpi.Text = strDpi
                                                            objDialog.btnPractice.PerformClick()
                                                        End Sub)
-        Assert.Equal({"サイズを指定して下さい。"}, strMessages)
+        Assert.Equal({strMessage}, strMessages)
         Assert.Empty(Directory.GetFiles(m_strOut))
     End Sub
 

@@ -80,6 +80,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AProgramUnderAnotherNameDeletesTheOldDataBesideItAndNotItself()
+        Dim strDir As String = NewFolder()
+        For Each strFile As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(x) Not x.EndsWith(".pdb"))
+            File.Copy(strFile, Path.Combine(strDir, Path.GetFileName(strFile).Replace("isc_pro.exe", "Isc_Pro.exe")))
+        Next
+        Directory.CreateDirectory(Path.Combine(strDir, "data"))
+        File.WriteAllText(Path.Combine(strDir, "dat"), "old")
+        ' Parameter mode with an input folder that does not exist ends at once, with no window.
+        Dim strArgs As String = String.Format("""{0}"" /nonexistent ""{1}"" ,_s 1 90 50 3", Path.Combine(strDir, "Isc_Pro.exe"), strDir)
+        Using objProcess As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", strArgs) With {.UseShellExecute = False})
+            Assert.True(objProcess.WaitForExit(60000))
+        End Using
+        Assert.True(File.Exists(Path.Combine(strDir, "Isc_Pro.exe")))
+        Assert.False(Directory.Exists(Path.Combine(strDir, "data")))
+        Assert.False(File.Exists(Path.Combine(strDir, "dat")))
+    End Sub
+
+    <Fact>
     Public Sub FilesOnTheCommandLineAreConvertedWithBatchKind2()
         Dim strIn As String = NewFolder()
         Dim strFile As String = MakeImage(Path.Combine(strIn, "photo.png"), 300, 150)
