@@ -424,11 +424,7 @@ Public Class FclsPreview
     Private Sub TxtName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.TextChanged
         ' Compared against the stored output name without extension, so retyping the original name
         ' disables saving again, unless the orientation was changed too.
-        If txtName.Text <> Path.GetFileNameWithoutExtension(m_strPath(2)) Or g_strSelPath(1, m_intIndex) <> m_strPath(1) Then
-            tbbSave.Enabled = True
-        Else
-            tbbSave.Enabled = False
-        End If
+        SaveButtonChange()
     End Sub
 
 #End Region
