@@ -435,9 +435,9 @@ Partial Public Class FclsCSVFrom
             Dim intNum As Integer
             Integer.TryParse(txtWidth.Text, intNum)
 
-            ' Width, height and single-size values share the range 5 to 10000 px. Only the fields
-            ' of the visible panel are checked, and SaveData parses the same fields.
-            If intNum < 5 Or intNum > 10000 Then Return "幅を " & 5 & " ～ " & 10000 & "px の範囲で指定してください。"
+            ' Width, height and single-size values share the range c_lngMinSize to c_lngMaxSize px.
+            ' Only the fields of the visible panel are checked, and SaveData parses the same fields.
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "幅を " & c_lngMinSize & " ～ " & c_lngMaxSize & "px の範囲で指定してください。"
 
             '''高さ
             If txtHeight.Text = "" Then Return "高さを指定して下さい。"
@@ -446,7 +446,7 @@ Partial Public Class FclsCSVFrom
 
             Integer.TryParse(txtHeight.Text, intNum)
 
-            If intNum < 5 Or intNum > 10000 Then Return "高さを " & 5 & " ～ " & 10000 & "px の範囲で指定してください。"
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "高さを " & c_lngMinSize & " ～ " & c_lngMaxSize & "px の範囲で指定してください。"
         ElseIf pnlRate.Visible = True Then
             '縮小率指定の場合
 
@@ -467,7 +467,7 @@ Partial Public Class FclsCSVFrom
             Dim intNum As Integer
             Integer.TryParse(txtSize.Text, intNum)
 
-            If intNum < 5 Or intNum > 10000 Then Return "サイズを " & 5 & " ～ " & 10000 & "px の範囲で指定してください。"
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "サイズを " & c_lngMinSize & " ～ " & c_lngMaxSize & "px の範囲で指定してください。"
         End If
 
         '画質

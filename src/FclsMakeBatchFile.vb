@@ -125,11 +125,11 @@ Public Class FclsMakeBatchFile
             If Me.txtWidth.Text = "" Then Return "幅を指定して下さい。"
             If Not IsNumeric(Me.txtWidth.Text) Then Return "幅に数値以外が指定されています。"
             Integer.TryParse(Me.txtWidth.Text, memCnt)
-            If memCnt < 5L Or memCnt > 10000L Then Return "幅を " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
+            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "幅を " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
             If Me.txtHeight.Text = "" Then Return "高さを指定して下さい。"
             If Not IsNumeric(Me.txtHeight.Text) Then Return "高さに数値以外が指定されています。"
             Integer.TryParse(Me.txtHeight.Text, memCnt)
-            If memCnt < 5L Or memCnt > 10000L Then Return "高さを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
+            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "高さを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
         ElseIf cboType.SelectedIndex = 6 Then
             If Me.txtRate.Text = "" Then Return "縮小率を指定して下さい。"
             If Not IsNumeric(Me.txtRate.Text) Then Return "縮小率に数値以外が指定されています。"
@@ -139,7 +139,7 @@ Public Class FclsMakeBatchFile
             If Me.txtSize.Text = "" Then Return "サイズを指定して下さい。"
             If Not IsNumeric(Me.txtSize.Text) Then Return "サイズに数値以外が指定されています。"
             Integer.TryParse(Me.txtSize.Text, memCnt)
-            If memCnt < 5L Or memCnt > 10000L Then Return "サイズを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
+            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "サイズを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
         End If
 
         If Me.cboKind.SelectedIndex = 1 Then

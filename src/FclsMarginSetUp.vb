@@ -40,10 +40,8 @@ Public Class FclsMarginSetUp
         ' CheckData also rewrites the text boxes to the same clamped values SaveData would store,
         ' so the change test compares exactly what would be saved.
         If CheckData() = True Then
-            ' OkCancel (1) plus AbortRetryIgnore (2) adds up to the YesNoCancel style, so the box
-            ' shows Yes, No and Cancel. Yes saves, Cancel keeps the form open, and No closes
-            ' without saving.
-            Select Case MsgBox("変更された内容を保存しますか？", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Information, cmstrTitle)
+            ' Yes saves, Cancel keeps the form open, and No closes without saving.
+            Select Case MsgBox("変更された内容を保存しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, cmstrTitle)
                 Case MsgBoxResult.Yes
                     SaveData()
                 Case MsgBoxResult.Cancel
@@ -52,11 +50,11 @@ Public Class FclsMarginSetUp
             End Select
         End If
 
-        ' A maximized window's size is not kept. A fixed 500 x 450 is stored instead, so the next
+        ' A maximized window's size is not kept. The default size is stored instead, so the next
         ' open is not full screen.
         If WindowState = FormWindowState.Maximized Then
-            g_intPreFormWidth = 500
-            g_intPreFormHeight = 450
+            g_intPreFormWidth = c_intMarginFormWidth
+            g_intPreFormHeight = c_intMarginFormHeight
         Else
             g_intPreFormWidth = Width
             g_intPreFormHeight = Height

@@ -34,9 +34,9 @@ Public Class FclsPreview
     Private Sub FclsPreview_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'フォームサイズ記録
         If Me.WindowState = FormWindowState.Maximized Then
-            ' A maximized size is not recorded; 500 x 450 is the form's MinimumSize.
-            g_intPreFormWidth = 500
-            g_intPreFormHeight = 450
+            ' A maximized size is not recorded; the default size is the form's MinimumSize.
+            g_intPreFormWidth = c_intPreFormWidth
+            g_intPreFormHeight = c_intPreFormHeight
         Else
             g_intPreFormWidth = Me.Width
             g_intPreFormHeight = Me.Height
@@ -125,7 +125,7 @@ Public Class FclsPreview
         ' saves the edits. No leaves them to be discarded on the next reload.
         If tbbSave.Enabled Then
             Dim intRes As Integer
-            intRes = CInt(MsgBox("変更内容を反映しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "画像サイズ一括変換"))
+            intRes = CInt(MsgBox("変更内容を反映しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, c_strMainFormName))
             If intRes = MsgBoxResult.Yes Then
                 SaveData()
                 Return False
@@ -288,7 +288,7 @@ Public Class FclsPreview
             txtDirectory.Text = fi.DirectoryName
 
         Catch ex As Exception
-            MsgBox("予期せぬエラーが発生しました。" & vbCrLf & "エラー：" & ex.Message, MsgBoxStyle.Critical, "画像サイズ一括変換")
+            MsgBox("予期せぬエラーが発生しました。" & vbCrLf & "エラー：" & ex.Message, MsgBoxStyle.Critical, c_strMainFormName)
         Finally '必ず後処理が行なわれる
             'メモリー解放
             Try

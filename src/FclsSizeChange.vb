@@ -334,12 +334,11 @@ Public Class FclsSizeChange
             .SetHelpString(Me.lblQuality, strMsg)
             .SetHelpString(Me.txtQuality, strMsg)
             .SetHelpString(Me.tkbQuality, strMsg)
-            ' 5 and 10000 must stay in step with the range checks in StrInputCheck.
-            strMsg = "変更するサイズをピクセル単位（ " & CStr(5L) & " ～ " & CStr(10000L) & " ）で指定します。" & vbNewLine
+            strMsg = "変更するサイズをピクセル単位（ " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & " ）で指定します。" & vbNewLine
             .SetHelpString(Me.lblSize, strMsg)
             .SetHelpString(Me.txtSize, strMsg)
             .SetHelpString(Me.lblPx, strMsg)
-            strMsg = "幅、高さをサイズ指定する時にピクセル単位（ " & CStr(5L) & " ～ " & CStr(10000L) & " ）で指定します。" & vbNewLine
+            strMsg = "幅、高さをサイズ指定する時にピクセル単位（ " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & " ）で指定します。" & vbNewLine
             .SetHelpString(Me.pnlSize, strMsg)
             strMsg = "指定したサイズを元にアスペクト比を保ったままサイズ変更しますが、その基点となる辺を指定します。" & vbNewLine
             strMsg = strMsg & "「正方形」を選択した場合は、長辺に合わせてサイズ変更し、背景色で指定した色で余白を埋めます。" & vbNewLine
@@ -881,12 +880,12 @@ Public Class FclsSizeChange
             If Me.txtWidth.Text = "" Then Return "幅を指定して下さい。"
             If Not IsNumeric(Me.txtWidth.Text) Then Return "幅に数値以外が指定されています。"
             Integer.TryParse(Me.txtWidth.Text, memCnt)
-            If memCnt < 5L Or memCnt > 10000L Then Return "幅を " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
+            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "幅を " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
 
             If Me.txtHeight.Text = "" Then Return "高さを指定して下さい。"
             If Not IsNumeric(Me.txtHeight.Text) Then Return "高さに数値以外が指定されています。"
             Integer.TryParse(Me.txtHeight.Text, memCnt)
-            If memCnt < 5L Or memCnt > 10000L Then Return "高さを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
+            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "高さを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
 
             g_intSize(0) = Integer.Parse(Me.txtWidth.Text)
             g_intSize(1) = Integer.Parse(Me.txtHeight.Text)
@@ -901,7 +900,7 @@ Public Class FclsSizeChange
             If Me.txtSize.Text = "" Then Return "サイズを指定して下さい。"
             If Not IsNumeric(Me.txtSize.Text) Then Return "サイズに数値以外が指定されています。"
             Integer.TryParse(Me.txtSize.Text, memCnt)
-            If memCnt < 5L Or memCnt > 10000L Then Return "サイズを " & CStr(5L) & " ～ " & CStr(10000L) & "px の範囲で指定してください。"
+            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "サイズを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
             g_intSize(2) = Integer.Parse(Me.txtSize.Text)
         End If
 

@@ -76,10 +76,9 @@ Public Class FclsWriteCom
         Next
 
         If blnChgFlg = True Then
-            ' AbortRetryIgnore (2) Or OkCancel (1) is 3, the YesNoCancel style, so the reply is
-            ' Yes, No or Cancel. Yes keeps the edits already in g_strText, No restores the
-            ' snapshot taken at load or save, and Cancel keeps the form open.
-            intRet = MsgBox("変更内容を反映しますか？", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "画像サイズ一括変換")
+            ' Yes keeps the edits already in g_strText, No restores the snapshot taken at load or
+            ' save, and Cancel keeps the form open.
+            intRet = MsgBox("変更内容を反映しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, c_strMainFormName)
 
             If intRet = vbNo Then
                 For i As Integer = 0 To UBound(g_strText)
@@ -496,7 +495,7 @@ Public Class FclsWriteCom
 
         Catch ex As Exception
             MsgBox("予期せぬエラーが発生しました。" & vbNewLine _
-                    & "エラー：" & ex.Message, MsgBoxStyle.Critical, "画像サイズ一括変換")
+                    & "エラー：" & ex.Message, MsgBoxStyle.Critical, c_strMainFormName)
         Finally
             ' The tmp folder is removed after every draw, whether it succeeded or failed, and
             ' errors from the delete are ignored.

@@ -81,18 +81,16 @@ Public Class FclsWriteImg
             End If
         Next
         If blnFlg Then
-            ' MsgBoxStyle OkCancel (1) Or AbortRetryIgnore (2) equals 3, the YesNoCancel set, so
-            ' the answers are Yes (6), No (7) and Cancel (2). Yes leaves the edited values in
-            ' g_strImg as they are.
-            Select Case MsgBox("変更内容を反映しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "画像サイズ一括変換")
+            ' Yes leaves the edited values in g_strImg as they are.
+            Select Case MsgBox("変更内容を反映しますか？", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, c_strMainFormName)
                 ' No copies the last saved snapshot back into g_strImg, discarding every edit made
                 ' since load or the last save.
-                Case 7
+                Case MsgBoxResult.No
                     For i As Integer = 0 To UBound(g_strImg)
                         g_strImg(i) = m_strImg(i)
                     Next
                 ' Cancel keeps the window open with the edits in place.
-                Case 2 : e.Cancel = True
+                Case MsgBoxResult.Cancel : e.Cancel = True
             End Select
         End If
 
@@ -449,7 +447,7 @@ Public Class FclsWriteImg
             End If
             tsslPath.Text = m_strPath(0)
         Catch ex As Exception
-            MsgBox("予期せぬエラーが発生しました。" & vbCrLf & "エラー：" & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "画像サイズ一括変換")
+            MsgBox("予期せぬエラーが発生しました。" & vbCrLf & "エラー：" & ex.Message, MsgBoxStyle.Critical, c_strMainFormName)
         Finally
             ' The source bitmap is released after an error too, so that the tmp file can go.
             If bmpImg IsNot Nothing Then bmpImg.Dispose()
@@ -898,7 +896,7 @@ Public Class FclsWriteImg
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' データ保存
         SaveData()
-        MsgBox("保存しました。", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Me.Text)
+        MsgBox("保存しました。", MsgBoxStyle.Information, Me.Text)
     End Sub
 
     ''' <summary> 閉じるボタンクリック </summary>

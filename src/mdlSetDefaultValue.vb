@@ -33,28 +33,28 @@ Module mdlSetDefaultValue
         g_intFileFlg = 1
         ' This relies on g_strMyPicture being filled before this is called.
         g_strPath = g_strMyPicture
-        g_intMainFormWidth = 780
-        g_intMainFormHeight = 580
-        g_intThumSize = 80
-        g_intPreFormWidth = 500
-        g_intPreFormHeight = 450
-        g_strFName = ""
-        g_strLName = ""
+        g_intMainFormWidth = c_intMainFormWidth
+        g_intMainFormHeight = c_intMainFormHeight
+        g_intThumSize = c_intThumSize
+        g_intPreFormWidth = c_intPreFormWidth
+        g_intPreFormHeight = c_intPreFormHeight
+        g_strFName = c_strImgFName
+        g_strLName = c_strImgLName
         ' Numeric settings such as size and quality are kept as text, for example "100" and "90".
-        g_strSize = "100"
-        g_strBgWidth = "100"
-        g_strBgHeight = "100"
-        g_intType = 3
-        g_strColor = "White"
+        g_strSize = c_strImgSize
+        g_strBgWidth = c_strBgWidth
+        g_strBgHeight = c_strBgHeight
+        g_intType = c_intImgType
+        g_strColor = c_strImgBgClr
         g_blnTransparent = False
-        g_intMethod = 0
-        g_intKind = 1
-        g_strQuality = "90"
+        g_intMethod = c_intImgMethod
+        g_intKind = c_intImgKind
+        g_strQuality = c_strImgQuality
         ' This relies on g_strMyDocuments being filled before this is called; the HTML save path
         ' uses it too.
         g_strSavePath = g_strMyDocuments
-        g_intDPI = 72
-        g_intSaveKind = 0
+        g_intDPI = c_intDPI
+        g_intSaveKind = c_intSaveKind
         g_strSubFrd = ""
         g_strWriteCom = "0"
         g_strExif = "0"
@@ -88,8 +88,8 @@ Module mdlSetDefaultValue
         g_strMargin(6) = "0" '印刷
         g_strMargin(7) = "20" 'フレーム幅
         'アルファベットコンボボックスの初期化
-        g_intCaseSmall = 0
-        g_intCaseBig = 0
+        g_intCaseSmall = c_intCaseSmall
+        g_intCaseBig = c_intCaseBig
         '通し番号の開始数値
         g_intPoint(0) = 1
         g_intPoint(1) = 2
@@ -109,24 +109,24 @@ Module mdlSetDefaultValue
         g_intFormIndex = 0
         '------変数-----------------------
         'HTML書き出し用（追加した）
-        g_strListTitle = "画像リスト" 'タイトル
+        g_strListTitle = c_strListTitle 'タイトル
         g_strHtmlClr = "White" '背景色
-        g_intRows = 6 '行数
-        g_intCols = 6 '列数
+        g_intRows = c_intRows '行数
+        g_intCols = c_intCols '列数
         g_intBig = 0 'リンク先
         g_intOriginal = 0 'リンク先ファイル名
         g_intPicSizeSet = 0 '画像サイズの設定
-        g_intPicSize = 800 '画像サイズ
-        g_intHtmlSize = 300 'サムネイルサイズ
-        g_intMargin = 5 '余白
+        g_intPicSize = c_intPicSize '画像サイズ
+        g_intHtmlSize = c_intHtmlSize 'サムネイルサイズ
+        g_intMargin = c_intMargin '余白
         g_intAlt = 0 '代替表示
-        g_strFileName = "list" 'HTML名
+        g_strFileName = c_strFileName 'HTML名
         g_intExtension = 0 '拡張子
         g_intEncoding = 0 '文字コード
         g_strHtmlSave = g_strMyDocuments '保存先パス
-        g_strImgFolder = "images" 'フォルダ名
-        g_strThumFolder = "thumbnail" 'フォルダ名
-        g_strHtmlFName = "" '拡張子なしファイル名(前に付ける文字)
-        g_strHtmlLName = "" '拡張子なしファイル名(後ろに付ける文字)
+        g_strImgFolder = c_strImgFolder 'フォルダ名
+        g_strThumFolder = c_strThumFolder 'フォルダ名
+        g_strHtmlFName = c_strHtmlFName '拡張子なしファイル名(前に付ける文字)
+        g_strHtmlLName = c_strHtmlLName '拡張子なしファイル名(後ろに付ける文字)
     End Sub
 End Module

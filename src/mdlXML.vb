@@ -46,7 +46,7 @@ Module mdlXML
             End If
 
             ''//保存方法指定
-            reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\tortezo\pg\sf", False)
+            reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(c_gstrSFlg, False)
             If reg IsNot Nothing Then
                 strData = If(DirectCast(reg.GetValue("string"), String), "")
                 ' IsNumeric accepts some text that Integer.Parse rejects, such as "1.5". That
@@ -59,7 +59,7 @@ Module mdlXML
             End If
 
             ''//一括処理選択
-            reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\tortezo\pg\bk", False)
+            reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(c_gstrBKind, False)
             If reg IsNot Nothing Then
                 strData = If(DirectCast(reg.GetValue("string"), String), "")
                 If IsNumeric(strData) Then
@@ -575,11 +575,11 @@ Module mdlXML
             reg.SetValue("string", "LICENSE-KEY-PLACEHOLDER")
             reg.Close()
             ''//保存方法指定
-            reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\tortezo\pg\sf")
+            reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(c_gstrSFlg)
             reg.SetValue("string", g_intSaveFlg.ToString)
             reg.Close()
             ''//一括処理選択
-            reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\tortezo\pg\bk")
+            reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(c_gstrBKind)
             reg.SetValue("string", g_intBatchKind.ToString)
             reg.Close()
 
