@@ -128,10 +128,9 @@ Public Class ClsListViewItemComparer
                     DateTime.Parse(lvi1.SubItems(Me._column).Text), _
                     DateTime.Parse(lvi2.SubItems(Me._column).Text))
             Case ComparerMode.FileSize
-                ' LngChangSize's result passes through text and must fit an Integer.
-                result = Integer.Parse( _
-                         CStr(LngChangSize(lvi1.SubItems(Me._column).Text))) - _
-                         Integer.Parse(CStr(LngChangSize(lvi2.SubItems(Me._column).Text)))
+                ' LngChangSize's result must fit an Integer.
+                result = CInt(LngChangSize(lvi1.SubItems(Me._column).Text)) - _
+                         CInt(LngChangSize(lvi2.SubItems(Me._column).Text))
         End Select
 
         If Me.Order = System.Windows.Forms.SortOrder.Descending Then

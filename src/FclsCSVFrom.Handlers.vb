@@ -215,13 +215,11 @@ Partial Public Class FclsCSVFrom
         Timer1.Start()
 
         'マウスカーソルをアイコンに変える
-        Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
-        Dim icon1 As Cursor = CursorFromIcon(iconResource)
+        m_objCursor = CursorFromIcon(iconResource)
         iconResource.Dispose()
-        m_objCursor = icon1
 
-        Cursor.Current = icon1
+        Cursor.Current = m_objCursor
 
         pnlBgColor.Focus()  'フォーカス外れた際の不具合回避
     End Sub
@@ -309,13 +307,11 @@ Partial Public Class FclsCSVFrom
         Timer2.Start()
 
         'マウスカーソルをアイコンに変える
-        Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
-        Dim icon2 As Cursor = CursorFromIcon(iconResource)
+        m_objCursor = CursorFromIcon(iconResource)
         iconResource.Dispose()
-        m_objCursor = icon2
 
-        Cursor.Current = icon2
+        Cursor.Current = m_objCursor
 
         pnlColor.Focus()  'フォーカス外れた際の不具合回避
     End Sub
@@ -355,13 +351,11 @@ Partial Public Class FclsCSVFrom
         Timer3.Start()
 
         'マウスカーソルをアイコンに変える
-        Dim Asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim iconResource As Icon = My.Resources.cur
-        Dim icon3 As Cursor = CursorFromIcon(iconResource)
+        m_objCursor = CursorFromIcon(iconResource)
         iconResource.Dispose()
-        m_objCursor = icon3
 
-        Cursor.Current = icon3
+        Cursor.Current = m_objCursor
 
         pnlShadow.Focus()  'フォーカス外れた際の不具合回避
     End Sub
@@ -760,7 +754,7 @@ Partial Public Class FclsCSVFrom
         Dim g As Graphics
         Dim nPixels As Single
         g = Me.CreateGraphics()
-        nPixels = Single.Parse(CStr(IIf(fVertical, g.DpiY, g.DpiX)))
+        nPixels = If(fVertical, g.DpiY, g.DpiX)
         ' The Graphics object is only needed for its DPI and is disposed straight away to release
         ' its device context.
         g.Dispose()

@@ -213,12 +213,10 @@ Public Class FclsMarginSetUp
         ' capture, so MouseUp still arrives when the button is released over another window.
         Timer1.Start()
 
-        Dim myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim ico As Icon = My.Resources.cur
-        Dim cCursor As Cursor = CursorFromIcon(ico)
+        m_objCursor = CursorFromIcon(ico)
         ico.Dispose()
-        m_objCursor = cCursor
-        Cursor.Current = cCursor
+        Cursor.Current = m_objCursor
 
         pnlBgColor.Focus()
 
@@ -392,9 +390,9 @@ Public Class FclsMarginSetUp
             ' Fit mode scales to the panel less 4 px for its 3D border. Example: a 575 x 106 panel
             ' and a 1000 x 400 image give 571/1000 = 0.571, but 400 x 0.571 = 228 is over 102, so
             ' the scale becomes 102/400 = 0.255.
-            m_dblScale = CDbl(pnlPreview.Width - 4) / CDbl(m_intImgWidth)
+            m_dblScale = (pnlPreview.Width - 4) / m_intImgWidth
             If m_intImgHeight * m_dblScale > pnlPreview.Height - 4 Then
-                m_dblScale = CDbl(pnlPreview.Height - 4) / CDbl(m_intImgHeight)
+                m_dblScale = (pnlPreview.Height - 4) / m_intImgHeight
                 ' The limiting side is pinned at 0. The other side stays -1 and is centred below.
                 m_intPicTop = 0
             Else
@@ -559,7 +557,7 @@ Public Class FclsMarginSetUp
     Private Sub TxtS1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtS1.KeyPress
 
         ' Only the digits 0 to 9 and Backspace get through; every other key is swallowed.
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -567,7 +565,7 @@ Public Class FclsMarginSetUp
 
     Private Sub TxtS2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtS2.KeyPress
 
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -575,7 +573,7 @@ Public Class FclsMarginSetUp
 
     Private Sub TxtS3_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtS3.KeyPress
 
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -583,7 +581,7 @@ Public Class FclsMarginSetUp
 
     Private Sub TxtS4_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtS4.KeyPress
 
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -591,7 +589,7 @@ Public Class FclsMarginSetUp
 
     Private Sub TxtBuffer_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtBuffer.KeyPress
 
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -599,7 +597,7 @@ Public Class FclsMarginSetUp
 
     Private Sub TxtImgMargin_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtImgMargin.KeyPress
 
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -607,7 +605,7 @@ Public Class FclsMarginSetUp
 
     Private Sub TxtGosa_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtGosa.KeyPress
 
-        If (e.KeyChar < CChar("0") Or e.KeyChar > CChar("9")) And e.KeyChar <> vbBack Then
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
@@ -714,7 +712,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
         End If
         txtS1.Text = str
-        If CStr(g_strMargin(1)) <> txtS1.Text Then blnFlg = True
+        If g_strMargin(1) <> txtS1.Text Then blnFlg = True
 
         str = txtS2.Text
         If Integer.TryParse(str, intNum) = False Then
@@ -723,7 +721,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
         End If
         txtS2.Text = str
-        If CStr(g_strMargin(2)) <> txtS2.Text Then blnFlg = True
+        If g_strMargin(2) <> txtS2.Text Then blnFlg = True
 
         str = txtS3.Text
         If Integer.TryParse(str, intNum) = False Then
@@ -732,7 +730,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
         End If
         txtS3.Text = str
-        If CStr(g_strMargin(3)) <> txtS3.Text Then blnFlg = True
+        If g_strMargin(3) <> txtS3.Text Then blnFlg = True
 
         str = txtS4.Text
         If Integer.TryParse(str, intNum) = False Then
@@ -741,7 +739,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "1"
         End If
         txtS4.Text = str
-        If CStr(g_strMargin(4)) <> txtS4.Text Then blnFlg = True
+        If g_strMargin(4) <> txtS4.Text Then blnFlg = True
 
         str = txtBuffer.Text
         If Integer.TryParse(str, intNum) = False Then
@@ -750,7 +748,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
         End If
         txtBuffer.Text = str
-        If CStr(g_strMargin(5)) <> txtBuffer.Text Then blnFlg = True
+        If g_strMargin(5) <> txtBuffer.Text Then blnFlg = True
 
         str = txtImgMargin.Text
         If Integer.TryParse(str, intNum) = False Then
@@ -759,7 +757,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
         End If
         txtImgMargin.Text = str
-        If CStr(g_strMargin(6)) <> txtImgMargin.Text Then blnFlg = True
+        If g_strMargin(6) <> txtImgMargin.Text Then blnFlg = True
 
         str = txtGosa.Text
         If Integer.TryParse(str, intNum) = False Then
@@ -768,7 +766,7 @@ Public Class FclsMarginSetUp
             If Integer.Parse(str.Replace(",", "")) < 1 Then str = "0"
         End If
         txtGosa.Text = str
-        If CStr(g_strMargin(7)) <> txtGosa.Text Then blnFlg = True
+        If g_strMargin(7) <> txtGosa.Text Then blnFlg = True
 
         Return blnFlg
 

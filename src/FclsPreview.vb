@@ -212,9 +212,9 @@ Public Class FclsPreview
             If intKind = 1 Then
                 ' Fit example: a 2000 x 1000 image in an 804 x 604 panel gives 800 / 2000 = 0.4.
                 ' Height 400 fits, so left is 0 and top is centred.
-                m_dblScale = CDbl(pnlPreview.Width - 4) / m_intImgWidth
+                m_dblScale = (pnlPreview.Width - 4) / m_intImgWidth
                 If m_intImgHeight * m_dblScale > pnlPreview.Height - 4 Then
-                    m_dblScale = CDbl(pnlPreview.Height - 4) / m_intImgHeight
+                    m_dblScale = (pnlPreview.Height - 4) / m_intImgHeight
                     m_intPicTop = 0
                 Else
                     m_intPicLeft = 0

@@ -54,8 +54,6 @@ Public Class FclsProgressPreview
             m_strSelPath(5, 0) = g_strSelPath(5, Integer.Parse(txtNo.Text))
         Else
             g_intMaxNum = UBound(g_strSelPath, 2) + 1
-            ReDim m_strSelPath(2, g_intMaxNum - 1)
-            m_strSelPath = g_strSelPath
             For i2 As Integer = 0 To UBound(g_strSelPath, 2)
                 ReDim Preserve m_strSelPath(5, i2)
                 m_strSelPath(0, i2) = g_strSelPath(0, i2)
@@ -171,15 +169,13 @@ Public Class FclsProgressPreview
                 I4_DenpyouSaveName = Path.GetFileNameWithoutExtension(m_strSelPath(2, p1))
                 I4_DenpyouSaveName = g_strFName & I4_DenpyouSaveName & g_strLName & tmp_str1
 
-                Dim tmp_filename As String = I4_DenpyouSaveName
                 ' Named after the whole file name, so that sources differing only by extension get
                 ' tmp files of their own.
                 Dim tmp_savepath As String = g_strDataPath & "tmp\" & Path.GetFileName(m_strSelPath(2, p1))
                 ' If conversion succeeds (empty return), the source becomes the converted copy in
                 ' tmp. Otherwise the original path is kept.
                 If CMYKCheck(m_strSelPath(0, p1)) Then
-                    Dim tr_path1 As String = CMYKConvert(m_strSelPath(0, p1), tmp_savepath)
-                    If tr_path1 = "" Then
+                    If CMYKConvert(m_strSelPath(0, p1), tmp_savepath) = "" Then
                         m_strSelPath(0, p1) = tmp_savepath
                     End If
                 End If
@@ -187,7 +183,7 @@ Public Class FclsProgressPreview
                 ' MakeImg gets its own array for each file, so any change it makes does not carry
                 ' over to the next one.
                 Dim i4() As Integer = {tmp_i4(0), tmp_i4(1)}
-                tmp_str = MakeImg("", 0, p1 + m_intNo, m_strSelPath(0, p1), ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, m_strSelPath(1, p1), tmp_filename, tmp_savepath, i4, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
+                tmp_str = MakeImg("", 0, p1 + m_intNo, m_strSelPath(0, p1), ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, m_strSelPath(1, p1), I4_DenpyouSaveName, tmp_savepath, i4, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
 
                 If tmp_str <> "" Then
                     MsgBox("画像のサイズ変更処理でエラーが発生しました。" & vbNewLine & "エラー内容：" & tmp_str, vbCritical, g_strTitle)

@@ -324,9 +324,6 @@ Public Class FclsSizeChange
             strMsg = "サイズ変換時の画像フォーマット（ファイルの種類）を指定します。" & vbNewLine
             .SetHelpString(Me.lblKind, strMsg)
             .SetHelpString(Me.cboKind, strMsg)
-            strMsg = "サイズ変換時の画像フォーマット（ファイルの種類）を指定します。" & vbNewLine
-            .SetHelpString(Me.lblKind, strMsg)
-            .SetHelpString(Me.cboKind, strMsg)
 
             strMsg = "画像フォーマット（ファイルの種類）が JPEG の時の画質を指定します。" & vbNewLine
             strMsg = strMsg & "（JPEG の時のみ必須）" & vbNewLine
@@ -475,15 +472,11 @@ Public Class FclsSizeChange
         ' The panel keeps mouse capture after the press, so MouseUp still arrives here when the
         ' button is released over another window, and sampling stops.
         Timer1.Start()
-        Dim sampleAssembly As System.Reflection.Assembly
-        '現在実行中のアセンブリを取得
-        sampleAssembly = System.Reflection.Assembly.GetExecutingAssembly()
         Dim objIcon As Icon
         objIcon = My.Resources.cur
-        Dim objCursor As Cursor = CursorFromIcon(objIcon)
+        m_objCursor = CursorFromIcon(objIcon)
         objIcon.Dispose()
-        m_objCursor = objCursor
-        Cursor.Current = objCursor
+        Cursor.Current = m_objCursor
         Me.pnlBgColor.Focus()
     End Sub
     Private Sub PnlBgColor_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlBgColor.MouseUp

@@ -146,47 +146,47 @@ Public Class FclsSizeDetail
                 .txtCaseSmall.Text = cmbCaseSmall.SelectedIndex.ToString
                 .txtCaseBig.Text = cmbCaseBig.SelectedIndex.ToString
                 If optPoint_1.Checked Then
-                    .txtPoint0.Text = CStr(1)
+                    .txtPoint0.Text = "1"
                 Else
-                    .txtPoint0.Text = CStr(2)
+                    .txtPoint0.Text = "2"
                 End If
                 If optPoint_w1.Checked Then
-                    .txtPoint1.Text = CStr(1)
+                    .txtPoint1.Text = "1"
                 ElseIf optPoint_w3.Checked Then
-                    .txtPoint1.Text = CStr(3)
+                    .txtPoint1.Text = "3"
                 Else
-                    .txtPoint1.Text = CStr(2)
+                    .txtPoint1.Text = "2"
                 End If
                 If optPoint_h1.Checked Then
-                    .txtPoint2.Text = CStr(1)
+                    .txtPoint2.Text = "1"
                 ElseIf optPoint_h3.Checked Then
-                    .txtPoint2.Text = CStr(3)
+                    .txtPoint2.Text = "3"
                 Else
-                    .txtPoint2.Text = CStr(2)
+                    .txtPoint2.Text = "2"
                 End If
                 ' Only one button in a group can be checked, so the case order does not matter.
                 ' Case Else covers the centre button.
                 Select Case True
-                    Case optPoint_s1.Checked : .txtPoint3.Text = CStr(1)
-                    Case optPoint_s2.Checked : .txtPoint3.Text = CStr(2)
-                    Case optPoint_s3.Checked : .txtPoint3.Text = CStr(3)
-                    Case optPoint_s4.Checked : .txtPoint3.Text = CStr(4)
-                    Case optPoint_s6.Checked : .txtPoint3.Text = CStr(6)
-                    Case optPoint_s7.Checked : .txtPoint3.Text = CStr(7)
-                    Case optPoint_s8.Checked : .txtPoint3.Text = CStr(8)
-                    Case optPoint_s9.Checked : .txtPoint3.Text = CStr(9)
-                    Case Else : .txtPoint3.Text = CStr(5)
+                    Case optPoint_s1.Checked : .txtPoint3.Text = "1"
+                    Case optPoint_s2.Checked : .txtPoint3.Text = "2"
+                    Case optPoint_s3.Checked : .txtPoint3.Text = "3"
+                    Case optPoint_s4.Checked : .txtPoint3.Text = "4"
+                    Case optPoint_s6.Checked : .txtPoint3.Text = "6"
+                    Case optPoint_s7.Checked : .txtPoint3.Text = "7"
+                    Case optPoint_s8.Checked : .txtPoint3.Text = "8"
+                    Case optPoint_s9.Checked : .txtPoint3.Text = "9"
+                    Case Else : .txtPoint3.Text = "5"
                 End Select
                 Select Case True
-                    Case optPoint_b1.Checked : .txtPoint4.Text = CStr(1)
-                    Case optPoint_b2.Checked : .txtPoint4.Text = CStr(2)
-                    Case optPoint_b3.Checked : .txtPoint4.Text = CStr(3)
-                    Case optPoint_b4.Checked : .txtPoint4.Text = CStr(4)
-                    Case optPoint_b6.Checked : .txtPoint4.Text = CStr(6)
-                    Case optPoint_b7.Checked : .txtPoint4.Text = CStr(7)
-                    Case optPoint_b8.Checked : .txtPoint4.Text = CStr(8)
-                    Case optPoint_b9.Checked : .txtPoint4.Text = CStr(9)
-                    Case Else : .txtPoint4.Text = CStr(5)
+                    Case optPoint_b1.Checked : .txtPoint4.Text = "1"
+                    Case optPoint_b2.Checked : .txtPoint4.Text = "2"
+                    Case optPoint_b3.Checked : .txtPoint4.Text = "3"
+                    Case optPoint_b4.Checked : .txtPoint4.Text = "4"
+                    Case optPoint_b6.Checked : .txtPoint4.Text = "6"
+                    Case optPoint_b7.Checked : .txtPoint4.Text = "7"
+                    Case optPoint_b8.Checked : .txtPoint4.Text = "8"
+                    Case optPoint_b9.Checked : .txtPoint4.Text = "9"
+                    Case Else : .txtPoint4.Text = "5"
                 End Select
             End With
 

@@ -842,18 +842,13 @@ Public Class FclsWriteCom
         Timer1.Start()
 
         'カーソル取得
-        Dim objAsm As System.Reflection.Assembly
         Dim ic As System.Drawing.Icon
-        Dim mc As System.Windows.Forms.Cursor
-
-        objAsm = Reflection.Assembly.GetExecutingAssembly
 
         'カーソル変更
         ic = My.Resources.cur
-        mc = CursorFromIcon(ic)
+        m_objCursor = CursorFromIcon(ic)
         ic.Dispose()
-        m_objCursor = mc
-        Cursor.Current = mc
+        Cursor.Current = m_objCursor
 
         pnlColor.Focus()
     End Sub
@@ -908,18 +903,13 @@ Public Class FclsWriteCom
         Timer2.Start()
 
         'カーソル取得
-        Dim objAsm As System.Reflection.Assembly
         Dim ic As System.Drawing.Icon
-        Dim mc As System.Windows.Forms.Cursor
-
-        objAsm = Reflection.Assembly.GetExecutingAssembly
 
         'カーソル変更
         ic = My.Resources.cur
-        mc = CursorFromIcon(ic)
+        m_objCursor = CursorFromIcon(ic)
         ic.Dispose()
-        m_objCursor = mc
-        Cursor.Current = mc
+        Cursor.Current = m_objCursor
 
         pnlShadow.Focus()
 
@@ -1161,7 +1151,7 @@ Public Class FclsWriteCom
 
         gr = Me.CreateGraphics()
         ' fVertical selects DpiY, otherwise DpiX.
-        Dpi = Single.Parse(IIf(fVertical, gr.DpiY, gr.DpiX))
+        Dpi = If(fVertical, gr.DpiY, gr.DpiX)
         gr.Dispose()
 
         ' At 96 DPI, 20 pixels give 20 * 72 / 96 = 15 points.

@@ -118,7 +118,7 @@ Public Class FclsWriteImg
         For i As Integer = 0 To UBound(g_strImg)
             ' ReDim Preserve sizes m_strImg to whatever length g_strImg has.
             ReDim Preserve m_strImg(i)
-            m_strImg(i) = g_strImg((i))
+            m_strImg(i) = g_strImg(i)
         Next
         ' Each default is written to both arrays together, so normalising at load never looks like
         ' an unsaved change when closing.
@@ -366,9 +366,9 @@ Public Class FclsWriteImg
                 ' Fit scales to the width first, then to the height if the scaled height
                 ' overflows. A 2000x1500 image in a 737x203 panel gives 733/2000 = 0.3665; 1500 x
                 ' 0.3665 = 549.75 exceeds 199, so the scale becomes 199/1500, about 0.1327.
-                m_dblScale = CDbl(pnlPreview.Width - 4) / CDbl(m_intImgWidth)
+                m_dblScale = (pnlPreview.Width - 4) / m_intImgWidth
                 If m_intImgHeight * m_dblScale > pnlPreview.Height - 4 Then
-                    m_dblScale = CDbl(pnlPreview.Height - 4) / CDbl(m_intImgHeight)
+                    m_dblScale = (pnlPreview.Height - 4) / m_intImgHeight
                     ' The limiting axis is pinned to 0 while the other stays -1, so only that one
                     ' is centred below.
                     m_intPicTop = 0
@@ -436,7 +436,6 @@ Public Class FclsWriteImg
             g.DrawImage(bmpImg, 0, 0, m_intImgWidth, m_intImgHeight)
             g.Dispose()
             bmpImg.Dispose()
-            g.Dispose()
 
             ' 画像サイズがパネルより大きい場合、手動移動
             If m_intImgWidth > pnlPreview.Width Or m_intImgHeight > pnlPreview.Height Then

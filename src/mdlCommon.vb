@@ -12,10 +12,9 @@ Module mdlCommon
     ''' <summary>イメージファイルの形式を取得します</summary>
     Public Function GetImageFormat(ByVal strPath As String, ByRef intW As Integer, ByRef intH As Integer, Optional ByRef strAngle As String = "0") As String
 
-        Dim strWk As String
         Dim imgWk As Image = Nothing
 
-        strAngle = 0
+        strAngle = "0"
         Try
 
             'ファイルを開く
@@ -73,8 +72,7 @@ Module mdlCommon
             End If
 
         Catch ex As Exception
-            strWk = ""
-            Return strWk
+            Return ""
         Finally
             Try
                 'オブジェクトの解放
@@ -123,9 +121,7 @@ Module mdlCommon
             stream = New FileStream(src, FileMode.Open, FileAccess.Read)
 
             'デコーダー
-            Dim bmpSource As BitmapSource = BitmapFrame.Create(stream)
-
-            Dim bmpFrame As BitmapFrame = DirectCast(bmpSource, BitmapFrame)
+            Dim bmpFrame As BitmapFrame = BitmapFrame.Create(stream)
             ' CMYKのプロファイルを取得
             Dim bmpContexts As ColorContext = bmpFrame.ColorContexts(0)
 
@@ -133,7 +129,7 @@ Module mdlCommon
             Dim BGRAContexts As New ColorContext(PixelFormats.Bgra32)
 
             'プロファイル変換
-            Dim newBmp As New ColorConvertedBitmap(bmpSource, bmpContexts, BGRAContexts, PixelFormats.Bgr32)
+            Dim newBmp As New ColorConvertedBitmap(bmpFrame, bmpContexts, BGRAContexts, PixelFormats.Bgr32)
 
             'エンコーダーとファイル作成
             newStream = New MemoryStream
@@ -186,8 +182,8 @@ Module mdlCommon
         gr.FillRectangle(Brushes.White, 0, 0, w, h)
 
         '最大の長方形を指定する
-        Dim widthRate As Double = Double.Parse(w) / Double.Parse(image.Width)
-        Dim heightRate As Double = Double.Parse(h) / Double.Parse(image.Height)
+        Dim widthRate As Double = w / image.Width
+        Dim heightRate As Double = h / image.Height
         Dim rate As Double = Math.Min(widthRate, heightRate)
 
         '描画サイズを計算する
@@ -223,7 +219,7 @@ Module mdlCommon
     ''' <summary>単位を変換する</summary>
     Public Function StrGetFormatByteSize(ByVal lngSize As Long) As String
         Dim strWk As String = New String(vbNullChar, 64)
-        Dim lngWk As Integer = StrFormatByteSize64A(lngSize, strWk, strWk.Length)
+        StrFormatByteSize64A(lngSize, strWk, strWk.Length)
         Return strWk.TrimEnd(vbNullChar)
     End Function
 
@@ -257,15 +253,13 @@ Module mdlCommon
             ids = btm.PropertyIdList
 
             'プロパティID:デジカメで撮影した日を取得
-            idx = Array.IndexOf(ids, CInt(36867))
+            idx = Array.IndexOf(ids, 36867)
             If idx = -1 Then
                 Return ""
             End If
 
             Dim pi As PropertyItem = btm.PropertyItems(idx)
-            Dim strWk As String = System.Text.Encoding.ASCII.GetString(pi.Value, 0, 19)
-
-            Return strWk
+            Return System.Text.Encoding.ASCII.GetString(pi.Value, 0, 19)
         End Using
     End Function
 

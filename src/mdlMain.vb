@@ -264,7 +264,7 @@ Module mdlMain
 
                 If blnFlg = True Then
                     strSelFile(3) = g_intKind.ToString
-                    strSelFile(4) = g_strQuality.ToString
+                    strSelFile(4) = g_strQuality
                 Else
                     ' Quality matters only for JPEG. A non-numeric value becomes 90, and numbers
                     ' are clamped to 50..100, e.g. 30 becomes 50 and 120 becomes 100.

@@ -66,7 +66,7 @@ RollBack:
                             ' the copied metadata, so the re-encoded copy keeps the stored
                             ' orientation data out of play for what follows.
                             If mypi.Id = &H112 Then
-                                mypi.Value(0) = CType(0, Byte)
+                                mypi.Value(0) = 0
                             End If
                             ' Rational-typed (type 5) copies of tags &H11A and &H11B are left out.
                             ' Every other property item is copied.
@@ -136,7 +136,7 @@ canExit:
                     ' shrink the width, 0 and 1 shrink the height.
                     ' A colour without ":" is read as white, as FclsMarginSetUp reads it.
                     If InStr(g_strMargin(0), ":") = 0 Then g_strMargin(0) = "255:255:255"
-                    _PosMgn = GetDrawPosition(Before_Img, g_strMargin(0), g_strMargin(1), g_strMargin(2), g_strMargin(3), g_strMargin(4), CInt(g_strMargin(5)), CInt((g_strMargin(7))))
+                    _PosMgn = GetDrawPosition(Before_Img, g_strMargin(0), g_strMargin(1), g_strMargin(2), g_strMargin(3), g_strMargin(4), CInt(g_strMargin(5)), CInt(g_strMargin(7)))
                     ' A negative draw offset crops. With _PosMgn(2) = 10 the image is drawn at x =
                     ' -10, so its first 10 columns fall outside poImage.
                     Dim xMgn As Integer = _PosMgn(2) * -1
@@ -750,10 +750,6 @@ canExit:
                         Catch
                         End Try
                         Try
-                            objGraphics2.Dispose()
-                        Catch
-                        End Try
-                        Try
                             objGraphics3.Dispose()
                         Catch
                         End Try
@@ -833,7 +829,7 @@ canExit:
                     ElseIf g_strImg(1) = "3" Then
                         intStartX = Math.Floor((After_Img.Width - intWidth) / 2)
                     Else
-                        intStartX = CSng(Strn(0))
+                        intStartX = CInt(Strn(0))
                     End If
 
                     intStartY = 0
@@ -842,7 +838,7 @@ canExit:
                     ElseIf g_strImg(2) = "3" Then
                         intStartY = Math.Floor((After_Img.Height - intHeight) / 2)
                     Else
-                        intStartY = CSng(Strn(1))
+                        intStartY = CInt(Strn(1))
                     End If
 
 
