@@ -752,14 +752,14 @@ Partial Public Class FclsCSVFrom
     ''' <remarks></remarks>
     Private Function PixelsToPoints(ByVal Pixels As Single, ByVal fVertical As Boolean) As Single
         Dim g As Graphics
-        Dim nPixels As Single
+        Dim sngDpi As Single
         g = Me.CreateGraphics()
-        nPixels = If(fVertical, g.DpiY, g.DpiX)
+        sngDpi = If(fVertical, g.DpiY, g.DpiX)
         ' The Graphics object is only needed for its DPI and is disposed straight away to release
         ' its device context.
         g.Dispose()
         ' Points are pixels * 72 / DPI; for example, 16 px at 96 DPI gives 12 pt.
-        Return Pixels * 72 / nPixels
+        Return Pixels * 72 / sngDpi
     End Function
 #End Region
 
@@ -854,7 +854,7 @@ Partial Public Class FclsCSVFrom
         Dim blnImgChk As Boolean = True
         Dim intWidth As Integer = 0
         Dim intHeight As Integer = 0
-        Dim strDPI As String = "0"
+        Dim strAngle As String = "0"
 
         'ファイル読込み用
         Try
@@ -870,10 +870,10 @@ Partial Public Class FclsCSVFrom
                 ' Rows without exactly three fields are skipped silently, as are rows whose file
                 ' is not BMP, JPEG, GIF, PNG or TIFF.
                 If strLine.Length = 3 Then      'カラム数が3の場合
-                    ' intWidth, intHeight and strDPI are passed to this call and stored below as
+                    ' intWidth, intHeight and strAngle are passed to this call and stored below as
                     ' they are. They are declared once outside the loop, so a row keeps the
                     ' previous row's values unless this call sets them.
-                    Dim strImg As String = GetImageFormat(strLine(0), intWidth, intHeight, strDPI)              '拡張子判定
+                    Dim strImg As String = GetImageFormat(strLine(0), intWidth, intHeight, strAngle)              '拡張子判定
 
                     Select Case strImg
                         Case "BMP"
@@ -894,14 +894,14 @@ Partial Public Class FclsCSVFrom
                         g_intSNum += 1
 
                         ' ReDim Preserve can only resize the last dimension, so the row index is
-                        ' the second subscript. Columns: 0 path, 1 DPI, 2 file name, 3 width, 4
+                        ' the second subscript. Columns: 0 path, 1 orientation, 2 file name, 3 width, 4
                         ' height, 5 format.
                         ReDim Preserve g_strSelPath(5, g_intSNum)
                         ' Column 0 holds the first text from the CSV row and column 1 the second,
                         ' indexed by the same row number as g_strSelPath.
                         ReDim Preserve g_strInsertData(1, g_intSNum)
                         g_strSelPath(0, g_intSNum) = strLine(0)
-                        g_strSelPath(1, g_intSNum) = strDPI
+                        g_strSelPath(1, g_intSNum) = strAngle
                         g_strSelPath(2, g_intSNum) = Path.GetFileName(strLine(0))
                         g_strSelPath(3, g_intSNum) = CStr(intWidth)
                         g_strSelPath(4, g_intSNum) = CStr(intHeight)

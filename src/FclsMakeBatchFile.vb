@@ -110,7 +110,7 @@ Public Class FclsMakeBatchFile
 
     ''' <summary>The rules of FclsSizeChange.StrInputCheck for the same fields, with its messages.</summary>
     Private Function StrInputCheck() As String
-        Dim memCnt As Integer
+        Dim intNum As Integer
 
         If Trim(txtInDir.Text) = "" Then Return "入力フォルダを指定してください。"
         If Not Directory.Exists(Trim(txtInDir.Text)) Then Return "入力フォルダが見つかりません。"
@@ -124,28 +124,28 @@ Public Class FclsMakeBatchFile
         If cboType.SelectedIndex = 4 Then
             If Me.txtWidth.Text = "" Then Return "幅を指定して下さい。"
             If Not IsNumeric(Me.txtWidth.Text) Then Return "幅に数値以外が指定されています。"
-            Integer.TryParse(Me.txtWidth.Text, memCnt)
-            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "幅を " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
+            Integer.TryParse(Me.txtWidth.Text, intNum)
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "幅を " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
             If Me.txtHeight.Text = "" Then Return "高さを指定して下さい。"
             If Not IsNumeric(Me.txtHeight.Text) Then Return "高さに数値以外が指定されています。"
-            Integer.TryParse(Me.txtHeight.Text, memCnt)
-            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "高さを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
+            Integer.TryParse(Me.txtHeight.Text, intNum)
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "高さを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
         ElseIf cboType.SelectedIndex = 6 Then
             If Me.txtRate.Text = "" Then Return "縮小率を指定して下さい。"
             If Not IsNumeric(Me.txtRate.Text) Then Return "縮小率に数値以外が指定されています。"
-            Integer.TryParse(Me.txtRate.Text, memCnt)
-            If memCnt < 10 Or memCnt > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
+            Integer.TryParse(Me.txtRate.Text, intNum)
+            If intNum < 10 Or intNum > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
         Else
             If Me.txtSize.Text = "" Then Return "サイズを指定して下さい。"
             If Not IsNumeric(Me.txtSize.Text) Then Return "サイズに数値以外が指定されています。"
-            Integer.TryParse(Me.txtSize.Text, memCnt)
-            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "サイズを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
+            Integer.TryParse(Me.txtSize.Text, intNum)
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "サイズを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
         End If
 
         If Me.cboKind.SelectedIndex = 1 Then
             If Not IsNumeric(Me.txtQuality.Text) Then Return "画質に数値以外が指定されています。"
-            Integer.TryParse(Me.txtQuality.Text, memCnt)
-            If memCnt < 10 Or memCnt > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
+            Integer.TryParse(Me.txtQuality.Text, intNum)
+            If intNum < 10 Or intNum > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
         End If
         Return ""
     End Function

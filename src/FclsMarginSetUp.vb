@@ -10,7 +10,7 @@ Imports System.Runtime.InteropServices
 Public Class FclsMarginSetUp
 
 
-    Private Const cmstrTitle As String = "余白切り取り設定"
+    Private Const c_strTitle As String = "余白切り取り設定"
 
     Private m_blnLoadFlg As Boolean = True
     Private m_strColor As String
@@ -41,7 +41,7 @@ Public Class FclsMarginSetUp
         ' so the change test compares exactly what would be saved.
         If CheckData() = True Then
             ' Yes saves, Cancel keeps the form open, and No closes without saving.
-            Select Case MsgBox("変更された内容を保存しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, cmstrTitle)
+            Select Case MsgBox("変更された内容を保存しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, c_strTitle)
                 Case MsgBoxResult.Yes
                     SaveData()
                 Case MsgBoxResult.Cancel
@@ -80,7 +80,7 @@ Public Class FclsMarginSetUp
             ' A null window handle gives the device context of the whole screen, so GetPixel in
             ' Timer1_Tick can read screen coordinates taken straight from MousePosition.
             hdc = GetDC(hwnd)
-            Me.Text = cmstrTitle
+            Me.Text = c_strTitle
 
             txtS1.Text = g_strMargin(1)
             txtS2.Text = g_strMargin(2)
@@ -534,7 +534,7 @@ Public Class FclsMarginSetUp
 
     End Sub
 
-    Private Sub FclsPreview_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub FclsMarginSetUp_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
         If m_intImgWidth > pnlPreview.Width Then
             m_intPnlLeft = CInt(Math.Floor((m_intImgWidth - pnlPreview.Width) / 2))

@@ -115,8 +115,8 @@ Public Class FclsProgressPractice
                 End If
 
                 ' intNum is the column, so the CSV rows' g_strInsertData apply.
-                Dim intA() As Integer = {intSize(0), intSize(1)}
-                Dim strError As String = MakeImg("", 1, p1, strFile, ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, p1), strFileName, strSFol, intA, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
+                Dim intImgSize() As Integer = {intSize(0), intSize(1)}
+                Dim strError As String = MakeImg("", 1, p1, strFile, ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, p1), strFileName, strSFol, intImgSize, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
                 If strError <> "" Then
                     Me.Invoke(message, "画像のサイズ変更・保存処理でエラーが発生しました。" & vbCrLf & "エラー内容：" & strError, MsgBoxStyle.Critical)
                     blnEnd = False

@@ -95,11 +95,11 @@ Public Class FclsProgressPreview
         Dim ImageCodecInfo As System.Drawing.Imaging.ImageCodecInfo = Nothing
         Dim myEncoderParameters As New System.Drawing.Imaging.EncoderParameters()
 
-        Dim I4_DenpyouSaveName As String = ""
-        Dim tmp_str As String = ""
-        Dim tmp_str1 As String = ""
+        Dim strFileName As String = ""
+        Dim strError As String = ""
+        Dim strExt As String = ""
 
-        Dim myPer As Integer = 0
+        Dim intPercent As Integer = 0
 
         Try
             g_intPreNum = 0
@@ -119,31 +119,31 @@ Public Class FclsProgressPreview
 
             Select Case g_intKind
                 Case 0
-                    tmp_str1 = ".bmp"
+                    strExt = ".bmp"
                 Case 1
-                    tmp_str1 = ".jpg"
+                    strExt = ".jpg"
                 Case 2
-                    tmp_str1 = ".gif"
+                    strExt = ".gif"
                 Case 3
-                    tmp_str1 = ".png"
+                    strExt = ".png"
                 Case Else
                     ' Any g_intKind outside 0 to 3 saves as TIFF.
-                    tmp_str1 = ".tiff"
+                    strExt = ".tiff"
             End Select
 
 
-            Dim tmp_i4() As Integer = New Integer(1) {}
+            Dim intSize() As Integer = New Integer(1) {}
             ' Type 6 uses size 3 for both sides, type 4 uses sizes 0 and 1, and other types use
             ' size 2 for both.
             If g_intType = 6 Then
-                tmp_i4(0) = g_intSize(3)
-                tmp_i4(1) = g_intSize(3)
+                intSize(0) = g_intSize(3)
+                intSize(1) = g_intSize(3)
             ElseIf g_intType = 4 Then
-                tmp_i4(0) = g_intSize(0)
-                tmp_i4(1) = g_intSize(1)
+                intSize(0) = g_intSize(0)
+                intSize(1) = g_intSize(1)
             Else
-                tmp_i4(0) = g_intSize(2)
-                tmp_i4(1) = g_intSize(2)
+                intSize(0) = g_intSize(2)
+                intSize(1) = g_intSize(2)
             End If
             Dim blnTransparent As Boolean = False
             ' Transparency applies only when saving as PNG.
@@ -163,30 +163,30 @@ Public Class FclsProgressPreview
                 Me.Invoke(SetProgressValue, p1 + 1)
                 ' Percent counts the current file as done and rounds down. With 3 files, the first
                 ' shows 33 % and the last 100 %.
-                myPer = CInt(System.Math.Floor((p1 + 1) / g_intMaxNum * 100D))
-                Me.Invoke(SetLabel, myPer.ToString & " %")
+                intPercent = CInt(System.Math.Floor((p1 + 1) / g_intMaxNum * 100D))
+                Me.Invoke(SetLabel, intPercent.ToString & " %")
 
-                I4_DenpyouSaveName = Path.GetFileNameWithoutExtension(m_strSelPath(2, p1))
-                I4_DenpyouSaveName = g_strFName & I4_DenpyouSaveName & g_strLName & tmp_str1
+                strFileName = Path.GetFileNameWithoutExtension(m_strSelPath(2, p1))
+                strFileName = g_strFName & strFileName & g_strLName & strExt
 
                 ' Named after the whole file name, so that sources differing only by extension get
                 ' tmp files of their own.
-                Dim tmp_savepath As String = g_strDataPath & "tmp\" & Path.GetFileName(m_strSelPath(2, p1))
+                Dim strSavePath As String = g_strDataPath & "tmp\" & Path.GetFileName(m_strSelPath(2, p1))
                 ' If conversion succeeds (empty return), the source becomes the converted copy in
                 ' tmp. Otherwise the original path is kept.
                 If CMYKCheck(m_strSelPath(0, p1)) Then
-                    If CMYKConvert(m_strSelPath(0, p1), tmp_savepath) = "" Then
-                        m_strSelPath(0, p1) = tmp_savepath
+                    If CMYKConvert(m_strSelPath(0, p1), strSavePath) = "" Then
+                        m_strSelPath(0, p1) = strSavePath
                     End If
                 End If
 
                 ' MakeImg gets its own array for each file, so any change it makes does not carry
                 ' over to the next one.
-                Dim i4() As Integer = {tmp_i4(0), tmp_i4(1)}
-                tmp_str = MakeImg("", 0, p1 + m_intNo, m_strSelPath(0, p1), ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, m_strSelPath(1, p1), I4_DenpyouSaveName, tmp_savepath, i4, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
+                Dim intImgSize() As Integer = {intSize(0), intSize(1)}
+                strError = MakeImg("", 0, p1 + m_intNo, m_strSelPath(0, p1), ImageCodecInfo, myEncoderParameters, g_objMyBrush, g_intMethod, g_intType, g_intKind, m_strSelPath(1, p1), strFileName, strSavePath, intImgSize, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTransparent, "")
 
-                If tmp_str <> "" Then
-                    MsgBox("画像のサイズ変更処理でエラーが発生しました。" & vbNewLine & "エラー内容：" & tmp_str, vbCritical, g_strTitle)
+                If strError <> "" Then
+                    MsgBox("画像のサイズ変更処理でエラーが発生しました。" & vbNewLine & "エラー内容：" & strError, vbCritical, g_strTitle)
                     Exit For
                 Else
                     ' Counts only files saved without error. Processing stops at the first error.

@@ -36,8 +36,8 @@ Partial Class FclsReName
         Me.gpbSet = New System.Windows.Forms.GroupBox
         Me.txtStart = New System.Windows.Forms.TextBox
         Me.lblStart = New System.Windows.Forms.Label
-        Me.lblBeam = New System.Windows.Forms.Label
-        Me.txtBeam = New System.Windows.Forms.TextBox
+        Me.lblDigits = New System.Windows.Forms.Label
+        Me.txtDigits = New System.Windows.Forms.TextBox
         Me.gpbFile = New System.Windows.Forms.GroupBox
         Me.optFile3 = New System.Windows.Forms.RadioButton
         Me.optFile2 = New System.Windows.Forms.RadioButton
@@ -155,8 +155,8 @@ Partial Class FclsReName
         '
         Me.gpbSet.Controls.Add(Me.txtStart)
         Me.gpbSet.Controls.Add(Me.lblStart)
-        Me.gpbSet.Controls.Add(Me.lblBeam)
-        Me.gpbSet.Controls.Add(Me.txtBeam)
+        Me.gpbSet.Controls.Add(Me.lblDigits)
+        Me.gpbSet.Controls.Add(Me.txtDigits)
         Me.gpbSet.Location = New System.Drawing.Point(2, 128)
         Me.gpbSet.Name = "gpbSet"
         Me.gpbSet.Size = New System.Drawing.Size(276, 48)
@@ -183,24 +183,24 @@ Partial Class FclsReName
         Me.lblStart.TabIndex = 2
         Me.lblStart.Text = "開始番号"
         '
-        'lblBeam
+        'lblDigits
         '
-        Me.lblBeam.AutoSize = True
-        Me.lblBeam.Location = New System.Drawing.Point(20, 20)
-        Me.lblBeam.Name = "lblBeam"
-        Me.lblBeam.Size = New System.Drawing.Size(53, 12)
-        Me.lblBeam.TabIndex = 0
-        Me.lblBeam.Text = "連番桁数"
+        Me.lblDigits.AutoSize = True
+        Me.lblDigits.Location = New System.Drawing.Point(20, 20)
+        Me.lblDigits.Name = "lblDigits"
+        Me.lblDigits.Size = New System.Drawing.Size(53, 12)
+        Me.lblDigits.TabIndex = 0
+        Me.lblDigits.Text = "連番桁数"
         '
-        'txtBeam
+        'txtDigits
         '
-        Me.txtBeam.ImeMode = System.Windows.Forms.ImeMode.Off
-        Me.txtBeam.Location = New System.Drawing.Point(76, 16)
-        Me.txtBeam.MaxLength = 2
-        Me.txtBeam.Name = "txtBeam"
-        Me.txtBeam.Size = New System.Drawing.Size(20, 19)
-        Me.txtBeam.TabIndex = 1
-        Me.txtBeam.Text = "99"
+        Me.txtDigits.ImeMode = System.Windows.Forms.ImeMode.Off
+        Me.txtDigits.Location = New System.Drawing.Point(76, 16)
+        Me.txtDigits.MaxLength = 2
+        Me.txtDigits.Name = "txtDigits"
+        Me.txtDigits.Size = New System.Drawing.Size(20, 19)
+        Me.txtDigits.TabIndex = 1
+        Me.txtDigits.Text = "99"
         '
         'gpbFile
         '
@@ -326,8 +326,8 @@ Partial Class FclsReName
     Friend WithEvents gpbSet As System.Windows.Forms.GroupBox
     Friend WithEvents txtStart As System.Windows.Forms.TextBox
     Friend WithEvents lblStart As System.Windows.Forms.Label
-    Friend WithEvents lblBeam As System.Windows.Forms.Label
-    Friend WithEvents txtBeam As System.Windows.Forms.TextBox
+    Friend WithEvents lblDigits As System.Windows.Forms.Label
+    Friend WithEvents txtDigits As System.Windows.Forms.TextBox
     Friend WithEvents gpbFile As System.Windows.Forms.GroupBox
     Friend WithEvents optFile3 As System.Windows.Forms.RadioButton
     Friend WithEvents optFile2 As System.Windows.Forms.RadioButton

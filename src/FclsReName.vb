@@ -32,13 +32,13 @@ Public Class FclsReName
         txtName.Text = g_strReName
         ' A stored digit count below 1 is shown as 3. A stored start of 0 is shown as 1 on the
         ' next load, even though 0 is accepted when renaming.
-        If g_intBeam < 1 Then
-            txtBeam.Text = "3"
+        If g_intDigits < 1 Then
+            txtDigits.Text = "3"
         Else
-            txtBeam.Text = g_intBeam.ToString
+            txtDigits.Text = g_intDigits.ToString
         End If
         ' The empty menu replaces the default right-click menu, so text cannot be pasted from it.
-        txtBeam.ContextMenu = New ContextMenu
+        txtDigits.ContextMenu = New ContextMenu
         If g_intStart < 1 Then
             txtStart.Text = "1"
         Else
@@ -70,7 +70,7 @@ Public Class FclsReName
             .SetHelpString(txtName, _
             "変換方法で「指定名称＋連番」を選択した場合に変更される名称を入力します。" & vbCrLf & _
             "ブランクにした場合は「連番のみ」と同じ結果になります。")
-            .SetHelpString(lblBeam, _
+            .SetHelpString(lblDigits, _
             "連番の桁数を指定します。" & vbCrLf & _
             "'3'にした場合は「001」「010」、'5'にした場合は「00001」「00010」等になります。")
             .SetHelpString(lblStart, _
@@ -96,12 +96,11 @@ Public Class FclsReName
     ''' 設定ボタンがクリックされた時
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub BtnReName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSetup.Click
+    Private Sub BtnSetup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSetup.Click
 
         Dim strRet As String
 
-        ' This handler belongs to btnSetup. It passes False, so only the new names are set and no
-        ' file on disk is moved.
+        ' It passes False, so only the new names are set and no file on disk is moved.
         If MsgBox("画像サイズを変換したファイルのファイル名を変更します。" & vbCrLf _
                   & "元ファイルのファイル名は変更されません。" & vbCrLf _
                   & "よろしいですか？", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "ファイル名の一括変換") = MsgBoxResult.Cancel Then
@@ -130,7 +129,7 @@ Public Class FclsReName
 
     End Sub
 
-    Private Sub BtnReName_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReName.Click
+    Private Sub BtnReName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReName.Click
 
         Dim strRet As String
 
@@ -158,28 +157,28 @@ Public Class FclsReName
     End Sub
 
     ''' <summary>
-    ''' Returns "" on success or the error message. When flg is True, each file is also moved on
+    ''' Returns "" on success or the error message. When blnMove is True, each file is also moved on
     ''' disk to its new name.
     ''' </summary>
-    Private Function ListRename(ByVal flg As Boolean) As String
+    Private Function ListRename(ByVal blnMove As Boolean) As String
 
         Dim strRet As String
         Dim i As Integer
         Dim k As Integer
-        Dim intBeam As Integer
+        Dim intDigits As Integer
         Dim strName As String
         Dim strExtension As String
 
         Dim strCnt As String
         Dim strWork As String
 
-        If IsNumeric(txtBeam.Text) = False Then
+        If IsNumeric(txtDigits.Text) = False Then
             strRet = "連番桁数に数値以外が入力されています。"
             Return strRet
         End If
 
         ' With a digit count of 0, no zero padding is applied.
-        intBeam = Integer.Parse(txtBeam.Text)
+        intDigits = Integer.Parse(txtDigits.Text)
         Try
 
             '初期値チェック設定
@@ -208,11 +207,11 @@ Public Class FclsReName
             g_strReName = txtName.Text
             ' The settings are saved to the globals before renaming, so they are restored the next
             ' time the dialog opens.
-            If IsNumeric(txtBeam.Text) = True Then
-                g_intBeam = Integer.Parse(txtBeam.Text)
+            If IsNumeric(txtDigits.Text) = True Then
+                g_intDigits = Integer.Parse(txtDigits.Text)
             Else
-                g_intBeam = 3
-                txtBeam.Text = "3"
+                g_intDigits = 3
+                txtDigits.Text = "3"
             End If
             If IsNumeric(txtStart.Text) = True Then
                 g_intStart = Integer.Parse(txtStart.Text)
@@ -253,12 +252,12 @@ Public Class FclsReName
                         ' The number is the list index plus the start value, so start 5 gives 5,
                         ' 6, 7 and so on.
                         strCnt = (i + Integer.Parse(txtStart.Text)).ToString
-                        If intBeam > 0 Then
+                        If intDigits > 0 Then
                             ' Padding applies only when the number fits in the digit count. With 3
                             ' digits, 7 becomes 007, but 1234 stays 1234 because its last three
                             ' digits 234 differ from 1234. It is never cut.
-                            If i + Integer.Parse(txtStart.Text) = Integer.Parse(Microsoft.VisualBasic.Right(strCnt, intBeam)) Then
-                                strCnt = Microsoft.VisualBasic.Right(StrDup(intBeam, "0") & strCnt, intBeam)
+                            If i + Integer.Parse(txtStart.Text) = Integer.Parse(Microsoft.VisualBasic.Right(strCnt, intDigits)) Then
+                                strCnt = Microsoft.VisualBasic.Right(StrDup(intDigits, "0") & strCnt, intDigits)
                             End If
                         End If
                         If optFile2.Checked = True Then
@@ -334,7 +333,7 @@ Public Class FclsReName
                 Else
                     FclsMain.lvwSelectFile.Items(i).SubItems(0).Text = g_strSelPath(2, i)
                 End If
-                If flg = True Then
+                If blnMove = True Then
                     ' The file is renamed within the folder of the original.
                     Dim strNewPath As String = System.IO.Path.GetDirectoryName(g_strSelPath(0, i)) & System.IO.Path.DirectorySeparatorChar _
                         & g_strSelPath(2, i)
@@ -458,7 +457,7 @@ Public Class FclsReName
     ''' 入力時の処理
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub TxtBeam_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBeam.KeyPress
+    Private Sub TxtDigits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDigits.KeyPress
 
         ' Only the digits 0 to 9 and backspace are accepted from the keyboard.
         If (e.KeyChar < ("0"c) Or (e.KeyChar > "9"c)) And _
@@ -471,14 +470,14 @@ Public Class FclsReName
     ''' 入力後の処理
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub TxtBeam_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBeam.Leave
+    Private Sub TxtDigits_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDigits.Leave
 
-        If IsNumeric(txtBeam.Text) = False Then
+        If IsNumeric(txtDigits.Text) = False Then
             ' Empty or non-numeric text becomes 0, which means no padding. Parsing also drops
             ' leading zeros, so 007 becomes 7.
-            txtBeam.Text = "0"
+            txtDigits.Text = "0"
         Else
-            txtBeam.Text = Integer.Parse(txtBeam.Text).ToString
+            txtDigits.Text = Integer.Parse(txtDigits.Text).ToString
         End If
 
     End Sub

@@ -175,10 +175,10 @@ Public Class FclsSizeChange
             ' with the alpha part skipped; then an HTML colour name or code. Whichever form
             ' matched, it is saved back as "R,G,B". For example, "A=255,R=10,G=20,B=30" loses its
             ' prefixes, becomes "255,10,20,30", uses items 1 to 3, and is stored as "10,20,30".
-            Dim memCnt As String() = Split(m_strColor, ",")
+            Dim strRGB As String() = Split(m_strColor, ",")
 
-            Me.pnlBgColor.BackColor = System.Drawing.ColorTranslator.FromWin32(RGB(Integer.Parse(memCnt(0)), _
-                        Integer.Parse(memCnt(1)), Integer.Parse(memCnt(2))))
+            Me.pnlBgColor.BackColor = System.Drawing.ColorTranslator.FromWin32(RGB(Integer.Parse(strRGB(0)), _
+                        Integer.Parse(strRGB(1)), Integer.Parse(strRGB(2))))
         Catch ex As Exception
             If Strings.Left(m_strColor, 2) = "A=" Then
                 Dim wkStr As String = Replace(Replace(Replace(Replace(m_strColor, "A=", ""), "R=", ""), "G=", ""), "B=", "")
@@ -434,8 +434,8 @@ Public Class FclsSizeChange
     Private Sub BtnBgColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBgColor.Click
         Dim ColorDialog As New ColorDialog
         Try
-            Dim memCnt As String() = Split(Me.m_strColor, ",")
-            ColorDialog.CustomColors = New Integer() {RGB(Integer.Parse(memCnt(0)), Integer.Parse(memCnt(1)), Integer.Parse(memCnt(2)))}
+            Dim strRGB As String() = Split(Me.m_strColor, ",")
+            ColorDialog.CustomColors = New Integer() {RGB(Integer.Parse(strRGB(0)), Integer.Parse(strRGB(1)), Integer.Parse(strRGB(2)))}
         Catch ex As Exception
             If Strings.Left(m_strColor, 2) = "A=" Then
                 Dim wkStr As String = Replace(Replace(Replace(Replace(m_strColor, "A=", ""), "R=", ""), "G=", ""), "B=", "")
@@ -487,7 +487,7 @@ Public Class FclsSizeChange
 #End Region
 
 #Region "保存時に編集可能にする画質調整ボックスの制御"
-    Private Sub CboKind_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboKind.SelectedIndexChanged
+    Private Sub CboKind_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboKind.SelectedIndexChanged
         If Me.cboKind.SelectedItem Is "JPEG" Then
             Me.lblQuality.Enabled = True
             Me.txtQuality.Enabled = True
@@ -851,8 +851,8 @@ Public Class FclsSizeChange
     ''' </summary>
     Private Function StrInputCheck() As String
         ' Text that IsNumeric takes but that is no whole number (a decimal, one too large) leaves
-        ' memCnt at 0 from TryParse, so the range checks refuse it.
-        Dim memCnt As Integer
+        ' intNum at 0 from TryParse, so the range checks refuse it.
+        Dim intNum As Integer
 
         '接頭語
         Dim strMSG As String = StrChkNGFileName(Me.txtFName.Text)
@@ -872,13 +872,13 @@ Public Class FclsSizeChange
         If pnlSize.Visible = True Then         '幅・高さ指定時
             If Me.txtWidth.Text = "" Then Return "幅を指定して下さい。"
             If Not IsNumeric(Me.txtWidth.Text) Then Return "幅に数値以外が指定されています。"
-            Integer.TryParse(Me.txtWidth.Text, memCnt)
-            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "幅を " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
+            Integer.TryParse(Me.txtWidth.Text, intNum)
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "幅を " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
 
             If Me.txtHeight.Text = "" Then Return "高さを指定して下さい。"
             If Not IsNumeric(Me.txtHeight.Text) Then Return "高さに数値以外が指定されています。"
-            Integer.TryParse(Me.txtHeight.Text, memCnt)
-            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "高さを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
+            Integer.TryParse(Me.txtHeight.Text, intNum)
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "高さを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
 
             g_intSize(0) = Integer.Parse(Me.txtWidth.Text)
             g_intSize(1) = Integer.Parse(Me.txtHeight.Text)
@@ -886,14 +886,14 @@ Public Class FclsSizeChange
         ElseIf pnlRate.Visible = True Then
             If Me.txtRate.Text = "" Then Return "縮小率を指定して下さい。"
             If Not IsNumeric(Me.txtRate.Text) Then Return "縮小率に数値以外が指定されています。"
-            Integer.TryParse(Me.txtRate.Text, memCnt)
-            If memCnt < 10 Or memCnt > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
+            Integer.TryParse(Me.txtRate.Text, intNum)
+            If intNum < 10 Or intNum > 100 Then Return "'縮小率を 10 ～ 100 の範囲の整数で指定してください。"
             g_intSize(3) = Integer.Parse(Me.txtRate.Text)
         Else                                  'サイズ指定時
             If Me.txtSize.Text = "" Then Return "サイズを指定して下さい。"
             If Not IsNumeric(Me.txtSize.Text) Then Return "サイズに数値以外が指定されています。"
-            Integer.TryParse(Me.txtSize.Text, memCnt)
-            If memCnt < c_lngMinSize Or memCnt > c_lngMaxSize Then Return "サイズを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
+            Integer.TryParse(Me.txtSize.Text, intNum)
+            If intNum < c_lngMinSize Or intNum > c_lngMaxSize Then Return "サイズを " & CStr(c_lngMinSize) & " ～ " & CStr(c_lngMaxSize) & "px の範囲で指定してください。"
             g_intSize(2) = Integer.Parse(Me.txtSize.Text)
         End If
 
@@ -915,8 +915,8 @@ Public Class FclsSizeChange
         '画質
         If Me.cboKind.SelectedIndex = 1 Then                            'JPEGの場合
             If Not IsNumeric(Me.txtQuality.Text) Then Return "画質に数値以外が指定されています。"
-            Integer.TryParse(Me.txtQuality.Text, memCnt)
-            If memCnt < 10 Or memCnt > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
+            Integer.TryParse(Me.txtQuality.Text, intNum)
+            If intNum < 10 Or intNum > 100 Then Return "画質は 10 - 100 の範囲の整数で指定してください。"
             g_strQuality = Me.txtQuality.Text    '画質（JPEG時のみ必須、数値が大きい程きれいだがファイル大きい
         End If
 
@@ -931,9 +931,9 @@ Public Class FclsSizeChange
 
         '解像度 (the same rule as the CSV window)
         If Not IsNumeric(Me.txtDpi.Text) Then Return "解像度に数値以外が指定されています。"
-        Integer.TryParse(Me.txtDpi.Text, memCnt)
-        If memCnt < 1 Then Return "解像度は整数で指定してください。"
-        g_intDPI = memCnt
+        Integer.TryParse(Me.txtDpi.Text, intNum)
+        If intNum < 1 Then Return "解像度は整数で指定してください。"
+        g_intDPI = intNum
 
         '背景
         If g_objMyBrush IsNot Nothing Then g_objMyBrush.Dispose()
@@ -967,7 +967,7 @@ Public Class FclsSizeChange
 #End Region
 
 #Region "カーソルのウェイト処理"
-    Private Sub CursorWaite(ByRef intFlg As Integer)
+    Private Sub CursorWait(ByRef intFlg As Integer)
 
         ' 0 saves the current cursor and shows the wait cursor; any other value restores the saved
         ' one. Calls must pair 0 then 1.
@@ -989,14 +989,14 @@ Public Class FclsSizeChange
     Private Sub PictureListShow()
         Dim intL As Integer
         Dim intT As Integer
-        Dim memName As String
-        Dim memExt As String
-        Dim memSize As Long
-        Dim memSizeStr As String
+        Dim strName As String
+        Dim strExt As String
+        Dim lngSize As Long
+        Dim strSize As String
 
         '操作不能にする
         Call ButtonControl(0)
-        Call CursorWaite(0)
+        Call CursorWait(0)
 
         Dim picArray(UBound(g_strSelPath, 2)) As PictureBox '一覧で表示するピクチャーボックス
         Dim fsImg As FileStream = Nothing                         '画像データを表示するためのFileStreamオブジェクト
@@ -1021,39 +1021,39 @@ Public Class FclsSizeChange
             For i = 0 To UBound(g_strSelPath, 2)
                 Select Case g_intKind   '出力画像形式
                     Case 0      ' BMP
-                        memExt = ".bmp"
+                        strExt = ".bmp"
                     Case 1      ' JPEG
-                        memExt = ".jpg"
+                        strExt = ".jpg"
                     Case 2      ' GIF
-                        memExt = ".gif"
+                        strExt = ".gif"
                     Case 3      ' PNG
-                        memExt = ".png"
+                        strExt = ".png"
                     Case Else   ' TIFF
-                        memExt = ".tiff"
+                        strExt = ".tiff"
                 End Select
-                memName = Path.GetFileNameWithoutExtension(g_strSelPath(2, i))
+                strName = Path.GetFileNameWithoutExtension(g_strSelPath(2, i))
 
                 ' The tmp file name is the source's file name plus the output extension, as
                 ' FclsProgressPreview writes it, so sources that differ only by extension keep
                 ' tmp files of their own.
-                fsImg = File.OpenRead(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, i)) & memExt)
+                fsImg = File.OpenRead(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, i)) & strExt)
 
                 img = Image.FromStream(fsImg, False, False)
 
-                fi = New FileInfo(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, i)) & memExt)
+                fi = New FileInfo(g_strDataPath & "tmp\" & Path.GetFileName(g_strSelPath(2, i)) & strExt)
                 ' Size is kept in tenths of a KB. Example: 5,000 bytes gives floor(48.8) = 48,
                 ' shown as "4.8 KB". Above 10240 (1024 KB) the figure is redone in MB, so
                 ' 1,536,000 bytes shows as "1.5 MB".
-                memSize = CLng(Floor(fi.Length / 1024 * 10))
-                memSizeStr = ""
-                If memSize > 10240 Then
-                    memSize = CLng(fi.Length / 1024 / 1024 * 10)
-                    memSizeStr = (memSize / 10).ToString() & " MB"
+                lngSize = CLng(Floor(fi.Length / 1024 * 10))
+                strSize = ""
+                If lngSize > 10240 Then
+                    lngSize = CLng(fi.Length / 1024 / 1024 * 10)
+                    strSize = (lngSize / 10).ToString() & " MB"
                 Else
-                    memSizeStr = (memSize / 10).ToString() & " KB"
+                    strSize = (lngSize / 10).ToString() & " KB"
                 End If
 
-                memName = g_strFName & memName & g_strLName & memExt
+                strName = g_strFName & strName & g_strLName & strExt
 
                 intW = img.Width
                 intH = img.Height
@@ -1101,16 +1101,16 @@ Public Class FclsSizeChange
 
                 'ツールチップ
                 ToolTipStr = ""
-                ToolTipStr = ToolTipStr & "変換後：" & memName & " （サイズ：" & memSizeStr & "）" & vbNewLine
+                ToolTipStr = ToolTipStr & "変換後：" & strName & " （サイズ：" & strSize & "）" & vbNewLine
                 fi = New FileInfo(g_strSelPath(0, i))
-                memSize = CLng(Floor(fi.Length / 1024 * 10))
-                If memSize > 10240 Then
-                    memSize = CLng(fi.Length / 1024 / 1024 * 10)
-                    memSizeStr = (memSize / 10).ToString() & " MB"
+                lngSize = CLng(Floor(fi.Length / 1024 * 10))
+                If lngSize > 10240 Then
+                    lngSize = CLng(fi.Length / 1024 / 1024 * 10)
+                    strSize = (lngSize / 10).ToString() & " MB"
                 Else
-                    memSizeStr = (memSize / 10).ToString() & " KB"
+                    strSize = (lngSize / 10).ToString() & " KB"
                 End If
-                ToolTipStr = ToolTipStr & "変換前：" & Path.GetFileName(g_strSelPath(0, i)) & " （サイズ：" & memSizeStr & "）" & vbNewLine
+                ToolTipStr = ToolTipStr & "変換前：" & Path.GetFileName(g_strSelPath(0, i)) & " （サイズ：" & strSize & "）" & vbNewLine
                 ToolTipStr = ToolTipStr & "変換元：" & g_strSelPath(0, i)
 
 
@@ -1150,7 +1150,7 @@ Public Class FclsSizeChange
 
             '操作可能にする
             Call ButtonControl(1)
-            Call CursorWaite(1)
+            Call CursorWait(1)
         End Try
 
 
@@ -1352,7 +1352,7 @@ Public Class FclsSizeChange
             End If
         End If
         Call ButtonControl(0)
-        Call CursorWaite(0)
+        Call CursorWait(0)
         Try
             If intFlg = 1 Or intSide <> 2 Then DrawSide(m_intLData, m_intLPoint, m_objBrush(0), "L", Me.picComp1, Me.lblCompL1, Me.lblCompL2)
             If intFlg = 1 Or intSide <> 1 Then DrawSide(m_intRData, m_intRPoint, m_objBrush(1), "R", Me.picComp2, Me.lblCompR1, Me.lblCompR2)
@@ -1360,7 +1360,7 @@ Public Class FclsSizeChange
             MsgBox("予期せぬエラーが発生しました。" & vbNewLine & "エラー内容：" & ex.Message, MsgBoxStyle.Critical, Nothing)
         Finally
             Call ButtonControl(1)
-            Call CursorWaite(1)
+            Call CursorWait(1)
         End Try
     End Sub
 

@@ -286,7 +286,7 @@ Public Class FclsSizeDetail
     ''' <summary>
     ''' This runs on both check and uncheck and does not read Checked.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPoint_1.CheckedChanged
+    Private Sub OptPoint_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPoint_1.CheckedChanged
         '長辺も短辺も「必ず指定サイズ内に収める」なら関係なし
         If Not m_blnLock Then
             pnlTypeB2.Enabled = True
@@ -297,7 +297,7 @@ Public Class FclsSizeDetail
         pnlPcB1.Visible = False
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPoint_2.CheckedChanged
+    Private Sub OptPoint_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPoint_2.CheckedChanged
         '長辺は「必ず指定サイズ内に収める」なら短辺もそうなる関係んない
         If Not m_blnLock Then
             pnlTypeB2.Enabled = False
@@ -310,8 +310,8 @@ Public Class FclsSizeDetail
 
     Private Sub BtnSaveDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDir.Click
 
-        Dim dlgSave As New OpenFileDialog
-        With dlgSave
+        Dim dlgOpen As New OpenFileDialog
+        With dlgOpen
             'デフォルトの設定
             .FileName = "" 'デフォルトのファイル
             .InitialDirectory = If(txtBgImgDir.Text = "", "", IO.Path.GetDirectoryName(txtBgImgDir.Text)) 'デフォルトのフォルダ（選んである画像のフォルダ）

@@ -1,5 +1,5 @@
 Public Class FclsSizeDetail2
-    Private Sub FclsSizeDetail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FclsSizeDetail2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If g_strBgImg = "" Then
             optBgImg0.Checked = True
@@ -89,16 +89,16 @@ Public Class FclsSizeDetail2
     Private Sub BtnSaveDir_Click(sender As Object, e As EventArgs) Handles btnSaveDir.Click
 
         'OpenFileDialogクラスのインスタンスを作成
-        Dim ExampleSaveFileDialog As New OpenFileDialog()
+        Dim dlgOpen As New OpenFileDialog()
 
         'ファイル名に既定値を指定
-        ExampleSaveFileDialog.FileName = ""
+        dlgOpen.FileName = ""
 
         '初期表示するフォルダを指定
-        ExampleSaveFileDialog.InitialDirectory = If(txtBgImgDir.Text = "", "", IO.Path.GetDirectoryName(txtBgImgDir.Text))
+        dlgOpen.InitialDirectory = If(txtBgImgDir.Text = "", "", IO.Path.GetDirectoryName(txtBgImgDir.Text))
 
         '[ファイルの種類]に表示される選択肢を指定する
-        With ExampleSaveFileDialog
+        With dlgOpen
 
             ' Each label and pattern pair is one choice, and FilterIndex counts from 1, so JPEG is
             ' selected first.
@@ -121,9 +121,9 @@ Public Class FclsSizeDetail2
 
 
         'ダイアログボックスを表示する
-        If ExampleSaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+        If dlgOpen.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
-            txtBgImgDir.Text = ExampleSaveFileDialog.FileName
+            txtBgImgDir.Text = dlgOpen.FileName
 
         End If
 

@@ -33,7 +33,7 @@ Partial Class FclsVersion
         Me.lblVersion = New System.Windows.Forms.Label()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.btnCose = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -153,7 +153,7 @@ Partial Class FclsVersion
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.btnCose)
+        Me.GroupBox1.Controls.Add(Me.btnClose)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Location = New System.Drawing.Point(-1, 141)
         Me.GroupBox1.Name = "GroupBox1"
@@ -161,15 +161,15 @@ Partial Class FclsVersion
         Me.GroupBox1.TabIndex = 25
         Me.GroupBox1.TabStop = False
         '
-        'btnCose
+        'btnClose
         '
-        Me.btnCose.BackColor = System.Drawing.SystemColors.Control
-        Me.btnCose.Location = New System.Drawing.Point(247, 51)
-        Me.btnCose.Name = "btnCose"
-        Me.btnCose.Size = New System.Drawing.Size(75, 20)
-        Me.btnCose.TabIndex = 1
-        Me.btnCose.Text = "閉じる"
-        Me.btnCose.UseVisualStyleBackColor = False
+        Me.btnClose.BackColor = System.Drawing.SystemColors.Control
+        Me.btnClose.Location = New System.Drawing.Point(247, 51)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(75, 20)
+        Me.btnClose.TabIndex = 1
+        Me.btnClose.Text = "閉じる"
+        Me.btnClose.UseVisualStyleBackColor = False
         '
         'Label2
         '
@@ -311,7 +311,7 @@ Partial Class FclsVersion
     Friend WithEvents lblVersion As Label
     Friend WithEvents PictureBox1 As PictureBox
     Friend WithEvents GroupBox1 As GroupBox
-    Friend WithEvents btnCose As Button
+    Friend WithEvents btnClose As Button
     Friend WithEvents Label2 As Label
     Friend WithEvents Panel1 As Panel
     Friend WithEvents Label5 As Label

@@ -56,7 +56,7 @@ Public Class FclsVersion
         System.Diagnostics.Process.Start("mailto:support@imagetools.example")
     End Sub
 
-    Private Sub BtnCose_Click_1(sender As Object, e As EventArgs) Handles btnCose.Click
+    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 

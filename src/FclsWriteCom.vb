@@ -373,7 +373,7 @@ Public Class FclsWriteCom
     Private Sub DrawPreview(Optional ByVal intKind As Integer = 0)
 
         Dim objbmpImg As Bitmap = Nothing
-        Dim tmpImg As Drawing.Graphics
+        Dim objGraphics As Drawing.Graphics
         Dim frmLoad As FclsProgressPreview
 
         g_frm = Me
@@ -474,13 +474,13 @@ Public Class FclsWriteCom
             m_intMoveY *= -1
 
             picPreview.Image = New Bitmap(m_intImgWidth, m_intImgHeight)
-            tmpImg = Drawing.Graphics.FromImage(picPreview.Image)
+            objGraphics = Drawing.Graphics.FromImage(picPreview.Image)
             ' NearestNeighbor keeps pixel edges sharp when zoomed instead of blurring them.
-            tmpImg.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor
+            objGraphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor
             'プレビュー画像を作成し表示
-            tmpImg.DrawImage(objbmpImg, 0, 0, m_intImgWidth, m_intImgHeight)
+            objGraphics.DrawImage(objbmpImg, 0, 0, m_intImgWidth, m_intImgHeight)
             objbmpImg.Dispose()
-            tmpImg.Dispose()
+            objGraphics.Dispose()
 
             '移動モードを利用できるかをチェック
             If m_intImgWidth > pnlPreview.Width Or m_intImgHeight > pnlPreview.Height Then
@@ -715,7 +715,7 @@ Public Class FclsWriteCom
         End If
     End Sub
 
-    Private Sub FclsPreview_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub FclsWriteCom_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         ' Re-centring on resize happens only at 100%.
         If m_dblScale = 1 Then

@@ -68,7 +68,7 @@ Public Class FclsWriteImg
     ''' <summary>
     ''' FclsWriteImg_FormClosing
     ''' </summary>
-    Private Sub FclsWriteImg_FormClosing1(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FclsWriteImg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' データ変更チェック
         Dim blnFlg As Boolean = False
@@ -242,7 +242,7 @@ Public Class FclsWriteImg
     ''' <summary> 
     ''' 確認ボタンクリック
     ''' </summary>
-    Private Sub BtnPreview_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreview.Click
+    Private Sub BtnPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         ' 変数に保持情報設定
         g_strImg(0) = txtImgPth.Text
         ' The controls are pushed into g_strImg before drawing; non-numeric boxes are reset to
@@ -628,10 +628,10 @@ Public Class FclsWriteImg
                 Exit Sub
             End If
             '移動距離を求める
-            Dim pntX As Integer = pntNow.X - m_pntTarget.X + m_intMoveX
-            Dim pntY As Integer = pntNow.Y - m_pntTarget.Y + m_intMoveY
+            Dim intX As Integer = pntNow.X - m_pntTarget.X + m_intMoveX
+            Dim intY As Integer = pntNow.Y - m_pntTarget.Y + m_intMoveY
             '移動先を決める
-            pnlPreview.AutoScrollPosition = New Point(pntX * -1, pntY * -1)
+            pnlPreview.AutoScrollPosition = New Point(intX * -1, intY * -1)
         End If
 
     End Sub
@@ -639,7 +639,7 @@ Public Class FclsWriteImg
     ''' <summary>
     ''' リサイズ処理
     ''' </summary>
-    Private Sub FclsPreview_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FclsWriteImg_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Recentring on resize happens only at 100%; other scales keep their position until the
         ' next draw.
         If m_dblScale = 1 Then
@@ -698,7 +698,7 @@ Public Class FclsWriteImg
         End If
 
         ' ファイル選択ダイアログ 
-        Dim ofdSave As New OpenFileDialog() With {
+        Dim ofdImg As New OpenFileDialog() With {
             .FileName = strFile,
             .InitialDirectory = strDir,
             .Filter = "JPEGファイル(*.jpg;*.jpeg)|*.jpg;*.jpeg|GIFファイル(*.gif)|*.gif|PNGファイル(*.png)|*.png|BMPファイル(*.bmp)|*.bmp|TIFFファイル(*.tif;*.tiff)|*.tif;*.tiff",
@@ -706,8 +706,8 @@ Public Class FclsWriteImg
             .Title = "挿入する画像ファイルを選択してください",
             .RestoreDirectory = True
         }
-        If ofdSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtImgPth.Text = ofdSave.FileName
+        If ofdImg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtImgPth.Text = ofdImg.FileName
         End If
     End Sub
 

@@ -463,21 +463,21 @@ Module mdlCommon
 
     Public Function GetEncoderInfo(ByVal mimeType As String) As ImageCodecInfo
 
-        Dim theinfoList() As ImageCodecInfo
+        Dim theInfoList() As ImageCodecInfo
 
-        Dim theInfo2 As ImageCodecInfo
+        Dim theInfo As ImageCodecInfo
 
-        theinfoList = ImageCodecInfo.GetImageEncoders()
+        theInfoList = ImageCodecInfo.GetImageEncoders()
 
-        For Each theInfo2 In theinfoList
+        For Each theInfo In theInfoList
 
-            If theInfo2.MimeType = mimeType Then
+            If theInfo.MimeType = mimeType Then
 
-                Return theInfo2
+                Return theInfo
 
             End If
 
-        Next theInfo2
+        Next theInfo
 
         Return Nothing
 

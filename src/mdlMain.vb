@@ -138,7 +138,7 @@ Module mdlMain
     Public g_intPoint(4) As Integer
     Public g_intReNameKind(2) As Integer
     Public g_strReName As String = ""           '保存連番開始位置
-    Public g_intBeam As Integer = 3
+    Public g_intDigits As Integer = 3
     Public g_intStart As Integer = 1
     Public g_intFormIndex As Integer = 0
     Public g_strListTitle As String = ""
@@ -399,23 +399,23 @@ Module mdlMain
                 ' Only files directly in the input folder are taken; subfolders are not searched.
                 ' The extension must be .bmp, .jpg, .gif, .png, .tif or .tiff (so .jpeg is
                 ' skipped), and GetImageFormat must also report one of the five formats.
-                Dim sImgKEM() As String = Directory.GetFiles(strSelFile(0))
+                Dim strImgFiles() As String = Directory.GetFiles(strSelFile(0))
                 intFTotal = 0
-                For intC = 0 To UBound(sImgKEM)
-                    Dim ext As String = LCase(Path.GetExtension(sImgKEM(intC))) 'Path.GetExtensionメソッドで拡張子取得
+                For intC = 0 To UBound(strImgFiles)
+                    Dim ext As String = LCase(Path.GetExtension(strImgFiles(intC))) 'Path.GetExtensionメソッドで拡張子取得
                     If ext <> ".bmp" AndAlso ext <> ".jpg" AndAlso ext <> ".gif" AndAlso ext <> ".png" _
                         AndAlso ext <> ".tiff" AndAlso ext <> ".tif" Then
                         '上記以外の拡張子は処理しない
                         Continue For
                     End If
-                    Dim strClr As String = "0"
-                    Dim sImgType As String = GetImageFormat(sImgKEM(intC), intSize(0), intSize(1), strClr)
+                    Dim strAngle As String = "0"
+                    Dim sImgType As String = GetImageFormat(strImgFiles(intC), intSize(0), intSize(1), strAngle)
                     If sImgType <> "BMP" AndAlso sImgType <> "JPEG" AndAlso sImgType <> "GIF" _
                         AndAlso sImgType <> "PNG" AndAlso sImgType <> "TIFF" Then
                         Continue For
                     End If
                     ReDim Preserve strSelFileList(intFTotal)
-                    strSelFileList(intFTotal) = sImgKEM(intC)
+                    strSelFileList(intFTotal) = strImgFiles(intC)
                     ' In this path only rows 3 to 5 are filled; the paths go into strSelFileList
                     ' instead.
                     ReDim Preserve g_strSelPath(5, intFTotal)
@@ -481,8 +481,8 @@ Module mdlMain
                         intRateSize(0) = CInt(strSelFile(5))
                         intRateSize(1) = CInt(strSelFile(5))
                     End If
-                    Dim intA As Integer() = {intRateSize(0), intRateSize(1)}
-                    Dim strError = MakeImg("", 1, intC, strSelFileList(intC), pImgEinfo, pEncoderParams, pSBrush, intMethod, CInt(strSelFile(6)), CInt(strSelFile(3)), "0", strOFile, strSSFol, intA, intCaseSmall, intCaseBig, intDPI, TextLen(0), TextLen(1), TextLen(2), TextLen(3), TextLen(4), blnTra, "")
+                    Dim intImgSize As Integer() = {intRateSize(0), intRateSize(1)}
+                    Dim strError = MakeImg("", 1, intC, strSelFileList(intC), pImgEinfo, pEncoderParams, pSBrush, intMethod, CInt(strSelFile(6)), CInt(strSelFile(3)), "0", strOFile, strSSFol, intImgSize, intCaseSmall, intCaseBig, intDPI, TextLen(0), TextLen(1), TextLen(2), TextLen(3), TextLen(4), blnTra, "")
                     If strError <> "" Then
                         ' The first failure writes err.txt in the output folder in code page 932,
                         ' replacing any earlier file, and stops the run.
@@ -515,7 +515,7 @@ Module mdlMain
                 Dim blnKind As Boolean
                 Dim intSW As Integer = 0
                 Dim intSH As Integer = 0
-                Dim sColor As String = "0"
+                Dim strAngle As String = "0"
                 Dim sImgType As String
                 Dim pImgEinfo As Imaging.ImageCodecInfo
                 Dim pEncoderParams As Imaging.EncoderParameters
@@ -528,7 +528,7 @@ Module mdlMain
                         Dim sFile As String() = Directory.GetFiles(g_strCmd(intC))
                         Dim sF As String
                         For Each sF In sFile
-                            sImgType = GetImageFormat(sF, intSW, intSH, sColor)
+                            sImgType = GetImageFormat(sF, intSW, intSH, strAngle)
                             Select Case sImgType
                                 Case "BMP"
                                     blnKind = True
@@ -550,7 +550,7 @@ Module mdlMain
                                 g_intSNum = g_intSNum + 1
                                 ReDim Preserve g_strSelPath(5, g_intSNum)
                                 g_strSelPath(0, g_intSNum) = sF
-                                g_strSelPath(1, g_intSNum) = sColor
+                                g_strSelPath(1, g_intSNum) = strAngle
                                 g_strSelPath(2, g_intSNum) = Path.GetFileName(sF)
                                 g_strSelPath(3, g_intSNum) = intSW
                                 g_strSelPath(4, g_intSNum) = intSH
@@ -558,7 +558,7 @@ Module mdlMain
                             End If
                         Next
                     Else
-                        sImgType = GetImageFormat(g_strCmd(intC), intSW, intSH, sColor)
+                        sImgType = GetImageFormat(g_strCmd(intC), intSW, intSH, strAngle)
                         Select Case sImgType
                             Case "BMP"
                                 blnKind = True
@@ -578,7 +578,7 @@ Module mdlMain
                             g_intSNum = g_intSNum + 1
                             ReDim Preserve g_strSelPath(5, g_intSNum)
                             g_strSelPath(0, g_intSNum) = g_strCmd(intC)
-                            g_strSelPath(1, g_intSNum) = sColor
+                            g_strSelPath(1, g_intSNum) = strAngle
                             g_strSelPath(2, g_intSNum) = Path.GetFileName(g_strCmd(intC))
                             g_strSelPath(3, g_intSNum) = intSW
                             g_strSelPath(4, g_intSNum) = intSH
@@ -644,9 +644,9 @@ Module mdlMain
                     Dim strOFile As String = Path.GetFileNameWithoutExtension(g_strSelPath(2, intC))
                     strOFile = g_strFName & strOFile & g_strLName & strKind
                     Dim strSFol As String = StrSaveFolder(strFile)
-                    Dim intA As Integer() = {intRateSize(0), intRateSize(1)}
+                    Dim intImgSize As Integer() = {intRateSize(0), intRateSize(1)}
 
-                    Dim strError As String = MakeImg("", 1, intC, strFile, pImgEinfo, pEncoderParams, pSBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, intC), strOFile, strSFol, intA, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTra, "")
+                    Dim strError As String = MakeImg("", 1, intC, strFile, pImgEinfo, pEncoderParams, pSBrush, g_intMethod, g_intType, g_intKind, g_strSelPath(1, intC), strOFile, strSFol, intImgSize, g_intCaseSmall, g_intCaseBig, g_intDPI, g_intPoint(0), g_intPoint(1), g_intPoint(2), g_intPoint(3), g_intPoint(4), blnTra, "")
                     ' The first failing file stops the whole batch; files already written are
                     ' kept.
                     If strError <> "" Then

@@ -103,7 +103,7 @@ Module mdlSetDefaultValue
         '名前変換
         g_strReName = ""
         '区切り文字
-        g_intBeam = 3
+        g_intDigits = 3
         g_intStart = 1
         '現在のフォーム
         g_intFormIndex = 0

@@ -193,29 +193,29 @@ canExit:
                 End If
             End If
 
-            Dim intBenefitFlg As Boolean = False
-            Dim intBenefitFlg2 As Boolean = False
-            ' Target size with the margin removed from both sides. Flag intBenefitFlg means the
-            ' image would shrink, and intBenefitFlg2 means it would grow.
+            Dim blnShrink As Boolean = False
+            Dim blnEnlarge As Boolean = False
+            ' Target size with the margin removed from both sides. blnShrink means the image
+            ' would shrink, and blnEnlarge means it would grow.
             Dim tmp As Integer() = {intSize(0) - (intCutMargin * 2), intSize(1) - (intCutMargin * 2)}
             Select Case intType
                 Case 1 '幅に合わせる
-                    If tmp(0) < Before_Img.Width Then intBenefitFlg = True
-                    If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
+                    If tmp(0) < Before_Img.Width Then blnShrink = True
+                    If tmp(0) > Before_Img.Width Then blnEnlarge = True
                 Case 2 '高さに合わせる
-                    If tmp(1) < Before_Img.Height Then intBenefitFlg = True
-                    If tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
+                    If tmp(1) < Before_Img.Height Then blnShrink = True
+                    If tmp(1) > Before_Img.Height Then blnEnlarge = True
                 Case 4 '幅と高さに合わせる
-                    If tmp(0) < Before_Img.Width Or tmp(1) < Before_Img.Height Then intBenefitFlg = True
-                    If tmp(0) > Before_Img.Width Or tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
+                    If tmp(0) < Before_Img.Width Or tmp(1) < Before_Img.Height Then blnShrink = True
+                    If tmp(0) > Before_Img.Width Or tmp(1) > Before_Img.Height Then blnEnlarge = True
                 Case 5 '幅と高さに合わせる
                     ' Each flag compares the target of the side that the resize below fits.
                     If Before_Img.Width < Before_Img.Height Then
-                        If tmp(0) < Before_Img.Width Then intBenefitFlg = True
-                        If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
+                        If tmp(0) < Before_Img.Width Then blnShrink = True
+                        If tmp(0) > Before_Img.Width Then blnEnlarge = True
                     Else
-                        If tmp(1) < Before_Img.Height Then intBenefitFlg = True
-                        If tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
+                        If tmp(1) < Before_Img.Height Then blnShrink = True
+                        If tmp(1) > Before_Img.Height Then blnEnlarge = True
                     End If
                 Case 6 'スケール指定
                 Case 7
@@ -231,11 +231,11 @@ canExit:
                     End If
                 Case Else '拡大・縮小
                     If Before_Img.Width > Before_Img.Height Then  '幅の方が大きい
-                        If tmp(0) < Before_Img.Width Then intBenefitFlg = True
-                        If tmp(0) > Before_Img.Width Then intBenefitFlg2 = True
+                        If tmp(0) < Before_Img.Width Then blnShrink = True
+                        If tmp(0) > Before_Img.Width Then blnEnlarge = True
                     Else
-                        If tmp(1) < Before_Img.Height Then intBenefitFlg = True
-                        If tmp(1) > Before_Img.Height Then intBenefitFlg2 = True
+                        If tmp(1) < Before_Img.Height Then blnShrink = True
+                        If tmp(1) > Before_Img.Height Then blnEnlarge = True
                     End If
             End Select
 
@@ -259,7 +259,7 @@ canExit:
                     intResizeTh = Math.Floor(Before_Img.Height * (intResizeTw / Before_Img.Width))
                 End If
 
-            ElseIf (intCaseSmall = 1 And intBenefitFlg2) Or (intCaseBig = 1 And intBenefitFlg) Or intType = 7 Then
+            ElseIf (intCaseSmall = 1 And blnEnlarge) Or (intCaseBig = 1 And blnShrink) Or intType = 7 Then
                 intCutMargin = 0
                 intResizeW = Before_Img.Width
                 intResizeTw = intResizeW
@@ -575,10 +575,10 @@ canExit:
 
                     Try
                         Dim intW As Integer
-                        Dim inttH As Integer
+                        Dim intH As Integer
                         intW = Before_Img.Width
-                        inttH = Before_Img.Height
-                        After_Img2 = New Bitmap(intW * 2, inttH * 2, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+                        intH = Before_Img.Height
+                        After_Img2 = New Bitmap(intW * 2, intH * 2, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
                         If blnTransparent Then
                             Dim objGrTransparent As Graphics = Graphics.FromImage(After_Img2)
                             objGrTransparent.FillRectangle(objMyBrush, 0, 0, After_Img2.Width, After_Img2.Height)
@@ -591,23 +591,23 @@ canExit:
                         After_Img2.SetResolution(intDPI, intDPI)
 
                         objGraphics2 = Graphics.FromImage(After_Img2)
-                        If Not blnTransparent Then objGraphics2.FillRectangle(objMyBrush, 0, 0, intW * 2, inttH * 2)
+                        If Not blnTransparent Then objGraphics2.FillRectangle(objMyBrush, 0, 0, intW * 2, intH * 2)
 
                         ' The four flips cancel out. Rotate180, FlipX, Rotate180, FlipX leave
                         ' Before_Img back in its original orientation, and that is the orientation
                         ' scaled into After_Img3 below. Changing or removing one flip leaves the
                         ' final image mirrored or upside down.
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        DrawCopy(objGraphics2, Before_Img, 0, 0, intW, inttH)
+                        DrawCopy(objGraphics2, Before_Img, 0, 0, intW, intH)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                        DrawCopy(objGraphics2, Before_Img, intW, 0, intW, inttH)
+                        DrawCopy(objGraphics2, Before_Img, intW, 0, intW, intH)
 
                         Before_Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                        DrawCopy(objGraphics2, Before_Img, 0, inttH, intW, inttH)
+                        DrawCopy(objGraphics2, Before_Img, 0, intH, intW, intH)
 
                         Before_Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                        objGraphics2.DrawImage(Before_Img, intW, inttH, intW, inttH)
+                        objGraphics2.DrawImage(Before_Img, intW, intH, intW, intH)
 
                         After_Img3 = New Bitmap(intResizeTw, intResizeTh, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
                         If blnTransparent Then
@@ -622,7 +622,7 @@ canExit:
                         After_Img3.SetResolution(intDPI, intDPI)
 
                         objGraphics3 = Graphics.FromImage(After_Img3)
-                        If Not blnTransparent Then objGraphics3.FillRectangle(objMyBrush, 0, 0, intW * 2, inttH * 2)
+                        If Not blnTransparent Then objGraphics3.FillRectangle(objMyBrush, 0, 0, intW * 2, intH * 2)
 
                         ' The scaled copy is drawn at exactly the inner size intResizeTw x
                         ' intResizeTh. The outer canvas then places it unscaled at intStartX,
@@ -663,21 +663,21 @@ canExit:
                     intCnt = 0
                 End If
             Else
-                ' The background file is tiled from the top-left corner. objPosH steps down by the
-                ' tile height and objPosV steps across by the tile width. Tiles at the right and
+                ' The background file is tiled from the top-left corner. intPosY steps down by the
+                ' tile height and intPosX steps across by the tile width. Tiles at the right and
                 ' bottom edges run past the canvas and are clipped.
                 If Not g_strBgImg = "" Then
                     If System.IO.File.Exists(g_strBgImg) Then
                         Dim objImgBg As New Bitmap(g_strBgImg)
-                        Dim objPosH As Integer = 0
-                        Dim objPosV As Integer = 0
-                        Do While objPosH < intSize(1)
-                            Do While objPosV < intSize(0)
-                                objGraphics.DrawImage(objImgBg, objPosV, objPosH, objImgBg.Width, objImgBg.Height)
-                                objPosV += objImgBg.Width
+                        Dim intPosY As Integer = 0
+                        Dim intPosX As Integer = 0
+                        Do While intPosY < intSize(1)
+                            Do While intPosX < intSize(0)
+                                objGraphics.DrawImage(objImgBg, intPosX, intPosY, objImgBg.Width, objImgBg.Height)
+                                intPosX += objImgBg.Width
                             Loop
-                            objPosH += objImgBg.Height
-                            objPosV = 0
+                            intPosY += objImgBg.Height
+                            intPosX = 0
                         Loop
 
                         objImgBg.Dispose()
@@ -819,26 +819,26 @@ canExit:
                         intHeight = Math.Floor(Before_Img.Height * (intWidth / Before_Img.Width))
                     End If
 
-                    Dim Strn As String() = Split(g_strImg(3), ":")
+                    Dim strImgSpace As String() = Split(g_strImg(3), ":")
 
                     intStartX = 0
-                    ' Position mode "2" aligns to the right or bottom edge with Strn's offset, "3"
-                    ' centres, and anything else uses the offset from the left or top.
+                    ' Position mode "2" aligns to the right or bottom edge with strImgSpace's offset,
+                    ' "3" centres, and anything else uses the offset from the left or top.
                     If g_strImg(1) = "2" Then
-                        intStartX = After_Img.Width - intWidth - Integer.Parse(Strn(0))
+                        intStartX = After_Img.Width - intWidth - Integer.Parse(strImgSpace(0))
                     ElseIf g_strImg(1) = "3" Then
                         intStartX = Math.Floor((After_Img.Width - intWidth) / 2)
                     Else
-                        intStartX = CInt(Strn(0))
+                        intStartX = CInt(strImgSpace(0))
                     End If
 
                     intStartY = 0
                     If g_strImg(2) = "2" Then
-                        intStartY = After_Img.Height - intHeight - Integer.Parse(Strn(1))
+                        intStartY = After_Img.Height - intHeight - Integer.Parse(strImgSpace(1))
                     ElseIf g_strImg(2) = "3" Then
                         intStartY = Math.Floor((After_Img.Height - intHeight) / 2)
                     Else
-                        intStartY = CInt(Strn(1))
+                        intStartY = CInt(strImgSpace(1))
                     End If
 
 
@@ -918,72 +918,72 @@ canExit:
                     If g_strText(7) = "" Then
                         g_strText(7) = "10:10"
                     End If
-                    Dim Strn2 As String() = Split(g_strText(7), ":")
-                    If Not UBound(Strn2, 1) = 1 Then
-                        ReDim Strn2(1)
-                        Strn2(0) = "10"
-                        Strn2(1) = "10"
+                    Dim strTextSpace As String() = Split(g_strText(7), ":")
+                    If Not UBound(strTextSpace, 1) = 1 Then
+                        ReDim strTextSpace(1)
+                        strTextSpace(0) = "10"
+                        strTextSpace(1) = "10"
                     End If
 
-                    ' g_strText(9) and (10) are subtracted as the text's own extent, and Strn2
+                    ' g_strText(9) and (10) are subtracted as the text's own extent, and strTextSpace
                     ' gives the distance from the edge. Right-aligned on an 800-wide image with an
                     ' extent of 200 and an edge distance of 10, x is 590.
                     If g_strText(5) = "2" Then
-                        MarX = After_Img.Width - MarX - CSng(Strn2(0))
+                        MarX = After_Img.Width - MarX - CSng(strTextSpace(0))
                     ElseIf g_strText(5) = "3" Then
                         MarX = (After_Img.Width - MarX) / 2
                     Else
-                        MarX = CSng(Strn2(0))
+                        MarX = CSng(strTextSpace(0))
                     End If
 
                     If g_strText(6) = "2" Then
-                        MarY = After_Img.Height - MarY - CSng(Strn2(1))
+                        MarY = After_Img.Height - MarY - CSng(strTextSpace(1))
                     ElseIf g_strText(6) = "3" Then
                         MarY = (After_Img.Height - MarY) / 2
                     Else
-                        MarY = CSng(Strn2(1))
+                        MarY = CSng(strTextSpace(1))
                     End If
 
 
                     ' "#CRLF#" marks the stored line breaks.
-                    Dim Text_Strn As String() = Split(g_strText(0), "#CRLF#")
-                    Dim TextTmp1 As String = ""
+                    Dim strLines As String() = Split(g_strText(0), "#CRLF#")
+                    Dim strText As String = ""
 
                     ' g_strText(17) is a character count per line, and 0 means no wrapping. It
                     ' must parse as an integer, or the exception ends the call. With 3, "abcdefg"
                     ' becomes "abc", "def", "g".
                     If Integer.Parse(g_strText(17)) > 0 Then
-                        Dim str1 As String = Text_Strn(0)
-                        Text_Strn(0) = ""
+                        Dim str1 As String = strLines(0)
+                        strLines(0) = ""
                         Dim intCnt1 As Integer = 0
                         For ii As Integer = 1 To Len(str1)
                             intCnt1 = intCnt1 + 1
                             If intCnt1 > Integer.Parse(g_strText(17)) Then
                                 intCnt1 = 1
-                                Text_Strn(0) += vbCrLf
+                                strLines(0) += vbCrLf
                             End If
-                            Text_Strn(0) += Mid(str1, ii, 1)
+                            strLines(0) += Mid(str1, ii, 1)
                         Next
                     End If
-                    TextTmp1 += Text_Strn(0)
+                    strText += strLines(0)
 
 
-                    For ii As Integer = 1 To UBound(Text_Strn, 1)
+                    For ii As Integer = 1 To UBound(strLines, 1)
                         If Integer.Parse(g_strText(17)) > 0 Then
-                            Dim str1 As String = Text_Strn(ii)
-                            Text_Strn(ii) = ""
+                            Dim str1 As String = strLines(ii)
+                            strLines(ii) = ""
                             Dim intCnt1 As Integer = 0
                             For jj As Integer = 1 To Len(str1)
                                 intCnt1 = intCnt1 + 1
                                 If intCnt1 > Integer.Parse(g_strText(17)) Then
                                     intCnt1 = 1
-                                    Text_Strn(ii) += vbCrLf
+                                    strLines(ii) += vbCrLf
                                 End If
-                                Text_Strn(ii) += Mid(str1, jj, 1)
+                                strLines(ii) += Mid(str1, jj, 1)
                             Next
                         End If
 
-                        TextTmp1 += vbCrLf + Text_Strn(ii)
+                        strText += vbCrLf + strLines(ii)
                     Next
 
 
@@ -993,12 +993,12 @@ canExit:
                         If g_strText(12) = "" Then
                             g_strText(12) = "0:0:0"
                         End If
-                        Dim Strn3() As String = Split(g_strText(12), ":")
-                        If Not UBound(Strn3, 1) = 2 Then
-                            ReDim Strn3(2)
-                            Strn3(0) = "0"
-                            Strn3(1) = "0"
-                            Strn3(2) = "0"
+                        Dim strShadowRGB() As String = Split(g_strText(12), ":")
+                        If Not UBound(strShadowRGB, 1) = 2 Then
+                            ReDim strShadowRGB(2)
+                            strShadowRGB(0) = "0"
+                            strShadowRGB(1) = "0"
+                            strShadowRGB(2) = "0"
                         End If
 
                         If g_strText(13) = "" Then g_strText(13) = "150" Else If Not IsNumeric(g_strText(13)) Then g_strText(13) = "150"
@@ -1008,36 +1008,36 @@ canExit:
                         ' Alpha from g_strText(13) (default 150) and from g_strText(8) (default
                         ' 255) must be in 0 to 255, or Color.FromArgb throws and the call returns
                         ' the message.
-                        Dim sbTextbrush As SolidBrush = New SolidBrush(Color.FromArgb(Integer.Parse(g_strText(13)), ColorTranslator.FromWin32(RGB(Integer.Parse(Strn3(0)), Integer.Parse(Strn3(1)), Integer.Parse(Strn3(2))))))
+                        Dim sbShadowBrush As SolidBrush = New SolidBrush(Color.FromArgb(Integer.Parse(g_strText(13)), ColorTranslator.FromWin32(RGB(Integer.Parse(strShadowRGB(0)), Integer.Parse(strShadowRGB(1)), Integer.Parse(strShadowRGB(2))))))
                         If g_strText(16) = "1" Then
                             objGraphics.TextRenderingHint = TextRenderingHint.AntiAlias
                         End If
 
-                        objGraphics.DrawString(TextTmp1, objFont, sbTextbrush, MarX + CSng(g_strText(14)), MarY + CSng(g_strText(15)))
-                        sbTextbrush.Dispose()
+                        objGraphics.DrawString(strText, objFont, sbShadowBrush, MarX + CSng(g_strText(14)), MarY + CSng(g_strText(15)))
+                        sbShadowBrush.Dispose()
                     End If
 
                     If g_strText(3) = "" Then
                         g_strText(3) = "0:0:0"
                     End If
 
-                    Dim Strn4() As String = Split(g_strText(3), ":")
-                    If Not UBound(Strn4, 1) = 2 Then
-                        ReDim Strn4(2)
-                        Strn4(0) = "0"
-                        Strn4(1) = "0"
-                        Strn4(2) = "0"
+                    Dim strTextRGB() As String = Split(g_strText(3), ":")
+                    If Not UBound(strTextRGB, 1) = 2 Then
+                        ReDim strTextRGB(2)
+                        strTextRGB(0) = "0"
+                        strTextRGB(1) = "0"
+                        strTextRGB(2) = "0"
                     End If
 
                     If g_strText(8) = "" Then g_strText(8) = "255" Else If Not IsNumeric(g_strText(8)) Then g_strText(8) = "255"
-                    Dim sbTextbrush2 As SolidBrush = New SolidBrush(Color.FromArgb(Integer.Parse(g_strText(8)), ColorTranslator.FromWin32(RGB(Integer.Parse(Strn4(0)), Integer.Parse(Strn4(1)), Integer.Parse(Strn4(2))))))
+                    Dim sbTextBrush As SolidBrush = New SolidBrush(Color.FromArgb(Integer.Parse(g_strText(8)), ColorTranslator.FromWin32(RGB(Integer.Parse(strTextRGB(0)), Integer.Parse(strTextRGB(1)), Integer.Parse(strTextRGB(2))))))
 
                     If g_strText(16) = "1" Then
                         objGraphics.TextRenderingHint = TextRenderingHint.AntiAlias
                     End If
 
-                    objGraphics.DrawString(TextTmp1, objFont, sbTextbrush2, MarX, MarY)
-                    sbTextbrush2.Dispose()
+                    objGraphics.DrawString(strText, objFont, sbTextBrush, MarX, MarY)
+                    sbTextBrush.Dispose()
                     objFont.Dispose()
                 End If
 

@@ -429,7 +429,7 @@ Module mdlXML
                         If xmlReader.IsStartElement("Beam") Then
                             strTmp = xmlReader.ReadElementString("Beam")
                             If IsNumeric(strTmp) Then
-                                g_intBeam = Integer.Parse(strTmp)
+                                g_intDigits = Integer.Parse(strTmp)
                             End If
                         End If
                         If xmlReader.IsStartElement("Start") Then
@@ -586,13 +586,13 @@ Module mdlXML
             ' With g_intSaveFlg = 1, ini.xml is neither written nor deleted, so an existing file
             ' is still loaded by ReadKeys on the next start.
             If g_intSaveFlg = 1 Then Exit Sub
-            Dim xmlWriterSttings As New XmlWriterSettings With {
+            Dim xmlWriterSettings As New XmlWriterSettings With {
                 .Indent = True,
                 .IndentChars = "  "
             }
             ' XmlWriter.Create replaces the existing file. Element names, nesting and order below
             ' must match the If chains in ReadKeys.
-            Using xmlWriter As XmlWriter = XmlWriter.Create(g_strDataPath & "ini.xml", xmlWriterSttings)
+            Using xmlWriter As XmlWriter = XmlWriter.Create(g_strDataPath & "ini.xml", xmlWriterSettings)
                 ''//初期化
                 xmlWriter.WriteStartElement("data")
 
@@ -697,7 +697,7 @@ Module mdlXML
                 xmlWriter.WriteElementString("ReNameKind1", g_intReNameKind(1).ToString)
                 xmlWriter.WriteElementString("ReNameKind2", g_intReNameKind(2).ToString)
                 xmlWriter.WriteElementString("ReName", g_strReName)
-                xmlWriter.WriteElementString("Beam", g_intBeam.ToString)
+                xmlWriter.WriteElementString("Beam", g_intDigits.ToString)
                 xmlWriter.WriteElementString("Start", g_intStart.ToString)
                 xmlWriter.WriteElementString("FormIndex", g_intFormIndex.ToString)
                 xmlWriter.WriteEndElement()

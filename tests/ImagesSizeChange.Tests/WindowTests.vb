@@ -110,7 +110,7 @@ Public Class WindowTests
                                                         objWindow.btnFile.Checked = True
                                                         objWindow.optFile2.Checked = True
                                                         objWindow.txtName.Text = "pic"
-                                                        objWindow.txtBeam.Text = "2"
+                                                        objWindow.txtDigits.Text = "2"
                                                         objWindow.txtStart.Text = "1"
                                                         pickButton(objWindow).PerformClick()
                                                         blnHidden = Not objWindow.Visible
