@@ -117,19 +117,8 @@ Public Class FclsProgressPreview
                 Directory.CreateDirectory(g_strDataPath & "tmp")
             End If
 
-            Select Case g_intKind
-                Case 0
-                    strExt = ".bmp"
-                Case 1
-                    strExt = ".jpg"
-                Case 2
-                    strExt = ".gif"
-                Case 3
-                    strExt = ".png"
-                Case Else
-                    ' Any g_intKind outside 0 to 3 saves as TIFF.
-                    strExt = ".tiff"
-            End Select
+            ' Any g_intKind outside 0 to 3 saves as TIFF.
+            strExt = StrKindExtension(g_intKind)
 
 
             Dim intSize() As Integer = New Integer(1) {}

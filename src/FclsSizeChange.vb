@@ -1018,19 +1018,8 @@ Public Class FclsSizeChange
             Dim ToolTipStr As String = ""
 
 
+            strExt = StrKindExtension(g_intKind)   '出力画像形式
             For i = 0 To UBound(g_strSelPath, 2)
-                Select Case g_intKind   '出力画像形式
-                    Case 0      ' BMP
-                        strExt = ".bmp"
-                    Case 1      ' JPEG
-                        strExt = ".jpg"
-                    Case 2      ' GIF
-                        strExt = ".gif"
-                    Case 3      ' PNG
-                        strExt = ".png"
-                    Case Else   ' TIFF
-                        strExt = ".tiff"
-                End Select
                 strName = Path.GetFileNameWithoutExtension(g_strSelPath(2, i))
 
                 ' The tmp file name is the source's file name plus the output extension, as

@@ -456,18 +456,7 @@ Module mdlMain
                     ' For example "photo.png" with ",_s" and kind "1" gives "photo_s.jpg". Any
                     ' kind other than 0 to 3 gives ".tiff".
                     strOFile = strName(0) & strOFile & strName(1)
-                    Select Case strSelFile(3)
-                        Case "0"
-                            strOFile = strOFile & ".bmp"
-                        Case "1"
-                            strOFile = strOFile & ".jpg"
-                        Case "2"
-                            strOFile = strOFile & ".gif"
-                        Case "3"
-                            strOFile = strOFile & ".png"
-                        Case Else
-                            strOFile = strOFile & ".tiff"
-                    End Select
+                    strOFile = strOFile & StrKindExtension(CInt(strSelFile(3)))
 
                     Dim intRateSize(1) As Integer
                     Dim strSSFol As String = strSFol

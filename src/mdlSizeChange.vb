@@ -1049,18 +1049,7 @@ canExit:
             ' returned strFileName come from intKind. Otherwise strSavePath is a folder prefix and
             ' strFileName is appended to it.
             If intFlg = 0 Then
-                Select Case intKind
-                    Case 0 '"Bmp"
-                        strSavePath = strSavePath & ".bmp"
-                    Case 1 '"Jpeg"
-                        strSavePath = strSavePath & ".jpg"
-                    Case 2 '"Gif"
-                        strSavePath = strSavePath & ".gif"
-                    Case 3 '"Png"
-                        strSavePath = strSavePath & ".png"
-                    Case Else '"Tiff"
-                        strSavePath = strSavePath & ".tiff"
-                End Select
+                strSavePath = strSavePath & StrKindExtension(intKind)
 
                 strFileName = Path.GetFileName(strSavePath)
             Else
